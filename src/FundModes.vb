@@ -1,0 +1,7 @@
+Public Enum FundModes
+	''' <summary>
+	''' SingleFund is 0, so an unassigned FundModes value reads as SingleFund.
+	''' </summary>
+	SingleFund
+	CrossFund
+End Enum

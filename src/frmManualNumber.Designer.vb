@@ -1,0 +1,127 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmManualNumber
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lblLabel2 = New QSSSystem.GUI.Controls.QSSLabel()
+        Me.lblCaption = New QSSSystem.GUI.Controls.QSSLabel()
+        Me.btnOK = New QSSSystem.GUI.Controls.QSSCommandButton()
+        Me.txtPONumber = New QSSSystem.GUI.Controls.QSSTextBox()
+        Me.SuspendLayout()
+        '
+        'lblLabel2
+        '
+        Me.lblLabel2.AutoSize = True
+        Me.lblLabel2.BorderColor = System.Drawing.Color.Blue
+        Me.lblLabel2.BorderDashStyle = System.Drawing.Drawing2D.DashStyle.Dash
+        Me.lblLabel2.BorderWidth = 1.3!
+        Me.lblLabel2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLabel2.Location = New System.Drawing.Point(103, 53)
+        Me.lblLabel2.Name = "lblLabel2"
+        Me.lblLabel2.OnFocusForeColor = System.Drawing.Color.Blue
+        Me.lblLabel2.Size = New System.Drawing.Size(209, 13)
+        Me.lblLabel2.TabIndex = 7
+        Me.lblLabel2.Text = "Please enter a Transaction number."
+        Me.lblLabel2.WillDrawBorder = True
+        '
+        'lblCaption
+        '
+        Me.lblCaption.AutoSize = True
+        Me.lblCaption.BorderColor = System.Drawing.Color.Blue
+        Me.lblCaption.BorderDashStyle = System.Drawing.Drawing2D.DashStyle.Dash
+        Me.lblCaption.BorderWidth = 1.3!
+        Me.lblCaption.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCaption.Location = New System.Drawing.Point(58, 26)
+        Me.lblCaption.Name = "lblCaption"
+        Me.lblCaption.OnFocusForeColor = System.Drawing.Color.Blue
+        Me.lblCaption.Size = New System.Drawing.Size(299, 13)
+        Me.lblCaption.TabIndex = 6
+        Me.lblCaption.Text = "Could not automatically assign Transaction number."
+        Me.lblCaption.WillDrawBorder = True
+        '
+        'btnOK
+        '
+        Me.btnOK.DisabledImage = Nothing
+        Me.btnOK.DisabledImageFileName = Nothing
+        Me.btnOK.EnabledImage = Nothing
+        Me.btnOK.EnabledImageFileName = Nothing
+        Me.btnOK.HighlightColor = System.Drawing.Color.Blue
+        Me.btnOK.HighlightOnMouseHover = True
+        Me.btnOK.HighlightPattern = System.Drawing.Drawing2D.DashStyle.DashDotDot
+        Me.btnOK.HighlightRectOffset = 5
+        Me.btnOK.HighlightWidth = 1.0!
+        Me.btnOK.Location = New System.Drawing.Point(170, 116)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.btnOK.Size = New System.Drawing.Size(75, 23)
+        Me.btnOK.TabIndex = 5
+        Me.btnOK.Text = "OK"
+        Me.btnOK.UseVisualStyleBackColor = True
+        '
+        'txtPONumber
+        '
+        Me.txtPONumber.AllowNegativeNumbers = False
+        Me.txtPONumber.AssociateLabel = Nothing
+        Me.txtPONumber.AssociateLabelAutoSize = False
+        Me.txtPONumber.AssociateLabelHighlightOnFocus = False
+        Me.txtPONumber.AssociateLabelPadding = 0
+        Me.txtPONumber.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.None
+        Me.txtPONumber.AssociateLabelText = Nothing
+        Me.txtPONumber.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtPONumber.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtPONumber.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
+        Me.txtPONumber.ChangeBackColorOnFocus = True
+        Me.txtPONumber.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.All
+        Me.txtPONumber.Editable = True
+        Me.txtPONumber.EnforceLowerCase = False
+        Me.txtPONumber.EnforceNormalCase = False
+        Me.txtPONumber.EnforceUpperCase = False
+        Me.txtPONumber.HasAssociateLabel = False
+        Me.txtPONumber.Location = New System.Drawing.Point(170, 80)
+        Me.txtPONumber.MaxLength = 6
+        Me.txtPONumber.MoneyPrecision = 2
+        Me.txtPONumber.Name = "txtPONumber"
+        Me.txtPONumber.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.txtPONumber.Size = New System.Drawing.Size(75, 20)
+        Me.txtPONumber.TabIndex = 4
+        '
+        'frmManualNumber
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(415, 164)
+        Me.Controls.Add(Me.lblLabel2)
+        Me.Controls.Add(Me.lblCaption)
+        Me.Controls.Add(Me.btnOK)
+        Me.Controls.Add(Me.txtPONumber)
+        Me.Name = "frmManualNumber"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Payroll Transfers"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents lblLabel2 As QSSSystem.GUI.Controls.QSSLabel
+    Friend WithEvents lblCaption As QSSSystem.GUI.Controls.QSSLabel
+    Friend WithEvents btnOK As QSSSystem.GUI.Controls.QSSCommandButton
+    Friend WithEvents txtPONumber As QSSSystem.GUI.Controls.QSSTextBox
+End Class

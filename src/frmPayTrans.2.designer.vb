@@ -1,0 +1,57 @@
+Partial Class frmPayTrans
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TeltanorPanel1 As TELTANORSystem.GUI.Controls.TELTANORPanel
+    Friend WithEvents txtDiffCredits As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents TeltanorLabel1 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents txtDiffDebits As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtTotalCredits As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents TeltanorLabel18 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents txtTotalDebits As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents cboDistrict As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents TeltanorLabel11 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents txtTransCode As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents dtpDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TeltanorLabel6 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents txtDescription As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents TeltanorLabel8 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents grdMain As TELTANORSystem.GUI.Controls.TELTANORGridNET
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuShowOffset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGridOutput As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents grpGrid As System.Windows.Forms.GroupBox
+    Friend WithEvents tsbExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbPrintScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbShowOffset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbGridOutput As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents dtpAppDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2
+    Friend WithEvents TeltanorLabel2 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel3 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents txtTransNum As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbFirst As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbPrevious As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbLast As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFirst As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrevious As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNext As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLast As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuChange As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInspect As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbChange As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbInspect As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsGrid As System.Windows.Forms.ToolStrip
+End Class
