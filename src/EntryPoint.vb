@@ -1,13 +1,13 @@
 Option Strict Off
 Option Explicit On
 
-Imports QSSSystem.QSSNetBase
-Imports QSSSystem.ConstantsAndStructures.QSSDataStructures
-Imports QSSSystem.GUI
-Imports QSSSystem.Databases
-Imports QSSSystem.ControlCenter
-Imports QSSSystem.GUI.DevExpress
-Imports QSSSystem.QSSCommunication
+Imports TELTANORSystem.TELTANORNetBase
+Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
+Imports TELTANORSystem.GUI
+Imports TELTANORSystem.Databases
+Imports TELTANORSystem.ControlCenter
+Imports TELTANORSystem.GUI.DevExpress
+Imports TELTANORSystem.TELTANORCommunication
 
 Module EntryPoint
 
@@ -17,7 +17,7 @@ Module EntryPoint
     Friend GlobalSecurityFlag As String
     Public SettingsReceived As Boolean = False
     Private masterfilesReceived As Boolean = False
-    Friend QSSStartup As New QSSStartup()
+    Friend TELTANORStartup As New TELTANORStartup()
     Friend MainForm As frmMain
     Friend HoldRecords() As String
 
@@ -25,17 +25,17 @@ Module EntryPoint
     Friend WithEvents XDSCB As New MyXDSCallBack()
 
     'QSS Server Task info
-    Friend GLSocketProxy As QSSSocketProxy
+    Friend GLSocketProxy As TELTANORSocketProxy
     Friend GLTaskInformation As ServerTaskInfo
     Friend WithEvents GLSCB As New MySocketCallBack()
     Friend WithEvents GLSTCB As New MyServerTimerCallBack()
     Friend WithEvents GLSSCB As New MyServerStatusCallBack()
-    Friend HRSocketProxy As QSSSocketProxy
+    Friend HRSocketProxy As TELTANORSocketProxy
     Friend HRTaskInformation As ServerTaskInfo
     Friend WithEvents HRSCB As New MySocketCallBack()
     Friend WithEvents HRSTCB As New MyServerTimerCallBack()
     Friend WithEvents HRSSCB As New MyServerStatusCallBack()
-    Friend RFSocketProxy As QSSSocketProxy
+    Friend RFSocketProxy As TELTANORSocketProxy
     Friend RFTaskInformation As ServerTaskInfo
     Friend WithEvents RFSCB As New MySocketCallBack()
     Friend WithEvents RFSTCB As New MyServerTimerCallBack()
@@ -48,7 +48,7 @@ Module EntryPoint
     Private Sub QSSUnhandledExceptionHandler(sender As Object, e As UnhandledExceptionEventArgs)
         Try
             Dim exception As Exception = e.ExceptionObject
-            Dim strMessage = QSSExceptionManager.GetExceptionDetail(exception)
+            Dim strMessage = TELTANORExceptionManager.GetExceptionDetail(exception)
             Dim strDescription As String
 
             strDescription = "An exception has occurred in the program. " &
@@ -57,9 +57,9 @@ Module EntryPoint
                              vbCrLf & vbCrLf
 
             ' Logging happens whether or not the user agrees to send the report.
-            QSSExceptionManager.LogException(exception, False)
+            TELTANORExceptionManager.LogException(exception, False)
             If MsgBox(strDescription, MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                QSSExceptionManager.EmailException(exception)
+                TELTANORExceptionManager.EmailException(exception)
                 If MsgBox("Would you like to see the exception information?",
                           MsgBoxStyle.Information + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     MsgBox("Exception Information:" & vbCrLf & vbCrLf & strMessage & vbCrLf, MsgBoxStyle.Information)
@@ -76,7 +76,7 @@ Module EntryPoint
     Private Sub QSSThreadExceptionHandler(sender As Object, e As Threading.ThreadExceptionEventArgs)
         Try
             Dim exception As Exception = e.Exception
-            Dim strMessage = QSSExceptionManager.GetExceptionDetail(exception)
+            Dim strMessage = TELTANORExceptionManager.GetExceptionDetail(exception)
             Dim strDescription As String
 
             strDescription = "An exception has occurred in the program. " &
@@ -84,9 +84,9 @@ Module EntryPoint
                              "Would you like to let Example Software know about this?" &
                              vbCrLf & vbCrLf
 
-            QSSExceptionManager.LogException(exception, False)
+            TELTANORExceptionManager.LogException(exception, False)
             If MsgBox(strDescription, MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                QSSExceptionManager.EmailException(exception)
+                TELTANORExceptionManager.EmailException(exception)
                 If MsgBox("Would you like to see the exception information?",
                           MsgBoxStyle.Information + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     MsgBox("Exception Information:" & vbCrLf & vbCrLf & strMessage & vbCrLf, MsgBoxStyle.Information)
@@ -102,7 +102,7 @@ Module EntryPoint
 
     Public Sub main(ByVal cmdArgs() As String)
 
-        UpdateProgressIcon(GetQSSIcon("icoPAYROLL24"))
+        UpdateProgressIcon(GetTELTANORIcon("icoPAYROLL24"))
         ' The handlers are attached first so errors in the later startup steps are reported.
         ShowProgress(ApplicationFriendlyName, "Adding error handling..", 0, True, False, 0)
         ' Add the event handlers for handling unhandled and UI thread exceptions.
@@ -113,13 +113,13 @@ Module EntryPoint
         If cmdArgs.Length > 0 Then
             ' If parsing fails, CmdLineDictionary is not replaced.
             If (ParseCmdLineString(Join(cmdArgs, " "))) Then
-                CmdLineDictionary = (QSSSystem.QSSNetBase.QSSCommandLineParser.GetCmdLineKeyPairs)
+                CmdLineDictionary = (TELTANORSystem.TELTANORNetBase.TELTANORCommandLineParser.GetCmdLineKeyPairs)
             End If
         Else
             ' With no arguments, PORT and SID come from resources; SetupHRSocket and SetupRFSocket
             ' read CmdLineDictionary("PORT"), so it must exist.
-            CmdLineDictionary.Add("PORT", GetQSSStringRes("PORT"))
-            CmdLineDictionary.Add("SID", GetQSSStringRes("SID"))
+            CmdLineDictionary.Add("PORT", GetTELTANORStringRes("PORT"))
+            CmdLineDictionary.Add("SID", GetTELTANORStringRes("SID"))
         End If
 
         ShowProgress(ApplicationFriendlyName, "Register delegates..", 10, True, False, 0)
@@ -132,16 +132,16 @@ Module EntryPoint
         ' The progress messages before this line show the earlier ApplicationFriendlyName.
         ApplicationFriendlyName = "Payroll Transfers"
         ShowProgress(ApplicationFriendlyName, "Starting up application..", 20, True, False, 0)
-        QSSSystem.QSSNetBase.QSSStartup.QSSStartUp(False, 9, -1)
+        TELTANORSystem.TELTANORNetBase.TELTANORStartup.TELTANORStartUp(False, 9, -1)
 
         ShowProgress(ApplicationFriendlyName, "Settinging up application..", 25, True, False, 0)
-        QSSSystem.QSSNetBase.QSSStartup.SetupQCC()
+        TELTANORSystem.TELTANORNetBase.TELTANORStartup.SetupQCC()
         ' Status is added only when a form is open to show it.
         If (Application.OpenForms.Count > 0) Then AddStatus(1, "Setup communication to QSSControlCenter")
 
         ShowProgress(ApplicationFriendlyName, "Register main form..", 30, True, False, 0)
         MainForm = New frmMain()
-        QSSSystem.QSSNetBase.QSSClass.RegisterMainForm(CType(MainForm, Form))
+        TELTANORSystem.TELTANORNetBase.TELTANORClass.RegisterMainForm(CType(MainForm, Form))
         ' The main form is registered before any server connection is made.
         RegisterTerminator(CType(MainForm, ITerminator))
 
@@ -152,8 +152,8 @@ Module EntryPoint
             .Task_Task = "GENERAL"
         End With
 
-        QSSStartup.SetupComms(GLTaskInformation, "QFINANCE", "PAYXFR")
-        GLSocketProxy = QSSSystem.QSSNetBase.QSSStartup.ClientSocket
+        TELTANORStartup.SetupComms(GLTaskInformation, "QFINANCE", "PAYXFR")
+        GLSocketProxy = TELTANORSystem.TELTANORNetBase.TELTANORStartup.ClientSocket
         GLSocketProxy.TaskInfo = GLTaskInformation
 
         ' Needs GLSocketProxy and its TaskInfo, which are set just above.
@@ -167,7 +167,7 @@ Module EntryPoint
         LoadMasterFiles()
 
         ShowProgress(ApplicationFriendlyName, "Requesting settings to XDS..", 85, True, False, 0)
-        QSSSystem.QSSNetBase.QSSStartup.GetSettings(QSSSystem.QSSNetBase.QSSClass.UserName, "GLD", "LORRALIN", "GENERAL", Nothing, False, False)
+        TELTANORSystem.TELTANORNetBase.TELTANORStartup.GetSettings(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName, "GLD", "LORRALIN", "GENERAL", Nothing, False, False)
 
         ' Set by XDSCB_DoneGettingSettings; startup waits here until the settings arrive.
         While (Not SettingsReceived)
@@ -198,7 +198,7 @@ Module EntryPoint
 
     Friend Sub ShowAbout()
         Try
-            QSSSystem.GUI.GlobalDialogs.QSSAbout.LaunchAbout()
+            TELTANORSystem.GUI.GlobalDialogs.TELTANORAbout.LaunchAbout()
         Catch tryException As Exception
         End Try
     End Sub
@@ -254,14 +254,14 @@ Module EntryPoint
 
     End Sub
 
-    Public Sub ProcessGLServerCommands(ByVal sender As Object, ByRef MH As QSSSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As QSSSystem.QSSNetBase.QSSSocketProxy.ServerRequestStatus)
+    Public Sub ProcessGLServerCommands(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
         Select Case MH.strCmd
             Case "36"
                 ProcessMiscUtilities(MH, strInfo)
         End Select
     End Sub
 
-    Public Sub ProcessMiscUtilities(ByRef MH As QSSSocketProxy.MessageHeaderNET, ByVal strInfo As String)
+    Public Sub ProcessMiscUtilities(ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String)
         ' The handler removes itself on the first "36" reply, so later "36" replies are not parsed
         ' here.
         RemoveHandler GLSCB.NotifyProcessCommand, AddressOf ProcessGLServerCommands
@@ -339,7 +339,7 @@ Module EntryPoint
         SettingsReceived = True
     End Sub
 
-    Private Sub GLSCB_NotifyProcessCommand(ByVal sender As Object, ByRef MH As QSSSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As QSSSystem.QSSNetBase.QSSSocketProxy.ServerRequestStatus) Handles GLSCB.NotifyProcessCommand
+    Private Sub GLSCB_NotifyProcessCommand(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus) Handles GLSCB.NotifyProcessCommand
 
     End Sub
 
@@ -361,7 +361,7 @@ Module EntryPoint
         Try
             ' The socket connects under module "HRPPMN", then its task is switched to "HRELSX". If
             ' the connection throws, HRSocketProxy stays Nothing.
-            HRSocketProxy = QSSSocketProxy.GetAdditionalSocket("EMPSOCKET", InitialTaskInfo, strIPAddr, lngPort, HRSCB)
+            HRSocketProxy = TELTANORSocketProxy.GetAdditionalSocket("EMPSOCKET", InitialTaskInfo, strIPAddr, lngPort, HRSCB)
             Task_Module = "HRELSX"
             HRTaskInformation = New ServerTaskInfo(Task_App, Task_Module, Task_Task)
             HRSocketProxy.TaskInfo = HRTaskInformation
@@ -374,11 +374,11 @@ Module EntryPoint
 
     End Sub
 
-    Private Sub HRSCB_NotifyProcessCommand(ByVal sender As System.Object, ByRef MH As QSSSystem.QSSNetBase.QSSSocketProxy.MessageHeaderNET, ByVal strInfo As System.String, ByVal ServerReqStatus As QSSSystem.QSSNetBase.QSSSocketProxy.ServerRequestStatus) Handles HRSCB.NotifyProcessCommand
+    Private Sub HRSCB_NotifyProcessCommand(ByVal sender As System.Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As System.String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus) Handles HRSCB.NotifyProcessCommand
 
     End Sub
 
-    Private Sub HRSCB_NotifyReceiveComplete(ByVal sender As System.Object, ByRef MH As QSSSystem.QSSNetBase.QSSSocketProxy.MessageHeaderNET, ByVal strInfo As System.String, ByVal ServerReqStatus As QSSSystem.QSSNetBase.QSSSocketProxy.ServerRequestStatus) Handles HRSCB.NotifyReceiveComplete
+    Private Sub HRSCB_NotifyReceiveComplete(ByVal sender As System.Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As System.String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus) Handles HRSCB.NotifyReceiveComplete
 
     End Sub
 
@@ -405,7 +405,7 @@ Module EntryPoint
 
         Try
             ' If the connection throws, RFSocketProxy stays Nothing.
-            RFSocketProxy = QSSSocketProxy.GetAdditionalSocket("RFSOCKET", InitialTaskInfo, strIPAddr, lngPort, RFSCB)
+            RFSocketProxy = TELTANORSocketProxy.GetAdditionalSocket("RFSOCKET", InitialTaskInfo, strIPAddr, lngPort, RFSCB)
             Task_module = "QJS"
             RFTaskInformation = New ServerTaskInfo(Task_App, Task_module, Task_task)
             RFSocketProxy.TaskInfo = RFTaskInformation
@@ -417,11 +417,11 @@ Module EntryPoint
 
     End Sub
 
-    Private Sub RFSCB_NotifyProcessCommand(ByVal sender As System.Object, ByRef MH As QSSSystem.QSSNetBase.QSSSocketProxy.MessageHeaderNET, ByVal strInfo As System.String, ByVal ServerReqStatus As QSSSystem.QSSNetBase.QSSSocketProxy.ServerRequestStatus) Handles RFSCB.NotifyProcessCommand
+    Private Sub RFSCB_NotifyProcessCommand(ByVal sender As System.Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As System.String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus) Handles RFSCB.NotifyProcessCommand
 
     End Sub
 
-    Private Sub RFSCB_NotifyReceiveComplete(ByVal sender As System.Object, ByRef MH As QSSSystem.QSSNetBase.QSSSocketProxy.MessageHeaderNET, ByVal strInfo As System.String, ByVal ServerReqStatus As QSSSystem.QSSNetBase.QSSSocketProxy.ServerRequestStatus) Handles RFSCB.NotifyReceiveComplete
+    Private Sub RFSCB_NotifyReceiveComplete(ByVal sender As System.Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As System.String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus) Handles RFSCB.NotifyReceiveComplete
 
     End Sub
 

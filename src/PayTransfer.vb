@@ -728,7 +728,7 @@ Public Class PayTransfer
         ' The approval right checked depends on the fund mode. Single-fund transfers use
         ' SingleAutoApprove and all others use CrossAutoApprove.
         Dim CheckAutoApprove As Boolean = False
-        If pFundMode = FundModes.Single Then
+        If pFundMode = FundModes.SingleFund Then
             If UserSecurityManager.USERSEC_PG02xx.SingleAutoApprove Then CheckAutoApprove = True
         Else
             If UserSecurityManager.USERSEC_PG02xx.CrossAutoApprove Then CheckAutoApprove = True

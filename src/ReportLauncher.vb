@@ -1,4 +1,4 @@
-#Region " Imports "
+﻿#Region " Imports "
 Imports TELTANORSystem.TELTANORNetBase
 Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
 
@@ -222,6 +222,22 @@ Public Class ReportLauncher
         getJobScriptLine = sret
     End Function
 #End Region
+
+    ''' <summary>
+    ''' Opens the report form for the request, or brings forward the one already launched for it.
+    ''' </summary>
+    Public Shared Sub LaunchReport(sender As Object, refNode As LinkNode, RReq As ReportRequest)
+        Dim frm As VirtualReportForm = Nothing
+        If CurrLaunchedReportsDictionary.TryGetValue(RReq, frm) AndAlso Not frm.IsDisposed Then
+            frm.Activate()
+            Exit Sub
+        End If
+        frm = GetReportForm(sender, refNode, RReq)
+        If frm Is Nothing Then Exit Sub
+        CurrLaunchedReportsDictionary(RReq) = frm
+        AddHandler frm.DataFormClosed, Sub(s As Object, e As EventArgs) CurrLaunchedReportsDictionary.Remove(RReq)
+        frm.ShowForm(sender, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.BROWSE_MODE)
+    End Sub
 
     ''' <summary>
     ''' Report names are matched case-insensitively; a Nothing request or an unknown name gives

@@ -1,4 +1,4 @@
-Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
+﻿Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
 Imports TELTANORSystem.GUI
 Imports TELTANORSystem.GUI.Controls
 Imports TELTANORSystem.TELTANORNetBase
@@ -10,12 +10,12 @@ Partial Public Class VirtualReportForm
 
 #Region " Declarations "
 
-    Public Event DataFormShown As IDataForm.DataFormShownEventHandler
-    Public Event DataFormClosing As IDataForm.DataFormClosingEventHandler
-    Public Event DataFormClosed As IDataForm.DataFormClosedEventHandler
-    Public Event DataObjectDirty As IDataForm.DataObjectDirtyEventHandler
-    Public Event DataObjectChanged As IDataForm.DataObjectChangedEventHandler
-    Public Event FormModeChanged As IDataForm.FormModeChangedEventHandler
+    Public Event DataFormShown As IDataForm.DataFormShownEventHandler Implements IDataForm.DataFormShown
+    Public Event DataFormClosing As IDataForm.DataFormClosingEventHandler Implements IDataForm.DataFormClosing
+    Public Event DataFormClosed As IDataForm.DataFormClosedEventHandler Implements IDataForm.DataFormClosed
+    Public Event DataObjectDirty As IDataForm.DataObjectDirtyEventHandler Implements IDataForm.DataObjectDirty
+    Public Event DataObjectChanged As IDataForm.DataObjectChangedEventHandler Implements IDataForm.DataObjectChanged
+    Public Event FormModeChanged As IDataForm.FormModeChangedEventHandler Implements IDataForm.FormModeChanged
 
     Private _isDirty As Boolean = False
 
@@ -161,7 +161,7 @@ Partial Public Class VirtualReportForm
     Public Overridable Sub SetupIcons() Implements IDataForm.SetupIcons
     End Sub
 
-    Public Overridable Sub CloseForm() Implements IDataForm.CloseForm
+    Public Overridable Overloads Sub CloseForm() Implements IDataForm.CloseForm
         Me.Close()
     End Sub
 
@@ -179,10 +179,10 @@ Partial Public Class VirtualReportForm
         End Get
     End Property
 
-    Public Overridable Sub DisplayData() Implements IDataForm.DisplayData
+    Public Overridable Overloads Sub DisplayData() Implements IDataForm.DisplayData
     End Sub
 
-    Public Overridable Sub DisplayData(ByVal data As Object) Implements IDataForm.DisplayData
+    Public Overridable Overloads Sub DisplayData(ByVal data As Object) Implements IDataForm.DisplayData
     End Sub
 
     Public Overridable Overloads Sub DisplayData(ByVal data As Object, ByVal mode As DATA_FORM_MODE) Implements IDataForm.DisplayData
@@ -229,13 +229,13 @@ Partial Public Class VirtualReportForm
         End Set
     End Property
 
-    Public Overridable Function SaveData() As Boolean Implements IDataForm.SaveData
+    Public Overridable Overloads Function SaveData() As Boolean Implements IDataForm.SaveData
     End Function
 
     Public Overridable Overloads Function SaveData(ByVal data As Object) As Boolean Implements IDataForm.SaveData
     End Function
 
-    Public Overridable Sub SetFormMode() Implements IDataForm.SetFormMode
+    Public Overridable Overloads Sub SetFormMode() Implements IDataForm.SetFormMode
 
     End Sub
 
@@ -269,7 +269,7 @@ Partial Public Class VirtualReportForm
         End If
     End Sub
 
-    Public Overridable Function ValidateData() As Boolean Implements IDataForm.ValidateData
+    Public Overridable Overloads Function ValidateData() As Boolean Implements IDataForm.ValidateData
     End Function
 
     Public Overridable Overloads Function ValidateData(ByVal data As Object) As Boolean Implements IDataForm.ValidateData

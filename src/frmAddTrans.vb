@@ -343,7 +343,7 @@ Public Class frmAddTrans
 
 
         Try
-            If (_FundMode = FundModes.fmSingleFundMode) Then
+            If (_FundMode = FundModes.SingleFund) Then
                 ' The code box is read-only. Its value comes only from the fund mode passed to the
                 ' constructor.
                 txtCode.Text = UserSecurityManager.USERSEC_PG02xx.SingleFundCode

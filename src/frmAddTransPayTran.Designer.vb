@@ -28,23 +28,23 @@ Partial Class frmAddTransPayTran
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmAddTransPayTran))
-        Me.QssLabel3 = New QSSSystem.GUI.Controls.QSSLabel()
-        Me.txtTransNum = New QSSSystem.GUI.Controls.QSSTextBox()
+        Me.QssLabel3 = New TELTANORSystem.GUI.Controls.TELTANORLabel()
+        Me.txtTransNum = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
-        Me.QssPanel1 = New QSSSystem.GUI.Controls.QSSPanel()
-        Me.txtDiffCredits = New QSSSystem.GUI.Controls.QSSTextBox()
-        Me.QssLabel1 = New QSSSystem.GUI.Controls.QSSLabel()
-        Me.txtDiffDebits = New QSSSystem.GUI.Controls.QSSTextBox()
-        Me.txtTotalCredits = New QSSSystem.GUI.Controls.QSSTextBox()
-        Me.QssLabel18 = New QSSSystem.GUI.Controls.QSSLabel()
-        Me.txtTotalDebits = New QSSSystem.GUI.Controls.QSSTextBox()
-        Me.cboDistrict = New QSSSystem.GUI.Controls.QSSComboBox()
-        Me.QssLabel11 = New QSSSystem.GUI.Controls.QSSLabel()
-        Me.txtTransCode = New QSSSystem.GUI.Controls.QSSTextBox()
-        Me.dtpDate = New QSSSystem.GUI.Controls.QSSDateTimePicker2()
-        Me.QssLabel6 = New QSSSystem.GUI.Controls.QSSLabel()
-        Me.txtDescription = New QSSSystem.GUI.Controls.QSSTextBox()
+        Me.QssPanel1 = New TELTANORSystem.GUI.Controls.TELTANORPanel()
+        Me.txtDiffCredits = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.QssLabel1 = New TELTANORSystem.GUI.Controls.TELTANORLabel()
+        Me.txtDiffDebits = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.txtTotalCredits = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.QssLabel18 = New TELTANORSystem.GUI.Controls.TELTANORLabel()
+        Me.txtTotalDebits = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.cboDistrict = New TELTANORSystem.GUI.Controls.TELTANORComboBox()
+        Me.QssLabel11 = New TELTANORSystem.GUI.Controls.TELTANORLabel()
+        Me.txtTransCode = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.dtpDate = New TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2()
+        Me.QssLabel6 = New TELTANORSystem.GUI.Controls.TELTANORLabel()
+        Me.txtDescription = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
         Me.mnuShowOffset = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuGridOutput = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSave = New System.Windows.Forms.ToolStripMenuItem()
@@ -63,17 +63,17 @@ Partial Class frmAddTransPayTran
         Me.tsMain = New System.Windows.Forms.ToolStrip()
         Me.tsbExit = New System.Windows.Forms.ToolStripButton()
         Me.tsbPrintScreen = New System.Windows.Forms.ToolStripButton()
-        Me.grdMain = New QSSSystem.GUI.Controls.QSSGridNET()
-        Me.QssLabel8 = New QSSSystem.GUI.Controls.QSSLabel()
+        Me.grdMain = New TELTANORSystem.GUI.Controls.TELTANORGridNET()
+        Me.QssLabel8 = New TELTANORSystem.GUI.Controls.TELTANORLabel()
         Me.grpGrid = New System.Windows.Forms.GroupBox()
         Me.tsGrid = New System.Windows.Forms.ToolStrip()
         Me.tsbAddAccount = New System.Windows.Forms.ToolStripButton()
         Me.tsbDeleteAcct = New System.Windows.Forms.ToolStripButton()
         Me.tsbReverse = New System.Windows.Forms.ToolStripButton()
-        Me.QssLabel2 = New QSSSystem.GUI.Controls.QSSLabel()
-        Me.txtCopiedFrom = New QSSSystem.GUI.Controls.QSSTextBox()
-        Me.QssLabel4 = New QSSSystem.GUI.Controls.QSSLabel()
-        Me.txtYear = New QSSSystem.GUI.Controls.QSSTextBox()
+        Me.QssLabel2 = New TELTANORSystem.GUI.Controls.TELTANORLabel()
+        Me.txtCopiedFrom = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.QssLabel4 = New TELTANORSystem.GUI.Controls.TELTANORLabel()
+        Me.txtYear = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
         Me._AccountsBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
         Me.QssPanel1.SuspendLayout()
@@ -108,13 +108,13 @@ Partial Class frmAddTransPayTran
         Me.txtTransNum.AssociateLabelAutoSize = False
         Me.txtTransNum.AssociateLabelHighlightOnFocus = False
         Me.txtTransNum.AssociateLabelPadding = 0
-        Me.txtTransNum.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.qNone
+        Me.txtTransNum.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.qNone
         Me.txtTransNum.AssociateLabelText = Nothing
         Me.txtTransNum.BackColor = System.Drawing.Color.AliceBlue
         Me.txtTransNum.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.txtTransNum.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtTransNum.ChangeBackColorOnFocus = True
-        Me.txtTransNum.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.qTextOnly
+        Me.txtTransNum.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.qTextOnly
         Me.txtTransNum.Editable = True
         Me.txtTransNum.EnforceLowerCase = False
         Me.txtTransNum.EnforceNormalCase = False
@@ -168,13 +168,13 @@ Partial Class frmAddTransPayTran
         Me.txtDiffCredits.AssociateLabelAutoSize = False
         Me.txtDiffCredits.AssociateLabelHighlightOnFocus = False
         Me.txtDiffCredits.AssociateLabelPadding = 0
-        Me.txtDiffCredits.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.qNone
+        Me.txtDiffCredits.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.qNone
         Me.txtDiffCredits.AssociateLabelText = Nothing
         Me.txtDiffCredits.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtDiffCredits.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.txtDiffCredits.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtDiffCredits.ChangeBackColorOnFocus = True
-        Me.txtDiffCredits.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.qMoney
+        Me.txtDiffCredits.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.qMoney
         Me.txtDiffCredits.Editable = False
         Me.txtDiffCredits.EnforceLowerCase = False
         Me.txtDiffCredits.EnforceNormalCase = False
@@ -213,13 +213,13 @@ Partial Class frmAddTransPayTran
         Me.txtDiffDebits.AssociateLabelAutoSize = False
         Me.txtDiffDebits.AssociateLabelHighlightOnFocus = False
         Me.txtDiffDebits.AssociateLabelPadding = 0
-        Me.txtDiffDebits.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.qNone
+        Me.txtDiffDebits.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.qNone
         Me.txtDiffDebits.AssociateLabelText = Nothing
         Me.txtDiffDebits.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtDiffDebits.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.txtDiffDebits.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtDiffDebits.ChangeBackColorOnFocus = True
-        Me.txtDiffDebits.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.qMoney
+        Me.txtDiffDebits.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.qMoney
         Me.txtDiffDebits.Editable = False
         Me.txtDiffDebits.EnforceLowerCase = False
         Me.txtDiffDebits.EnforceNormalCase = False
@@ -243,13 +243,13 @@ Partial Class frmAddTransPayTran
         Me.txtTotalCredits.AssociateLabelAutoSize = False
         Me.txtTotalCredits.AssociateLabelHighlightOnFocus = False
         Me.txtTotalCredits.AssociateLabelPadding = 0
-        Me.txtTotalCredits.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.qNone
+        Me.txtTotalCredits.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.qNone
         Me.txtTotalCredits.AssociateLabelText = Nothing
         Me.txtTotalCredits.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtTotalCredits.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.txtTotalCredits.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtTotalCredits.ChangeBackColorOnFocus = True
-        Me.txtTotalCredits.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.qMoney
+        Me.txtTotalCredits.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.qMoney
         Me.txtTotalCredits.Editable = False
         Me.txtTotalCredits.EnforceLowerCase = False
         Me.txtTotalCredits.EnforceNormalCase = False
@@ -288,13 +288,13 @@ Partial Class frmAddTransPayTran
         Me.txtTotalDebits.AssociateLabelAutoSize = False
         Me.txtTotalDebits.AssociateLabelHighlightOnFocus = False
         Me.txtTotalDebits.AssociateLabelPadding = 0
-        Me.txtTotalDebits.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.qNone
+        Me.txtTotalDebits.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.qNone
         Me.txtTotalDebits.AssociateLabelText = Nothing
         Me.txtTotalDebits.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtTotalDebits.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.txtTotalDebits.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtTotalDebits.ChangeBackColorOnFocus = True
-        Me.txtTotalDebits.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.qMoney
+        Me.txtTotalDebits.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.qMoney
         Me.txtTotalDebits.Editable = False
         Me.txtTotalDebits.EnforceLowerCase = False
         Me.txtTotalDebits.EnforceNormalCase = False
@@ -316,7 +316,7 @@ Partial Class frmAddTransPayTran
         Me.cboDistrict.AssociateLabelAutoSize = False
         Me.cboDistrict.AssociateLabelHighlightOnFocus = False
         Me.cboDistrict.AssociateLabelPadding = 0
-        Me.cboDistrict.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.qNone
+        Me.cboDistrict.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.qNone
         Me.cboDistrict.AssociateLabelText = Nothing
         Me.cboDistrict.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Append
         Me.cboDistrict.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
@@ -327,7 +327,7 @@ Partial Class frmAddTransPayTran
         Me.cboDistrict.Editable = False
         Me.cboDistrict.FormattingEnabled = True
         Me.cboDistrict.GrowOnGotFocus = False
-        Me.cboDistrict.GrowToFit = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSControlGrowToFitSpecs.qNoGrow
+        Me.cboDistrict.GrowToFit = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORControlGrowToFitSpecs.qNoGrow
         Me.cboDistrict.HasAssociateLabel = False
         Me.cboDistrict.IsMasterFile = False
         Me.cboDistrict.Location = New System.Drawing.Point(418, 88)
@@ -358,13 +358,13 @@ Partial Class frmAddTransPayTran
         Me.txtTransCode.AssociateLabelAutoSize = False
         Me.txtTransCode.AssociateLabelHighlightOnFocus = False
         Me.txtTransCode.AssociateLabelPadding = 0
-        Me.txtTransCode.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.qNone
+        Me.txtTransCode.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.qNone
         Me.txtTransCode.AssociateLabelText = Nothing
         Me.txtTransCode.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtTransCode.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.txtTransCode.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtTransCode.ChangeBackColorOnFocus = True
-        Me.txtTransCode.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.qNoRestrictions
+        Me.txtTransCode.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.qNoRestrictions
         Me.txtTransCode.Editable = False
         Me.txtTransCode.EnforceLowerCase = False
         Me.txtTransCode.EnforceNormalCase = False
@@ -384,20 +384,20 @@ Partial Class frmAddTransPayTran
         Me.dtpDate.AssociateLabelAutoSize = False
         Me.dtpDate.AssociateLabelHighlightOnFocus = False
         Me.dtpDate.AssociateLabelPadding = 0
-        Me.dtpDate.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.qNone
+        Me.dtpDate.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.qNone
         Me.dtpDate.AssociateLabelText = Nothing
         Me.dtpDate.BackColorOnUnEditable = System.Drawing.Color.LemonChiffon
         Me.dtpDate.ChangeBackColorOnFocus = True
         Me.dtpDate.CustomFormat = "MM/dd/yyyy"
-        Me.dtpDate.DateOnError = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSDateOnErrorSpecs.qNothing
-        Me.dtpDate.DateTimeFormat = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSDateTimeFormat.qDateOnly
+        Me.dtpDate.DateOnError = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORDateOnErrorSpecs.qNothing
+        Me.dtpDate.DateTimeFormat = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORDateTimeFormat.qDateOnly
         Me.dtpDate.Editable = True
         Me.dtpDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpDate.HasAssociateLabel = False
         Me.dtpDate.Location = New System.Drawing.Point(418, 193)
         Me.dtpDate.Name = "dtpDate"
         Me.dtpDate.Size = New System.Drawing.Size(93, 20)
-        Me.dtpDate.Style = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSDatePickerStyle.qNormal
+        Me.dtpDate.Style = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORDatePickerStyle.qNormal
         Me.dtpDate.TabIndex = 5
         Me.dtpDate.TabStop = False
         Me.dtpDate.Value = New Date(2011, 6, 13, 0, 0, 0, 0)
@@ -424,13 +424,13 @@ Partial Class frmAddTransPayTran
         Me.txtDescription.AssociateLabelAutoSize = False
         Me.txtDescription.AssociateLabelHighlightOnFocus = False
         Me.txtDescription.AssociateLabelPadding = 0
-        Me.txtDescription.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.qNone
+        Me.txtDescription.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.qNone
         Me.txtDescription.AssociateLabelText = Nothing
         Me.txtDescription.BackColor = System.Drawing.Color.AliceBlue
         Me.txtDescription.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.txtDescription.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtDescription.ChangeBackColorOnFocus = True
-        Me.txtDescription.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.qNoRestrictions
+        Me.txtDescription.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.qNoRestrictions
         Me.txtDescription.Editable = True
         Me.txtDescription.EnforceLowerCase = False
         Me.txtDescription.EnforceNormalCase = False
@@ -601,7 +601,7 @@ Partial Class frmAddTransPayTran
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.grdMain.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
         Me.grdMain.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.grdMain.ColumnType = QSSSystem.GUI.Controls.QSSGridNET.GridColumnType.qgcGLDSYS
+        Me.grdMain.ColumnType = TELTANORSystem.GUI.Controls.TELTANORGridNET.GridColumnType.qgcGLDSYS
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -732,13 +732,13 @@ Partial Class frmAddTransPayTran
         Me.txtCopiedFrom.AssociateLabelAutoSize = False
         Me.txtCopiedFrom.AssociateLabelHighlightOnFocus = False
         Me.txtCopiedFrom.AssociateLabelPadding = 0
-        Me.txtCopiedFrom.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.qNone
+        Me.txtCopiedFrom.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.qNone
         Me.txtCopiedFrom.AssociateLabelText = Nothing
         Me.txtCopiedFrom.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtCopiedFrom.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.txtCopiedFrom.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtCopiedFrom.ChangeBackColorOnFocus = True
-        Me.txtCopiedFrom.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.qNoRestrictions
+        Me.txtCopiedFrom.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.qNoRestrictions
         Me.txtCopiedFrom.Editable = False
         Me.txtCopiedFrom.EnforceLowerCase = False
         Me.txtCopiedFrom.EnforceNormalCase = False
@@ -775,13 +775,13 @@ Partial Class frmAddTransPayTran
         Me.txtYear.AssociateLabelAutoSize = False
         Me.txtYear.AssociateLabelHighlightOnFocus = False
         Me.txtYear.AssociateLabelPadding = 0
-        Me.txtYear.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.qNone
+        Me.txtYear.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.qNone
         Me.txtYear.AssociateLabelText = Nothing
         Me.txtYear.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtYear.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.txtYear.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtYear.ChangeBackColorOnFocus = True
-        Me.txtYear.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.qNoRestrictions
+        Me.txtYear.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.qNoRestrictions
         Me.txtYear.Editable = False
         Me.txtYear.EnforceLowerCase = False
         Me.txtYear.EnforceNormalCase = False
@@ -837,23 +837,23 @@ Partial Class frmAddTransPayTran
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents QssLabel3 As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents txtTransNum As QSSSystem.GUI.Controls.QSSTextBox
+    Friend WithEvents QssLabel3 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents txtTransNum As TELTANORSystem.GUI.Controls.TELTANORTextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents QssPanel1 As QSSSystem.GUI.Controls.QSSPanel
-    Friend WithEvents txtDiffCredits As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents QssLabel1 As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents txtDiffDebits As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents txtTotalCredits As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents QssLabel18 As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents txtTotalDebits As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents cboDistrict As QSSSystem.GUI.Controls.QSSComboBox
-    Friend WithEvents QssLabel11 As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents txtTransCode As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents dtpDate As QSSSystem.GUI.Controls.QSSDateTimePicker2
-    Friend WithEvents QssLabel6 As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents txtDescription As QSSSystem.GUI.Controls.QSSTextBox
+    Friend WithEvents QssPanel1 As TELTANORSystem.GUI.Controls.TELTANORPanel
+    Friend WithEvents txtDiffCredits As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents QssLabel1 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents txtDiffDebits As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtTotalCredits As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents QssLabel18 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents txtTotalDebits As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents cboDistrict As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents QssLabel11 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents txtTransCode As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents dtpDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2
+    Friend WithEvents QssLabel6 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents txtDescription As TELTANORSystem.GUI.Controls.TELTANORTextBox
     Friend WithEvents mnuShowOffset As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuGridOutput As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSave As System.Windows.Forms.ToolStripMenuItem
@@ -869,13 +869,13 @@ Partial Class frmAddTransPayTran
     Friend WithEvents tsMain As System.Windows.Forms.ToolStrip
     Friend WithEvents tsbExit As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbPrintScreen As System.Windows.Forms.ToolStripButton
-    Friend WithEvents grdMain As QSSSystem.GUI.Controls.QSSGridNET
-    Friend WithEvents QssLabel8 As QSSSystem.GUI.Controls.QSSLabel
+    Friend WithEvents grdMain As TELTANORSystem.GUI.Controls.TELTANORGridNET
+    Friend WithEvents QssLabel8 As TELTANORSystem.GUI.Controls.TELTANORLabel
     Friend WithEvents grpGrid As System.Windows.Forms.GroupBox
-    Friend WithEvents QssLabel2 As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents txtCopiedFrom As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents QssLabel4 As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents txtYear As QSSSystem.GUI.Controls.QSSTextBox
+    Friend WithEvents QssLabel2 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents txtCopiedFrom As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents QssLabel4 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents txtYear As TELTANORSystem.GUI.Controls.TELTANORTextBox
     Friend WithEvents _AccountsBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
     Friend WithEvents tsGrid As System.Windows.Forms.ToolStrip

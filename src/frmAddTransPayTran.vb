@@ -1,32 +1,32 @@
-Imports QSSSystem
+Imports TELTANORSystem
 
 Public Class frmAddTransPayTran 'TEMPLATE v510
 
     Public Event CloseAllForms() 'TEMPLATE MODIFY
 
     'Form vars
-    Private _Mode As QSSSystem.ConstantsAndStructures.QSSEnumerations.DATA_FORM_MODE
+    Private _Mode As TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE
     Private _CurrentRec As PayTransfer
     Private _IsDirty As Boolean = False
     Private _LN As LinkNode
     Private _FundMode As FundModes
-    Private _SSManager As QSSSystem.QSSNetBase.QSSStatusStripManager
+    Private _SSManager As TELTANORSystem.TELTANORNetBase.TELTANORStatusStripManager
     Private _ShowOffset As Boolean = False
     Private _InitialLoad As Boolean = False
     Private _SavedClicked As Boolean = False
 
     'grid vars
     Private _LookupCol As New DataGridViewButtonColumn
-    Private _AcctCol As New QSSSystem.GUI.Controls.QSSAccountClassColumn
-    Private _DebitCol As New QSSSystem.GUI.Controls.QSSMoneyTextBoxColumn
-    Private _CreditCol As New QSSSystem.GUI.Controls.QSSMoneyTextBoxColumn
+    Private _AcctCol As New TELTANORSystem.GUI.Controls.TELTANORAccountClassColumn
+    Private _DebitCol As New TELTANORSystem.GUI.Controls.TELTANORMoneyTextBoxColumn
+    Private _CreditCol As New TELTANORSystem.GUI.Controls.TELTANORMoneyTextBoxColumn
 
     ''' <summary>
     ''' Shared scratch controls used only to parse and format values. Every open instance of this
     ''' form writes into the same two objects.
     ''' </summary>
-    Private Shared internalAcctControl As New QSSSystem.GUI.Controls.QSSAccountClass
-    Private Shared internalMoneyControl As New QSSSystem.GUI.Controls.QSSMoneyTextBoxControl
+    Private Shared internalAcctControl As New TELTANORSystem.GUI.Controls.TELTANORAccountClass
+    Private Shared internalMoneyControl As New TELTANORSystem.GUI.Controls.TELTANORMoneyTextBoxControl
     Private _holdAccount As String = ""
 
     'MainGrids Columns
@@ -43,16 +43,16 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
     Private Const CDist As Integer = 4
     Private Const CDesc As Integer = 4
 
-    Public Property Mode() As QSSSystem.ConstantsAndStructures.QSSEnumerations.DATA_FORM_MODE
+    Public Property Mode() As TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE
         Get
             Return _Mode
         End Get
-        Set(ByVal value As QSSSystem.ConstantsAndStructures.QSSEnumerations.DATA_FORM_MODE)
+        Set(ByVal value As TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE)
             _Mode = value
             ' _SSManager is created only in Form1_Load. When the constructor sets Mode, this call
             ' throws and the empty Catch absorbs it.
             Try
-                _SSManager.SetUpStatusStrips(True, True, True, False, True, True, True, True, True, QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSStatusStripMode.qSizeOnly, Mode)
+                _SSManager.SetUpStatusStrips(True, True, True, False, True, True, True, True, True, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORStatusStripMode.qSizeOnly, Mode)
             Catch ex As Exception
             End Try
             ' During Load, GetData and LoadData set up the fields themselves, so the setter must
@@ -87,7 +87,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
         SetUpAccountDataEntry(internalAcctControl, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear))
     End Sub
 
-    Public Sub New(ByVal mode As QSSSystem.ConstantsAndStructures.QSSEnumerations.DATA_FORM_MODE, ByVal pLN As LinkNode, ByVal FundMode As FundModes, ByVal pPayTransfer As PayTransfer)
+    Public Sub New(ByVal mode As TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE, ByVal pLN As LinkNode, ByVal FundMode As FundModes, ByVal pPayTransfer As PayTransfer)
 
         'initialize objects
         InitializeComponent()
@@ -124,11 +124,11 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
         setupFormCaption()
 
         'set up status strips for proper toolbar access and to set access level
-        _SSManager = New QSSNetBase.QSSStatusStripManager(Me)
-        _SSManager.SetUpStatusStrips(True, True, True, False, True, True, True, True, True, QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSStatusStripMode.qSizeOnly, Mode)
+        _SSManager = New TELTANORNetBase.TELTANORStatusStripManager(Me)
+        _SSManager.SetUpStatusStrips(True, True, True, False, True, True, True, True, True, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORStatusStripMode.qSizeOnly, Mode)
 
         'set up grid
-        grdMain.FileSaveLocation = QSSNetBase.QSSGlobal.QSSPathDataQCCUser & "\temp\"
+        grdMain.FileSaveLocation = TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser & "\temp\"
         FormatMainGrid()
 
         'set up form for OnClick Events
@@ -237,8 +237,8 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
             Dim EditCntl As Control
             EditCntl = e.Control
 
-            If EditCntl.GetType Is GetType(QSSSystem.GUI.Controls.QSSAccountClassEditingControl) Then
-                Dim Temp2 As QSSSystem.GUI.Controls.QSSAccountClass = TryCast(EditCntl, QSSSystem.GUI.Controls.QSSAccountClass)
+            If EditCntl.GetType Is GetType(TELTANORSystem.GUI.Controls.TELTANORAccountClassEditingControl) Then
+                Dim Temp2 As TELTANORSystem.GUI.Controls.TELTANORAccountClass = TryCast(EditCntl, TELTANORSystem.GUI.Controls.TELTANORAccountClass)
                 If Temp2 Is Nothing Then Exit Sub
                 LoadGridAccountClass(Temp2)
             End If
@@ -286,7 +286,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
 
     Private Sub grdMain_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles grdMain.CellValidating
 
-        Dim AcctEditControl As QSSSystem.GUI.Controls.QSSAccountClassEditingControl
+        Dim AcctEditControl As TELTANORSystem.GUI.Controls.TELTANORAccountClassEditingControl
 
         ' Binding and clearing the grid during Load raise validation events; these are ignored
         ' until Load finishes.
@@ -300,7 +300,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
         If e.ColumnIndex = CAccount Then
             If e.FormattedValue.ToString.Length > 0 Then
                 If _holdAccount <> e.FormattedValue.ToString Then
-                    AcctEditControl = DirectCast(DirectCast(sender, QSSSystem.GUI.Controls.QSSGridNET).EditingControl, QSSSystem.GUI.Controls.QSSAccountClassEditingControl)
+                    AcctEditControl = DirectCast(DirectCast(sender, TELTANORSystem.GUI.Controls.TELTANORGridNET).EditingControl, TELTANORSystem.GUI.Controls.TELTANORAccountClassEditingControl)
                     Dim AcctClass As String
 
                     ' In pseudo-code mode the typed code is resolved to a real account class on
@@ -370,7 +370,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
 
                                     SetFormDisplayStatus(Me, "validating account ...")
                                     'validate the account class
-                                    Dim val As QSSNetBase.AccountClassValidator.AcctClassValidationInfo = QSSNetBase.AccountClassValidator.GetAccountClassValidationInfo(GLSocketProxy, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear), EntryPoint.MainForm.CurrentYear, internalAcctControl.ClipText, False)
+                                    Dim val As TELTANORNetBase.AccountClassValidator.AcctClassValidationInfo = TELTANORNetBase.AccountClassValidator.GetAccountClassValidationInfo(GLSocketProxy, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear), EntryPoint.MainForm.CurrentYear, internalAcctControl.ClipText, False)
                                     ' On an invalid account the row error, status text and message
                                     ' box all show the same text. e.Cancel keeps the user in the
                                     ' cell.
@@ -478,7 +478,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
             ' Offsets are regenerated only for unsaved changes outside view mode. Otherwise the
             ' offsets already held on the record are shown.
             If _IsDirty Then
-                If Me.Mode <> QSSSystem.ConstantsAndStructures.QSSEnumerations.DATA_FORM_MODE.qView Then
+                If Me.Mode <> TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.qView Then
                     ' Commits the cell being edited so the generated offsets include it.
                     grdMain.EndEdit()
                     _CurrentRec.GetNewOffsetValues()
@@ -510,7 +510,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
     End Sub
 
     Private Sub tsbPrintScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click, tsbPrintScreen.Click
-        QSSNetBase.QSSFormPrinter.PrintForm(Me, True, True)
+        TELTANORNetBase.TELTANORFormPrinter.PrintForm(Me, True, True)
     End Sub
 
     Private Sub ComputeTotals()
@@ -564,7 +564,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
 
     Private Sub LaunchAccountLookup()
 
-        Dim PseudoAcctClassControl As QSSSystem.GUI.Controls.QSSAccountClass
+        Dim PseudoAcctClassControl As TELTANORSystem.GUI.Controls.TELTANORAccountClass
         Dim i As Integer
 
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -574,16 +574,16 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
         Application.DoEvents()
 
         ' Launches the QSSGLAccountLookup screen.
-        QSSNetBase.GLLookupWrapper.DontReturnAcct = False
-        QSSNetBase.GLLookupWrapper.SessionID = QSSNetBase.QSSClass.SessionID
-        QSSNetBase.GLLookupWrapper.UserDI = QSSNetBase.QSSClass.UserDiNo
-        QSSNetBase.GLLookupWrapper.UserYR = QSSNetBase.QSSClass.UserYear
-        QSSNetBase.GLLookupWrapper.UserSite = QSSNetBase.QSSClass.UserSite
-        QSSNetBase.GLLookupWrapper.DATAName = "AccountEntryList" & QSSNetBase.QSSClass.UserDiNo & QSSNetBase.QSSClass.UserYear
+        TELTANORNetBase.GLLookupWrapper.DontReturnAcct = False
+        TELTANORNetBase.GLLookupWrapper.SessionID = TELTANORNetBase.TELTANORClass.SessionID
+        TELTANORNetBase.GLLookupWrapper.UserDI = TELTANORNetBase.TELTANORClass.UserDiNo
+        TELTANORNetBase.GLLookupWrapper.UserYR = TELTANORNetBase.TELTANORClass.UserYear
+        TELTANORNetBase.GLLookupWrapper.UserSite = TELTANORNetBase.TELTANORClass.UserSite
+        TELTANORNetBase.GLLookupWrapper.DATAName = "AccountEntryList" & TELTANORNetBase.TELTANORClass.UserDiNo & TELTANORNetBase.TELTANORClass.UserYear
         Try
             ' 12321 is this method's own marker for "lookup could not start", set when InitLookup
             ' throws. Any other nonzero result is reported as the lookup already being open.
-            i = QSSNetBase.GLLookupWrapper.InitLookup()
+            i = TELTANORNetBase.GLLookupWrapper.InitLookup()
         Catch EX As Exception
             i = 12321
         End Try
@@ -595,7 +595,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
             MsgBox("QSSGLAccountLookup is currently in use - Please close current QSSGLAccountLookup screen")
         Else
             'fill a temp account class control with what is on the grid
-            PseudoAcctClassControl = New QSSSystem.GUI.Controls.QSSAccountClass()
+            PseudoAcctClassControl = New TELTANORSystem.GUI.Controls.TELTANORAccountClass()
             SetUpAccountDataEntry(PseudoAcctClassControl, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear))
 
             'pass the temp account class control to the lookup handler
@@ -608,9 +608,9 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
 
             'read values into background from the lookup screen
             If PseudoAcctClassControl.ClipText.Trim = "" Then
-                QSSNetBase.GLLookupWrapper.ShowLookUp(Nothing)
+                TELTANORNetBase.GLLookupWrapper.ShowLookUp(Nothing)
             Else
-                QSSNetBase.GLLookupWrapper.ShowLookUp(PseudoAcctClassControl.FormattedText)
+                TELTANORNetBase.GLLookupWrapper.ShowLookUp(PseudoAcctClassControl.FormattedText)
             End If
 
             'start the background worker
@@ -636,7 +636,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
             'wait until a value has been returned
             Dim acct As String = ""
             While acct.Trim.Length <= 0
-                acct = QSSNetBase.GLLookupWrapper.AccountReturned
+                acct = TELTANORNetBase.GLLookupWrapper.AccountReturned
                 ' Polls every 100 ms. The grid is not touched from here, because this thread may
                 ' not update controls.
                 Threading.Thread.Sleep(100) 'to enable the container to update without shifting to another control 
@@ -659,11 +659,11 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
     End Sub
 
     Private Sub UpdateClipText(ByVal clipText As String)
-        internalAcctControl.ClipText = QSSNetBase.GLLookupWrapper.AccountReturned
+        internalAcctControl.ClipText = TELTANORNetBase.GLLookupWrapper.AccountReturned
         ' The account lands in whichever grid row is current when the result arrives, which may
         ' not be the row the lookup was started from.
         grdMain.SetCellValue(CAccount, grdMain.GetCurrentRow, internalAcctControl.FormattedText)
-        AddAccountToGlobalAccountList(QSSNetBase.GLLookupWrapper.AccountReturned, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear))
+        AddAccountToGlobalAccountList(TELTANORNetBase.GLLookupWrapper.AccountReturned, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear))
     End Sub
 
     Private Sub LoadDropdowns()
@@ -677,7 +677,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
     Private Sub GetData()
         ' A record copied from a warrant builds its accounts from the warrant. Any other record is
         ' loaded by district, year, code and number.
-        If _CurrentRec.AddBuffer.ValidationType = PayTransfer.ValidationTypes.ValidateUsingAccountsData Then
+        If _CurrentRec.AddBuffer.ValidationType = PayTransfer.ValidateAddBuffer.ValType.Warrant Then
             _CurrentRec.BuildWarrantAccountDataSet()
         Else
             _CurrentRec.District = _CurrentRec.AddBuffer.District
@@ -703,7 +703,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
         Try
             ' A record copied from a warrant fills the header from AddBuffer and the warrant data.
             ' Any other record fills it from HeaderRecord.
-            If _CurrentRec.AddBuffer.ValidationType = PayTransfer.ValidationTypes.ValidateUsingAccountsData Then
+            If _CurrentRec.AddBuffer.ValidationType = PayTransfer.ValidateAddBuffer.ValType.Warrant Then
                 With _CurrentRec.AddBuffer
                     cboDistrict.SelectedValue = .District
                     txtTransCode.Text = .TransCode
@@ -792,7 +792,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
         End If
 
         'If new warrant add to payroll
-        If _CurrentRec.AddBuffer.ValidationType = PayTransfer.ValidationTypes.ValidateUsingAccountsData Then
+        If _CurrentRec.AddBuffer.ValidationType = PayTransfer.ValidateAddBuffer.ValType.Warrant Then
             'save warrant add here 
             If _CurrentRec.UpdateAddFromWarrant(txtDescription.Text, dtpDate.DateOnScreen, "") Then
                 MsgBox("Transfer Number : " + _CurrentRec.AddedTransferNumber + " has been added.", MsgBoxStyle.OkOnly, "Add Payroll Transfer")
@@ -981,7 +981,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
             If Not SingleFundObjOK Then
                 SetFormDisplayStatus(Me, "validating account ...")
                 'validate the account
-                Dim val As QSSNetBase.AccountClassValidator.AcctClassValidationInfo = QSSNetBase.AccountClassValidator.GetAccountClassValidationInfo(GLSocketProxy, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear), EntryPoint.MainForm.CurrentYear, internalAcctControl.ClipText, False)
+                Dim val As TELTANORNetBase.AccountClassValidator.AcctClassValidationInfo = TELTANORNetBase.AccountClassValidator.GetAccountClassValidationInfo(GLSocketProxy, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear), EntryPoint.MainForm.CurrentYear, internalAcctControl.ClipText, False)
                 If val.IsValidAccount = False Then
                     SetFormDisplayStatus(Me, val.ToString)
                     MsgBox("Row " & LineNumber & ": " & val.ToString, MsgBoxStyle.OkOnly, "Add Payroll Transfer")
@@ -1046,17 +1046,17 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
     Private Sub LoadSettings()
 
         ' Load any form settings
-        QSSNetBase.SaveCustomSettings.LoadFormSettings(Me, 950, 605, "")
+        TELTANORNetBase.SaveCustomSettings.LoadFormSettings(Me, 950, 605, "")
 
     End Sub
 
     Private Sub SaveSettings()
 
         ' Save form settings
-        QSSNetBase.SaveCustomSettings.SaveFormSettings(Me, "")
+        TELTANORNetBase.SaveCustomSettings.SaveFormSettings(Me, "")
 
         ' Save the Grid settings.
-        QSSNetBase.SaveCustomSettings.SaveGridSettings(grdMain, True, True, True, "frmAddTransPayTranGrid")
+        TELTANORNetBase.SaveCustomSettings.SaveGridSettings(grdMain, True, True, True, "frmAddTransPayTranGrid")
 
     End Sub
 
@@ -1070,10 +1070,10 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
                 ' Format the name into a nice display format if available.
                 DistName = DistrictRecord.DisplayDistrict(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear)
                 ' Set the display at the top of the form.
-                QSSNetBase.CoreRoutines.SetupFormCaption(Me, _LN.Text, DistName, "QSS/OASIS")
+                TELTANORNetBase.CoreRoutines.SetupFormCaption(Me, _LN.Text, DistName, "QSS/OASIS")
             Catch ex As Exception
                 ' Set the display at the top of the form.
-                QSSNetBase.CoreRoutines.SetupFormCaption(Me, _LN.Text, QSSNetBase.QSSClass.UserDiNo & " - NO NAME", "QSS/OASIS")
+                TELTANORNetBase.CoreRoutines.SetupFormCaption(Me, _LN.Text, TELTANORNetBase.TELTANORClass.UserDiNo & " - NO NAME", "QSS/OASIS")
             End Try
         End If
 
@@ -1195,7 +1195,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
         End With
 
         ' Load the main grid settings.
-        QSSNetBase.SaveCustomSettings.LoadGridSettings(grdMain, True, True, False, "frmAddTransPayTranGrid")
+        TELTANORNetBase.SaveCustomSettings.LoadGridSettings(grdMain, True, True, False, "frmAddTransPayTranGrid")
 
     End Sub
 
@@ -1206,66 +1206,66 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
 
         ' Save
         mnuSave.ToolTipText = "Save"
-        mnuSave.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoDISJ24").ToBitmap()
+        mnuSave.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoDISJ24").ToBitmap()
 
         ' Exit
         mnuExit.ToolTipText = "Close [F12]"
-        mnuExit.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoEXITS24").ToBitmap()
+        mnuExit.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoEXITS24").ToBitmap()
 
         ' Print
         mnuPrint.ToolTipText = "Print this Form [F11]"
-        mnuPrint.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoPRINTSCREEN24").ToBitmap()
+        mnuPrint.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoPRINTSCREEN24").ToBitmap()
 
         'grid output
-        mnuGridOutput.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoTABLE24").ToBitmap()
+        mnuGridOutput.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoTABLE24").ToBitmap()
 
         'show offset
         mnuShowOffset.ToolTipText = "Show Offset"
-        mnuShowOffset.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoBOOK24").ToBitmap()
+        mnuShowOffset.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoBOOK24").ToBitmap()
 
         'add account
-        mnuAddAccount.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoCREATE24").ToBitmap()
+        mnuAddAccount.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoCREATE24").ToBitmap()
 
         'delete account
-        mnuDeleteAcct.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoDELETE24").ToBitmap()
+        mnuDeleteAcct.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoDELETE24").ToBitmap()
 
         'reverse
-        mnuReverse.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoQSSBDE24").ToBitmap()
+        mnuReverse.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoQSSBDE24").ToBitmap()
 
         ' Save
         tsbSave.ToolTipText = "Save [F9]"
-        tsbSave.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoDISJ24").ToBitmap()
+        tsbSave.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoDISJ24").ToBitmap()
 
         ' Exit
         tsbExit.ToolTipText = "Close [F12]"
-        tsbExit.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoEXITS24").ToBitmap()
+        tsbExit.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoEXITS24").ToBitmap()
 
         ' Print
         tsbPrintScreen.ToolTipText = "Print this Form [F11]"
-        tsbPrintScreen.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoPRINTSCREEN24").ToBitmap()
+        tsbPrintScreen.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoPRINTSCREEN24").ToBitmap()
 
         'grid output
         tsbGridOutput.ToolTipText = "Grid Output [Shift + F11]"
-        tsbGridOutput.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoTABLE24").ToBitmap()
+        tsbGridOutput.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoTABLE24").ToBitmap()
 
         'show offset
         tsbShowOffset.ToolTipText = "Show Offset [F8]"
-        tsbShowOffset.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoBOOK24").ToBitmap()
+        tsbShowOffset.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoBOOK24").ToBitmap()
 
         'add account
         tsbAddAccount.ToolTipText = "Add Account [Ctrl + Shift + F6]"
-        tsbAddAccount.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoCREATE24").ToBitmap()
+        tsbAddAccount.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoCREATE24").ToBitmap()
 
         'delete account
         tsbDeleteAcct.ToolTipText = "Delete Account [Ctrl + F7]"
-        tsbDeleteAcct.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoDELETE24").ToBitmap()
+        tsbDeleteAcct.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoDELETE24").ToBitmap()
 
         'reverse
         tsbReverse.ToolTipText = "Reverse [Ctrl + F8]"
-        tsbReverse.Image = QSSNetBase.QSSGlobal.GetQSSIcon("icoQSSBDE24").ToBitmap()
+        tsbReverse.Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoQSSBDE24").ToBitmap()
 
         ' Icon used in the top left corner of the form.
-        Me.Icon = QSSNetBase.QSSGlobal.GetQSSIcon("icoPAYROLL24")
+        Me.Icon = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoPAYROLL24")
 
     End Sub
 

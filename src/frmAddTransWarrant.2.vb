@@ -1,20 +1,20 @@
 Imports System.Math
-Imports QSSSystem.ConstantsAndStructures
-Imports QSSSystem.Databases
-Imports QSSSystem.GUI.Controls
-Imports QSSSystem.QSSNetBase
+Imports TELTANORSystem.ConstantsAndStructures
+Imports TELTANORSystem.Databases
+Imports TELTANORSystem.GUI.Controls
+Imports TELTANORSystem.TELTANORNetBase
 
 Partial Public Class frmAddTransWarrant
     Inherits System.Windows.Forms.Form
 
-    Private Shared internalAcctControl As New QSSAccountClass
-    Private Shared internalMoneyControl As New QSSMoneyTextBoxControl
-    Private Shared _activeItemIcon As System.Drawing.Image = QSSGlobal.GetQSSIcon("icoGOLIGHTSMALL24").ToBitmap
+    Private Shared internalAcctControl As New TELTANORAccountClass
+    Private Shared internalMoneyControl As New TELTANORMoneyTextBoxControl
+    Private Shared _activeItemIcon As System.Drawing.Image = TELTANORGlobal.GetTELTANORIcon("icoGOLIGHTSMALL24").ToBitmap
     Private _InitialLoad As Boolean = True
     Private _LookupCol As New DataGridViewButtonColumn
-    Private _AcctCol As New QSSAccountClassColumn
-    Private _AmountCol As New QSSMoneyTextBoxColumn
-    Private _PercentCol As New QSSMoneyTextBoxColumn
+    Private _AcctCol As New TELTANORAccountClassColumn
+    Private _AmountCol As New TELTANORMoneyTextBoxColumn
+    Private _PercentCol As New TELTANORMoneyTextBoxColumn
     Private _SavedClicked As Boolean = False
     Private _CurrPayLine As Integer = 0
     Private _holdAccount As String = ""
@@ -30,11 +30,11 @@ Partial Public Class frmAddTransWarrant
         End Set
     End Property
 
-    Public Property Mode As QSSEnumerations.DATA_FORM_MODE
+    Public Property Mode As TELTANOREnumerations.DATA_FORM_MODE
         Get
             Return _Mode
         End Get
-        Set(value As QSSEnumerations.DATA_FORM_MODE)
+        Set(value As TELTANOREnumerations.DATA_FORM_MODE)
             _Mode = value
             Try
                 ' When the constructor sets Mode, Load has not yet created _SSManager, so this
@@ -66,7 +66,7 @@ Partial Public Class frmAddTransWarrant
         Call SetUpAccountDataEntry(internalAcctControl, DistrictRecord(MainForm.CurrentDistrict, MainForm.CurrentYear))
     End Sub
 
-    Public Sub New(mode As QSSEnumerations.DATA_FORM_MODE, pLN As LinkNode, FundMode As FundModes, pPayTransfer As PayTransfer)
+    Public Sub New(mode As TELTANOREnumerations.DATA_FORM_MODE, pLN As LinkNode, FundMode As FundModes, pPayTransfer As PayTransfer)
 
         InitializeComponent()
         Me.Mode = mode
@@ -96,11 +96,11 @@ Partial Public Class frmAddTransWarrant
         Call InitPayLineMenuTable()
         Call InitAccountMenuTable()
 
-        _SSManager = New QSSStatusStripManager(Me)
+        _SSManager = New TELTANORStatusStripManager(Me)
         _SSManager.SetUpStatusStrips(True, True, True, False, True, True, True, True, True, Mode:=Mode)
 
         ' Grid exports are written under the user's data folder in a temp subfolder.
-        grdMain.FileSaveLocation = QSSGlobal.QSSPathDataQCCUser & "\temp\"
+        grdMain.FileSaveLocation = TELTANORGlobal.TELTANORPathDataQCCUser & "\temp\"
         Call FormatMainGrid()
         Call LoadData()
 
@@ -118,8 +118,8 @@ Partial Public Class frmAddTransWarrant
 
             gridControl = e.Control
 
-            If gridControl.GetType Is GetType(QSSAccountClassEditingControl) Then
-                Dim accountControl = TryCast(gridControl, QSSSystem.GUI.Controls.QSSAccountClass)
+            If gridControl.GetType Is GetType(TELTANORAccountClassEditingControl) Then
+                Dim accountControl = TryCast(gridControl, TELTANORSystem.GUI.Controls.TELTANORAccountClass)
                 If accountControl Is Nothing Then Exit Sub
 
                 Call LoadGridAccountClass(accountControl)
@@ -281,7 +281,7 @@ Partial Public Class frmAddTransWarrant
         '
         If e.ColumnIndex = 2 Then
             Try
-                If QSSClass.Server = "district-srv.example" Then
+                If TELTANORClass.Server = "district-srv.example" Then
                     Exit Try
                 End If
                 If e.FormattedValue.ToString.Length > 0 Then
@@ -293,7 +293,7 @@ Partial Public Class frmAddTransWarrant
 
                     ' The edit control is cast only here, after the unchanged-value check, so it
                     ' is read only when a different account is being committed.
-                    Dim acctClass As QSSAccountClassEditingControl = CType(CType(sender, QSSGridNET).EditingControl, QSSAccountClassEditingControl)
+                    Dim acctClass As TELTANORAccountClassEditingControl = CType(CType(sender, TELTANORGridNET).EditingControl, TELTANORAccountClassEditingControl)
                     If acctClass.PseudoMode Then
                         ' is it a pseudo code
                         Dim pseudo As String = acctClass.Text.ToString.Trim
@@ -308,7 +308,7 @@ Partial Public Class frmAddTransWarrant
                             Me.Enabled = False
                             ' The form stays disabled during the server round trip so no other
                             ' edit or click can run before the result is written back.
-                            Dim resolvedAcctClass As String = GetResolvedAcctClassFromPseudoCode(MainForm.CurrentDistrict, MainForm.CurrentYear, pseudo)
+                            Dim resolvedAcctClass As String = GlobalServerCalls.GetResolvedAcctClassFromPseudoCode(MainForm.CurrentDistrict, MainForm.CurrentYear, pseudo)
                             Me.Enabled = True
 
                             If String.IsNullOrEmpty(resolvedAcctClass) Then
@@ -572,7 +572,7 @@ Partial Public Class frmAddTransWarrant
 
     Private Sub tsbPrintScreen_Click(sender As Object, e As EventArgs) Handles tsbPrintScreen.Click, mnuPrint.Click
 
-        QSSFormPrinter.PrintForm(Me, True, True)
+        TELTANORFormPrinter.PrintForm(Me, True, True)
 
     End Sub
 

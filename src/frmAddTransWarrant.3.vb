@@ -135,7 +135,7 @@ Partial Public Class frmAddTransWarrant
                     .EndEdit()
                     ' AcceptChanges marks the pasted value as unchanged in the payline's table,
                     ' whose name must match the one the grid is bound to in LoadData.
-                    _CurrentRec.WarrantData.PLAccountDataSet.Tables("Payline" & _CurrentRec.WarrantData.PaylineData.Item(_CurrPayLine).PLSeqNo).AcceptChanges()
+                    _CurrentRec.WarrantData.PLAccountDataSet.Tables("Payline" & _CurrentRec.WarrantData.PaylineData(_CurrPayLine).PLSeqNo).AcceptChanges()
 
                 End If
             End If
@@ -443,7 +443,7 @@ Partial Public Class frmAddTransWarrant
 
             currAccountMenuTable.ClearRows()
 
-            For Each row As DataRow In _CurrentRec.WarrantData.PLAccountDataSet.Tables("Payline" & _CurrentRec.WarrantData.PaylineData.Item(plindex).PLSeqNo).Rows
+            For Each row As DataRow In _CurrentRec.WarrantData.PLAccountDataSet.Tables("Payline" & _CurrentRec.WarrantData.PaylineData(plindex).PLSeqNo).Rows
 
                 Dim navItemDesc As String = ""
                 Dim tableRow As Integer
@@ -577,7 +577,7 @@ Partial Public Class frmAddTransWarrant
 
             ' Must be set after the grid is bound, because ComputePaylineTotals reads both the
             ' grid and this box.
-            txtPLAdjGross.Text = _CurrentRec.WarrantData.PaylineData.Item(_CurrPayLine).AdjGross.Trim
+            txtPLAdjGross.Text = _CurrentRec.WarrantData.PaylineData(_CurrPayLine).AdjGross.Trim
 
             ComputePaylineTotals()
         Catch ex As Exception
@@ -639,7 +639,7 @@ Partial Public Class frmAddTransWarrant
 
         If _CurrentRec.ValidateAddFromWarrant Then
 
-            Dim frm As New frmAddTransPayTran(MODE_ADD, _LN, _FundMode, _CurrentRec)
+            Dim frm As New frmAddTransPayTran(DATA_FORM_MODE.ADD_MODE, _LN, _FundMode, _CurrentRec)
 
             AddHandler frm.CloseAllForms, AddressOf CalledFromClosing
             Try

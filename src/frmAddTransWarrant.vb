@@ -1,4 +1,4 @@
-Imports System.ComponentModel
+﻿Imports System.ComponentModel
 Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
 Imports TELTANORSystem.GUI.ACommonStrings
 
@@ -69,5 +69,14 @@ Partial Public Class frmAddTransWarrant
     Private Const CAccount As Integer = 2
     Private Const CAdjGross As Integer = 3
     Private Const CPercent As Integer = 4
+
+    ''' <summary>
+    ''' Grid columns by meaning: the net share of a split is its percent of the payline.
+    ''' </summary>
+    Private Enum AcctCols
+        Account = CAccount
+        Amount = CAdjGross
+        NetAmount = CPercent
+    End Enum
 
 End Class

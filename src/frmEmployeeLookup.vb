@@ -895,7 +895,7 @@ Public Class frmEmployeeLookup
 	End Sub
 
 
-	Friend Function StringToPhoneInfo(ByVal pAreaCode As String, ByVal pNumber As String,
+	Friend Shared Function StringToPhoneInfo(ByVal pAreaCode As String, ByVal pNumber As String,
 		ByVal pExtension As String) As TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.PHONEINFO
 		Return New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.PHONEINFO With _
 		{
@@ -908,7 +908,7 @@ Public Class frmEmployeeLookup
 		}
 	End Function
 
-	Friend Function StringToSearchType(ByVal theSearchTypeString As String) As EMP_SEARCH_TYPE
+	Friend Shared Function StringToSearchType(ByVal theSearchTypeString As String) As EMP_SEARCH_TYPE
 		Dim result As EMP_SEARCH_TYPE
 
 		If String.IsNullOrEmpty(theSearchTypeString) Then
@@ -927,7 +927,7 @@ Public Class frmEmployeeLookup
 	''' <summary>
 	''' An unrecognised non-empty code keeps the SearchByLastName default.
 	''' </summary>
-	Friend Function StringToSearchCategory(ByVal theString As String) As EMP_SEARCH_CATEGORY
+	Friend Shared Function StringToSearchCategory(ByVal theString As String) As EMP_SEARCH_CATEGORY
 		Dim result As EMP_SEARCH_CATEGORY = EMP_SEARCH_CATEGORY.SearchByLastName
 
 		If String.IsNullOrEmpty(theString) Then
@@ -967,7 +967,7 @@ Public Class frmEmployeeLookup
 	''' <summary>
 	''' An unrecognised non-empty code keeps Employees.
 	''' </summary>
-	Friend Function StringToSearchCoverage(ByVal theString As String) As EMP_SEARCH_COVERAGE
+	Friend Shared Function StringToSearchCoverage(ByVal theString As String) As EMP_SEARCH_COVERAGE
 		Dim result As EMP_SEARCH_COVERAGE = EMP_SEARCH_COVERAGE.Employees
 
 		If String.IsNullOrEmpty(theString) Then
@@ -986,7 +986,7 @@ Public Class frmEmployeeLookup
 	End Function
 
 
-	Friend Function StringToGenderInfo(ByVal GI As String) As TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations. _
+	Friend Shared Function StringToGenderInfo(ByVal GI As String) As TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations. _
 GENDERINFO
 		If GI = "M" Then
 			Return TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.GENDERINFO.MALE
@@ -1008,7 +1008,7 @@ GENDERINFO
 	End Function
 
 
-	Friend Function SearchTypeToString(ByVal st As EMP_SEARCH_TYPE) As String
+	Friend Shared Function SearchTypeToString(ByVal st As EMP_SEARCH_TYPE) As String
 		If st = EMP_SEARCH_TYPE.Advanced Then
 			Return "A"
 		Else
@@ -1017,7 +1017,7 @@ GENDERINFO
 
 	End Function
 
-	Friend Function SearchCategoryToString(ByVal sc As EMP_SEARCH_CATEGORY) As String
+	Friend Shared Function SearchCategoryToString(ByVal sc As EMP_SEARCH_CATEGORY) As String
 		If sc = EMP_SEARCH_CATEGORY.SearchByExternalReference Then
 			Return "ER"
 		ElseIf sc = EMP_SEARCH_CATEGORY.SearchBySSN Then
@@ -1044,7 +1044,7 @@ GENDERINFO
 		End If
 	End Function
 
-	Friend Function SearchCoverageToString(ByVal SC As EMP_SEARCH_COVERAGE) As String
+	Friend Shared Function SearchCoverageToString(ByVal SC As EMP_SEARCH_COVERAGE) As String
 		If SC = EMP_SEARCH_COVERAGE.Applicants Then
 			Return "A"
 		ElseIf SC = EMP_SEARCH_COVERAGE.Employees Then
@@ -1055,7 +1055,7 @@ GENDERINFO
 		End If
 	End Function
 
-	Friend Function GenderInfoToString(ByVal GI As TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.GENDERINFO) As _
+	Friend Shared Function GenderInfoToString(ByVal GI As TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.GENDERINFO) As _
 String
 		Dim result As String = Space(1)
 

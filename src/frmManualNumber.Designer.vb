@@ -22,10 +22,10 @@ Partial Class frmManualNumber
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.lblLabel2 = New QSSSystem.GUI.Controls.QSSLabel()
-        Me.lblCaption = New QSSSystem.GUI.Controls.QSSLabel()
-        Me.btnOK = New QSSSystem.GUI.Controls.QSSCommandButton()
-        Me.txtPONumber = New QSSSystem.GUI.Controls.QSSTextBox()
+        Me.lblLabel2 = New TELTANORSystem.GUI.Controls.TELTANORLabel()
+        Me.lblCaption = New TELTANORSystem.GUI.Controls.TELTANORLabel()
+        Me.btnOK = New TELTANORSystem.GUI.Controls.TELTANORCommandButton()
+        Me.txtPONumber = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
         Me.SuspendLayout()
         '
         'lblLabel2
@@ -84,13 +84,13 @@ Partial Class frmManualNumber
         Me.txtPONumber.AssociateLabelAutoSize = False
         Me.txtPONumber.AssociateLabelHighlightOnFocus = False
         Me.txtPONumber.AssociateLabelPadding = 0
-        Me.txtPONumber.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.None
+        Me.txtPONumber.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.None
         Me.txtPONumber.AssociateLabelText = Nothing
         Me.txtPONumber.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.txtPONumber.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.txtPONumber.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.txtPONumber.ChangeBackColorOnFocus = True
-        Me.txtPONumber.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.All
+        Me.txtPONumber.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.All
         Me.txtPONumber.Editable = True
         Me.txtPONumber.EnforceLowerCase = False
         Me.txtPONumber.EnforceNormalCase = False
@@ -120,8 +120,8 @@ Partial Class frmManualNumber
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents lblLabel2 As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents lblCaption As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents btnOK As QSSSystem.GUI.Controls.QSSCommandButton
-    Friend WithEvents txtPONumber As QSSSystem.GUI.Controls.QSSTextBox
+    Friend WithEvents lblLabel2 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents lblCaption As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents btnOK As TELTANORSystem.GUI.Controls.TELTANORCommandButton
+    Friend WithEvents txtPONumber As TELTANORSystem.GUI.Controls.TELTANORTextBox
 End Class

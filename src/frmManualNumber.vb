@@ -1,9 +1,9 @@
-Imports QSSSystem.QSSNetBase
+Imports TELTANORSystem.TELTANORNetBase
 
 Public Class frmManualNumber
 
     Private Sub frmManualNumber_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = QSSGlobal.GetQSSIcon("icoPAYROLL24")
+        Me.Icon = TELTANORGlobal.GetTELTANORIcon("icoPAYROLL24")
 
         Me.lblCaption.Text = "Could not automatically assign Transaction number."
 

@@ -163,7 +163,7 @@ Partial Public Class frmPayTrans
 
                 UpdateAttachmentCount()
 
-                If FundMode = FundModes.SingleRecord Then
+                If FundMode = FundModes.SingleFund Then
                     AttachmentsManager.LaunchAttachmentTool(TELTANORSystem.WCFServices.Wrappers.MarshallerObjects.AttachmentDocType.SingleFund_PayrollTransfer, District, SessionYear, TransferNum)
                 Else
                     AttachmentsManager.LaunchAttachmentTool(TELTANORSystem.WCFServices.Wrappers.MarshallerObjects.AttachmentDocType.AllFunds_PayrollTransfer, District, SessionYear, TransferNum)
@@ -222,7 +222,7 @@ Partial Public Class frmPayTrans
         Dim LocalNoteMode As DATA_FORM_MODE
         ' Notes permission is checked against the single-fund or cross-fund setting, to match the
         ' form's FundMode.
-        If Me.FundMode = FundModes.SingleRecord Then
+        If Me.FundMode = FundModes.SingleFund Then
             If UserSecurityManager.USERSEC_GLNOTExx.SingleNoteMode = UserSecurityManager.USERSEC_GLNOTExx.Note_Mode.ViewOnly Then
                 LocalNoteMode = DATA_FORM_MODE.ViewRecordMode
             Else

@@ -1,6 +1,6 @@
 Imports TELTANORSystem
 Imports TELTANORSystem.GUI
-Imports TELTANORSystem.GlobalServerCalls
+Imports LORRALIN.GlobalServerCalls
 Imports TELTANORSystem.Databases
 Imports TELTANORSystem.WCFServices.Wrappers.MarshallerObjects
 Imports TELTANORSystem.WCFServices.Wrappers
@@ -253,7 +253,7 @@ Partial Public Class frmPayTrans
             Dim FoundRulePart As Boolean = False
             If ValidateAcct Then
                 Dim ObjectPart As String = GetObjectPartOfAccountClass(internalAcctControl.ClipText, DistrictRecord.Item(MainForm.CurrentDistrict, MainForm.CurrentYear))
-                Dim Options As TELTANORSystem.GlobalServerCalls.CSSFOptionRecord = GetCSSFOptionRecord(GLSocketProxy)
+                Dim Options As GlobalServerCalls.CSSFOptionRecord = GetCSSFOptionRecord(GLSocketProxy)
                 ' If any value is not numeric, CInt throws and the row keeps whatever
                 ' FoundRulePart was already set to. If neither range was matched yet, the row goes
                 ' to full validation.

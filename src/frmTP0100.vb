@@ -1,7 +1,7 @@
 Imports TELTANORSystem.ConstantsAndStructures
 Imports TELTANORSystem.GUI.Controls
 Imports TELTANORSystem.TELTANORNetBase
-Imports ReportLauncher
+Imports LORRALIN.ReportLauncher
 
 ''' <summary>
 ''' Screen for requesting the payroll transfers report. It collects the selections, validates them
@@ -1006,7 +1006,7 @@ Public Class frmTP0100
     Private Sub tsmViewJobScript_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmViewJobScript.Click
         ' The response is Nothing until a job has been submitted from this form.
         If Not CurrReportRequestResponse Is Nothing Then
-            frmJobScriptViewer.DisplayJobScript(Me, CurrReportRequestResponse.JobNumber, CurrReportRequestResponse.JobScriptInfo)
+            Call New frmJobScriptViewer().DisplayJobScript(Me, CurrReportRequestResponse.JobNumber, CurrReportRequestResponse.JobScriptInfo)
         Else
             MsgBox("No jobs available to be evaluated", MsgBoxStyle.Exclamation, "No job")
         End If

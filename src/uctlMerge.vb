@@ -47,7 +47,7 @@ Public Class uctlMerge
         ClearControl(Me)
         LoadDropdowns()
         EnableDisableFields()
-        If Me.FundMode = FundModes.Single Then
+        If Me.FundMode = FundModes.SingleFund Then
             Me.txtTransCode.Text = UserSecurityManager.USERSEC_PG02xx.SingleFundCode
         Else
             Me.txtTransCode.Text = UserSecurityManager.USERSEC_PG02xx.CrossFundCode
@@ -58,7 +58,7 @@ Public Class uctlMerge
     ' PRIVATE FUNCTIONS
 
     Private Sub EnableDisableFields()
-        If Me.FundMode = FundModes.Single Then
+        If Me.FundMode = FundModes.SingleFund Then
             If UserSecurityManager.USERSEC_PG02xx.singleAllowMultiDistrict = True Then
                 Me.cboDistrict.Editable = True
             Else
@@ -230,7 +230,7 @@ Public Class uctlMerge
         End Try
 
         ' Same defaults as on load, reapplied after the clear.
-        If Me.FundMode = FundModes.Single Then
+        If Me.FundMode = FundModes.SingleFund Then
             Me.txtTransCode.Text = UserSecurityManager.USERSEC_PG02xx.SingleFundCode
         Else
             Me.txtTransCode.Text = UserSecurityManager.USERSEC_PG02xx.CrossFundCode
