@@ -49,7 +49,7 @@ Namespace TELTANORSystem.ConstantsAndStructures
             numbersOnly
             plainText
             Standard
-            qMoney
+            qMoney = Money
             qNoRestrictions
             qTextOnly
         End Enum
@@ -64,14 +64,14 @@ Namespace TELTANORSystem.ConstantsAndStructures
             TELTANORLeftOfControl
             Top
             TopLeft
-            qNone
+            qNone = None
         End Enum
 
         Public Enum TELTANORControlGrowToFitSpecs
             None = 0
             NoGrow
             [False]
-            qNoGrow
+            qNoGrow = NoGrow
         End Enum
 
         Public Enum TELTANORDateOnErrorSpecs
