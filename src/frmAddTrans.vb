@@ -445,7 +445,8 @@ Public Class frmAddTrans
     End Function
 
     Private Sub CalledFromClosing()
-        Me.Close()
+        ' Ends the dialog as Close does; Close is ignored while the child dialog is still open.
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub EnableDisableFields()

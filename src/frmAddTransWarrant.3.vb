@@ -659,8 +659,9 @@ Partial Public Class frmAddTransWarrant
 
     Private Sub CalledFromClosing()
         ' Close this form and then pass the event up, so the whole chain of forms shuts when the
-        ' transfer form asks.
-        Me.Close()
+        ' transfer form asks. Ends the dialog as Close does; Close is ignored while the child dialog
+        ' is still open.
+        Me.DialogResult = DialogResult.Cancel
         RaiseEvent CloseAllForms()
     End Sub
 

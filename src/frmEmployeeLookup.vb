@@ -296,7 +296,8 @@ Public Class frmEmployeeLookup
 	''' </summary>
 	Private Sub HandleWarranSelected(ByVal Sender As Object, ByVal warrant As String)
 		RaiseEvent WarrantSelected(Me, warrant)
-		Me.Close()
+		' Ends the dialog as Close does; Close is ignored while frmViewWarrants is still open.
+		Me.DialogResult = DialogResult.Cancel
 	End Sub
 
 	Private Sub doSearch()

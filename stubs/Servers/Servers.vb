@@ -35,8 +35,11 @@ Namespace StandIn
                             Case "59/01" : ReadLines(req, out, "GL_CONTROL")
                             Case "03/01" : ValidateAdd(req, out)
                             Case "03/02" : WarrantAddRecords(req, out)
+                            Case "03/03" : AddTransfer.WarrantTransfer(req, out)
+                            Case "10/02" : AddTransfer.EmployeeWarrants(req, out)
                             Case Else : Unsupported(req, out)
                         End Select
+                    Case "EMPSOCKET" : Personnel.Handle(req, out)
                     Case Else
                         Unsupported(req, out)
                 End Select
@@ -285,7 +288,7 @@ Namespace StandIn
                 segments.Add(Segment("PLHD", PaylineHeader(pl)))
                 segments.Add(Segment("PLFT", seq & RTxt(AmtText(Col(pl, "AdjGross")), 10) & RTxt(AmtText(Col(pl, "PlTotal")), 10)))
                 For Each a As DataRow In TableRows("WARRANT_PAYLINE_ACCOUNT").Where(Function(r) IsWarrant(r, district, fy, warrantNo) AndAlso Num(Col(r, "PlSeq"), 2) = seq).OrderBy(Function(r) Val(Col(r, "AcctSeq")))
-                    segments.Add(Segment("PLAC", seq & Num(Col(a, "AcctSeq"), 2) & Txt(Col(a, "AcctClass"), 60) & AmtZero(Col(a, "Amount"), 10)))
+                    segments.Add(Segment("PLAC", seq & Num(Col(a, "AcctSeq"), 2) & Txt(Col(a, "AcctClass"), 60) & RTxt(AmtText(Col(a, "Amount")), 10)))
                 Next
             Next
             segments.Add(Segment("WRFT", Txt(Col(w, "Footer"), 28)))

@@ -290,6 +290,24 @@ Namespace TELTANORSystem.GUI.Controls
             If _userEditing AndAlso e.RowIndex >= 0 Then RaiseEvent Dirty("Cell value changed")
         End Sub
 
+        ' A commit under way is not started again: EndEdit from a CellValidating handler returns at
+        ' once, as the framework grid does (Mono's grid would validate the cell again, endlessly).
+        Private _validating As Boolean
+
+        Protected Overrides Sub OnCellValidating(e As DataGridViewCellValidatingEventArgs)
+            _validating = True
+            Try
+                MyBase.OnCellValidating(e)
+            Finally
+                _validating = False
+            End Try
+        End Sub
+
+        Public Shadows Function EndEdit() As Boolean
+            If _validating Then Return True
+            Return MyBase.EndEdit()
+        End Function
+
         Protected Overrides Sub OnCellMouseDown(e As DataGridViewCellMouseEventArgs)
             If ChangeCellOnRightClick AndAlso e.Button = MouseButtons.Right AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
                 CurrentCell = Rows(e.RowIndex).Cells(e.ColumnIndex)
