@@ -308,6 +308,19 @@ Namespace TELTANORSystem.GUI.Controls
             Return MyBase.EndEdit()
         End Function
 
+        ' When a bound list is swapped for a shorter one, Mono's grid refills its rows and then moves
+        ' to the old, now missing, position and throws; the position (CurrencyManager's protected
+        ' listposition, which its Position setter cannot reach there) is brought inside the new list.
+        Protected Overrides Sub OnRowsRemoved(e As DataGridViewRowsRemovedEventArgs)
+            If DataSource IsNot Nothing AndAlso BindingContext IsNot Nothing Then
+                Dim cm As CurrencyManager = TryCast(BindingContext(DataSource, DataMember), CurrencyManager)
+                If cm IsNot Nothing AndAlso cm.Position >= cm.Count Then
+                    GetType(CurrencyManager).GetField("listposition", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.SetValue(cm, cm.Count - 1)
+                End If
+            End If
+            MyBase.OnRowsRemoved(e)
+        End Sub
+
         Protected Overrides Sub OnCellMouseDown(e As DataGridViewCellMouseEventArgs)
             If ChangeCellOnRightClick AndAlso e.Button = MouseButtons.Right AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
                 CurrentCell = Rows(e.RowIndex).Cells(e.ColumnIndex)
