@@ -35,6 +35,7 @@ Namespace StandIn
                             Case "59/01" : ReadLines(req, out, "GL_CONTROL")
                             Case "03/01" : ValidateAdd(req, out)
                             Case "03/02" : WarrantAddRecords(req, out)
+                            Case "58/01" : ApprovalMaintenance(req, out)
                             Case Else : Unsupported(req, out)
                         End Select
                     Case Else
