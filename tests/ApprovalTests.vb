@@ -1,0 +1,165 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports LORRALIN
+Imports TELTANORSystem.ConstantsAndStructures
+
+''' <summary>J28: approval maintenance (PG07, frmApprovalMaint) on its own transfers.</summary>
+Public Class ApprovalTests
+
+    <Fact>
+    Public Sub ApproveStampsTheTickedTransfersWhichTheFundSearchThenShowsAsApproved()
+        TestProgram.Run(Sub()
+                            Dim tp = AddTransfer("01", "TP", "000871"), tq = AddTransfer("01", "TQ", "000872")
+                            Dim f = OpenForm()
+                            Try
+                                f.txtTransFrom.Text = "871"
+                                f.txtTransTo.Text = "872"
+                                f.tsbSearch.PerformClick()
+                                Assert.Equal(2, f.grdMain.RowCount)
+                                f.tsbSelectAll.PerformClick()
+                                Dim report = CloseModalWhenShown("Print Preview")
+                                f.tsbApprove.PerformClick()
+
+                                Assert.Contains("APPROVAL TRANSACTIONS", report())
+                                Assert.Contains("TQ - Payroll Transfer (Cross Fund)", report())
+                                Assert.Equal("APPROVED", f.grdMain.GetCellValue(11, 1).ToString)
+                                Assert.Equal("PAYADMIN", tp("AppOprId").ToString)
+                                Assert.Equal(8, tq("AppDate").ToString.Length)
+                                f.tsbSearch.PerformClick()
+                                Assert.Equal(0, f.grdMain.RowCount)
+
+                                Dim search As New GlobalServerCalls.GLHeaderRecordData With {.District = "01", .Year = EntryPoint.MainForm.CurrentYear,
+                                    .TypeOfSearch = GlobalServerCalls.GLHeaderRecordData.SearchType.SingleFund, .TransferLow = "871", .TransferHigh = "871",
+                                    .ApprovalStatus = GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Approved}
+                                GlobalServerCalls.GetGLHeaderRecords(search)
+                                Assert.Equal("PAYADMIN", search.Records.Single().AppOprId.Trim)
+                                search.ApprovalStatus = GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Unapproved
+                                GlobalServerCalls.GetGLHeaderRecords(search)
+                                Assert.Null(search.Records)
+                            Finally
+                                f.Close()
+                            End Try
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ApproveWithNothingTickedStopsWithTheFormsMessageAndChangesNothing()
+        TestProgram.Run(Sub()
+                            Dim h = AddTransfer("01", "TP", "000873")
+                            Dim f = OpenForm()
+                            Try
+                                f.txtTransNum.Text = "873"
+                                f.tsbSearch.PerformClick()
+                                Assert.Equal(1, f.grdMain.RowCount)
+
+                                Assert.False(f.UpdateData(frmApprovalMaint.UpdateMode.Update))
+                                Assert.Equal("There were no transactions selected to process.",
+                                             GetType(frmApprovalMaint).GetField("_DBErrorMessage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                                Assert.Equal("", h("AppDate").ToString)
+                            Finally
+                                f.Close()
+                            End Try
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ApproveIsEnabledOnlyAfterASearchWithRowsAndNeverForAReadOnlyUser()
+        TestProgram.Run(Sub()
+                            AddTransfer("01", "TQ", "000874")
+                            Dim saved = EntryPoint.GlobalSecurityFlag
+                            For Each flag In {saved, "R"}
+                                EntryPoint.GlobalSecurityFlag = flag
+                                Dim f = OpenForm()
+                                Try
+                                    Assert.False(f.tsbApprove.Enabled)
+                                    f.txtTransNum.Text = "874"
+                                    f.tsbSearch.PerformClick()
+                                    Assert.Equal(1, f.grdMain.RowCount)
+                                    Assert.Equal(flag <> "R", f.tsbApprove.Enabled)
+                                    Assert.Equal(flag <> "R", f.mnuApprove.Enabled)
+                                Finally
+                                    f.Close()
+                                    EntryPoint.GlobalSecurityFlag = saved
+                                End Try
+                            Next
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASearchPastNinetyEightRowsShowsTheFirstNinetyEightWithTheFormsMessage()
+        TestProgram.Run(Sub()
+                            Dim rows = Enumerable.Range(1, 99).Select(Function(i) AddTransfer("02", "TP", (880000 + i).ToString)).ToList()
+                            Dim f = OpenForm()
+                            Try
+                                f.cboDistrict.SelectedValue = "02"
+                                f.txtTransFrom.Text = "880001"
+                                f.txtTransTo.Text = "880099"
+                                Dim message = CloseModalWhenShown("Payroll Transfers")
+                                f.tsbSearch.PerformClick()
+
+                                Assert.Equal("Payroll Transfers", message())
+                                Assert.Equal(98, f.grdMain.RowCount)
+                                Assert.Equal("880098", f.grdMain.GetCellValue(3, 97).ToString)
+                            Finally
+                                f.Close()
+                                rows.ForEach(Sub(r) r.Table.Rows.Remove(r))
+                            End Try
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheRequestCarriesTheFiltersOnlyForASearchAndTheTickedRowsOnlyForAnApproval()
+        Dim parms As New frmApprovalMaint.UpdateParms With {.District = "1", .FiscalYear = "2027", .TransactionType1 = "TP", .TransactionType2 = "", .TransactionType3 = "JE",
+            .TransactionNumber = "42", .TransactionFromDate = New Date(2026, 11, 1), .TransactionToDate = New Date(2026, 11, 30),
+            .DateEnteredFrom = TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2.ZERO_DATE, .DateEnteredTo = TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2.ZERO_DATE,
+            .TransactionFrom = "", .TransactionTo = "7", .Mode = frmApprovalMaint.UpdateMode.Validate}
+
+        Dim search = parms.ToString
+        Assert.Equal(1577, search.Length)
+        Assert.Equal("0012027TP  JE00004211/01/202611/30/2026" & Space(26) & "000007 ", Left(search, 72))
+
+        parms.Mode = frmApprovalMaint.UpdateMode.Update
+        parms.TransToUpdate = {New frmApprovalMaint.TransUpdateFormat With {.District = "1", .FiscalYear = "2027", .TransferCode = "TP", .TransferNumber = "101"},
+                               New frmApprovalMaint.TransUpdateFormat With {.District = "2", .FiscalYear = "2027", .TransferCode = "TQ", .TransferNumber = "7"}}
+        Dim approve = parms.ToString
+        Assert.Equal("0012027TP  JE" & Space(58) & "Y02" & Space(18) & "0012027TP000101" & "0022027TQ000007", Left(approve, 122))
+        Assert.Equal("", Mid(approve, 123).Trim)
+    End Sub
+
+#Region "Helpers"
+
+    ''' <summary>Adds an unapproved transfer header of the current year to the store.</summary>
+    Private Function AddTransfer(district As String, code As String, no As String) As DataRow
+        Dim table = StandIn.Store.Data.Tables("GL_HEADER")
+        Dim year = EntryPoint.MainForm.CurrentYear
+        Return table.Rows.Add(district, year, code, no, district, year, code, "APPROVAL TEST " & no, "20261201", "", "", "", "20261201", "PAYADMIN", "120000", "")
+    End Function
+
+    ''' <summary>The approval form for the PG07 node, shown as the main window shows it but modeless.</summary>
+    Private Function OpenForm() As frmApprovalMaint
+        Dim node = LinkNode.RetrieveAll(EntryPoint.GLSocketProxy).First(Function(n) n.MasterFileID.Trim = "PG07")
+        Dim f As New frmApprovalMaint(TELTANOREnumerations.DATA_FORM_MODE.DATA_FORM_SEARCH_MODE, node)
+        f.Show()
+        Return f
+    End Function
+
+    ''' <summary>Closes the next modal window with a caption starting with caption; the function gives
+    ''' its text box text (or its caption when it has none).</summary>
+    Private Function CloseModalWhenShown(caption As String) As Func(Of String)
+        Dim seen As String = Nothing
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(w) w.Modal AndAlso w.Text.StartsWith(caption))
+                                   If dialog Is Nothing Then Exit Sub
+                                   timer.Stop()
+                                   Dim box = dialog.Controls.OfType(Of TextBox).FirstOrDefault()
+                                   seen = If(box Is Nothing, dialog.Text, box.Text)
+                                   dialog.Close()
+                               End Sub
+        timer.Start()
+        Return Function() seen
+    End Function
+
+#End Region
+
+End Class
