@@ -37,6 +37,8 @@ Namespace StandIn
                             Case "03/02" : WarrantAddRecords(req, out)
                             Case Else : Unsupported(req, out)
                         End Select
+                    Case "RFSOCKET"
+                        If command = "03/01" Then SubmitJob(req, out) Else Unsupported(req, out)
                     Case Else
                         Unsupported(req, out)
                 End Select
