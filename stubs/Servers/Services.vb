@@ -1,6 +1,6 @@
 ' Stand-in (not the real product): the store-backed services that the stand-in framework calls
 ' directly (USERSEC records L1, account validation L2, the XDS district master file X1, user
-' settings X2, module security X3). Each answer is read from or written to the stand-in store.
+' settings X2, module security X3, report presets L3). Each answer is read from or written to the stand-in store.
 Namespace StandIn
 
     Public Module Services
@@ -74,6 +74,29 @@ Namespace StandIn
         ''' <summary>An account class reduced to its letters and digits (the mask's separators dropped).</summary>
         Public Function AccountKey(acctClass As String) As String
             Return New String(If(acctClass, "").Where(Function(c) Char.IsLetterOrDigit(c)).ToArray()).ToUpperInvariant()
+        End Function
+
+        ''' <summary>L3: the user's saved report preset tags for (system, program, key1, key2); Nothing when none was saved.</summary>
+        Public Function LoadPreset(userName As String, system As String, program As String, key1 As String, key2 As String) As Dictionary(Of String, String)
+            Dim rows As List(Of DataRow) = PresetRows(userName, system, program, key1, key2)
+            If rows.Count = 0 Then Return Nothing
+            Return rows.ToDictionary(Function(r) Col(r, "Tag"), Function(r) Col(r, "Value"), StringComparer.OrdinalIgnoreCase)
+        End Function
+
+        ''' <summary>L3: replaces the user's preset tags for (system, program, key1, key2).</summary>
+        Public Sub SavePreset(userName As String, system As String, program As String, key1 As String, key2 As String, tags As Dictionary(Of String, String))
+            For Each row As DataRow In PresetRows(userName, system, program, key1, key2)
+                row.Delete()
+            Next
+            For Each tag As KeyValuePair(Of String, String) In tags
+                AddRow("REPORT_PRESET", "UserName", userName, "System", system, "Program", program, "Key1", key1, "Key2", key2, "Tag", tag.Key, "Value", tag.Value)
+            Next
+            Save()
+        End Sub
+
+        Private Function PresetRows(userName As String, system As String, program As String, key1 As String, key2 As String) As List(Of DataRow)
+            Return TableRows("REPORT_PRESET").Where(Function(r) SameText(Col(r, "UserName"), userName) AndAlso SameText(Col(r, "System"), system) AndAlso
+                SameText(Col(r, "Program"), program) AndAlso SameText(Col(r, "Key1"), key1) AndAlso SameText(Col(r, "Key2"), key2)).ToList()
         End Function
     End Module
 

@@ -1,7 +1,5 @@
 ' Stand-in (not the real product) for TELTANORSystem.TELTANORNetBase.ProcessPreset: a report's saved
-' selections ("bulk tags"), kept per user in a file in the user's data folder.
-Imports System.IO
-
+' selections ("bulk tags"), kept per user in the stand-in store's REPORT_PRESET table (L3).
 Namespace TELTANORSystem.TELTANORNetBase
 
     Public Class ProcessPreset
@@ -12,11 +10,10 @@ Namespace TELTANORSystem.TELTANORNetBase
         ''' <summary>Loads the preset; False when none was saved.</summary>
         Public Function GetBulkTags(system As String, program As String, s3 As String, s4 As String) As Boolean
             _loaded.Clear()
-            Dim file As String = PresetFile(system, program, s3, s4)
-            If Not IO.File.Exists(file) Then Return False
-            For Each line As String In IO.File.ReadAllLines(file)
-                Dim cut As Integer = line.IndexOf("="c)
-                If cut > 0 Then _loaded(line.Substring(0, cut)) = line.Substring(cut + 1)
+            Dim tags As Dictionary(Of String, String) = StandIn.Services.LoadPreset(TELTANORClass.UserName, system, program, s3, s4)
+            If tags Is Nothing Then Return False
+            For Each tag As KeyValuePair(Of String, String) In tags
+                _loaded(tag.Key) = tag.Value
             Next
             Return True
         End Function
@@ -30,27 +27,17 @@ Namespace TELTANORSystem.TELTANORNetBase
         ''' <summary>Adds a tag for SaveBulkTags; startNew drops the tags added before.</summary>
         Public Sub AddBulkTagValue(tag As String, value As String, startNew As Boolean)
             If startNew Then _toSave.Clear()
-            _toSave(If(tag, "")) = If(value, "").Replace(vbCr, " ").Replace(vbLf, " ")
+            _toSave(If(tag, "")) = If(value, "")
         End Sub
 
         Public Function SaveBulkTags(system As String, program As String, s3 As String, s4 As String) As Boolean
             Try
-                IO.File.WriteAllLines(PresetFile(system, program, s3, s4), _toSave.Select(Function(kv) kv.Key & "=" & kv.Value))
+                StandIn.Services.SavePreset(TELTANORClass.UserName, system, program, s3, s4, _toSave)
                 Return True
             Catch ex As Exception
                 TELTANORExceptionManager.LogException(ex, False)
                 Return False
             End Try
-        End Function
-
-        Private Shared Function PresetFile(system As String, program As String, s3 As String, s4 As String) As String
-            Dim name As String = String.Join("_", {system, program, s3, s4}.Select(Function(p) If(p, "").Trim()))
-            For Each c As Char In Path.GetInvalidFileNameChars()
-                name = name.Replace(c, "_"c)
-            Next
-            Dim folder As String = Path.Combine(TELTANORGlobal.TELTANORPathDataQCCUser, "presets")
-            Directory.CreateDirectory(folder)
-            Return Path.Combine(folder, name & ".txt")
         End Function
 
     End Class
