@@ -24,6 +24,7 @@ Public Class ReportLauncher
                                          Spec As IReportRequestParms) As ReportRequestResponse
 
         holdRequestReportResult = New ReportRequestResponse
+        ReDim holdJobScript(1) : intJobScriptEntries = 0
 
         Dim strSpec As String = Spec.ToString
 
@@ -228,7 +229,8 @@ Public Class ReportLauncher
     ''' </summary>
     Public Shared Sub LaunchReport(sender As Object, refNode As LinkNode, RReq As ReportRequest)
         Dim frm As VirtualReportForm = Nothing
-        If CurrLaunchedReportsDictionary.TryGetValue(RReq, frm) AndAlso Not frm.IsDisposed Then
+        Dim launched As ReportRequest = CurrLaunchedReportsDictionary.Keys.FirstOrDefault(Function(k) k.Equals(RReq))
+        If launched IsNot Nothing AndAlso CurrLaunchedReportsDictionary.TryGetValue(launched, frm) AndAlso Not frm.IsDisposed Then
             frm.Activate()
             Exit Sub
         End If
@@ -247,7 +249,7 @@ Public Class ReportLauncher
                                           refNode As LinkNode,
                                           RReq As ReportRequest) As VirtualReportForm
 
-        If RReq Is Nothing Then
+        If RReq Is Nothing OrElse RReq.RepName Is Nothing Then
             Return Nothing
         End If
 
@@ -267,6 +269,7 @@ Public Class ReportLauncher
     ''' Each removal has its own Try so a failure on the first does not skip the second.
     ''' </summary>
     Private Shared Sub HandleTimeout(sender As Object)
+        EntryPoint.IsProcessing = False
 
         Try
             RemoveHandler EntryPoint.RFSCB.NotifyProcessCommand, AddressOf ProcessRequestReport
