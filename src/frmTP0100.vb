@@ -464,7 +464,7 @@ Public Class frmTP0100
                 ' Only districts saved with a "1" tag go to the selected list. Every other
                 ' district in the current year's table goes to the available list, so together the
                 ' two lists always hold the full table.
-                If Preset.BulkTagsValue("Dist" & CStr(dr("No")), "") = "1" Then
+                If Preset.BulkTagsValue("Dist" & CStr(CInt(dr("No"))), "") = "1" Then
                     Dim val As String = ""
                     val = CStr(dr("Display"))
                     lstToDist.Items.Add(val)
