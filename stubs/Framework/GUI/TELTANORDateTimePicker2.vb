@@ -120,6 +120,7 @@ Namespace TELTANORSystem.GUI.Controls
             Finally
                 _updating = False
             End Try
+            Invalidate()
         End Sub
 
         Private Sub TakeScreenDate()
