@@ -38,6 +38,8 @@ Namespace StandIn
                             Case "58/01" : ApprovalMaintenance(req, out)
                             Case Else : Unsupported(req, out)
                         End Select
+                    Case "RFSOCKET"
+                        If command = "03/01" Then SubmitJob(req, out) Else Unsupported(req, out)
                     Case Else
                         Unsupported(req, out)
                 End Select
