@@ -1234,7 +1234,7 @@ Partial Public Class uctlSingleFund
             args.SearchDetail = False
         End If
 
-        If GlobalServerCalls.GetGLHeaderRecords(args) = False Then
+        If GlobalServerCalls.GetGLHeaderRecords(args) = True Then
             SetFormDisplayStatus(EntryPoint.MainForm, args.DBError)
         End If
         LoadData(args.Records, args.WarrantNumbers)

@@ -29,6 +29,8 @@ Namespace StandIn
                             Case "09/04" : ProgramOption(req, out)
                             Case "27/06" : HeaderSearch(req, out)
                             Case "06/01" : NotesExist(req, out)
+                            Case "06/02" : ListNotes(req, out)
+                            Case "06/03" : AddNote(req, out)
                             Case "04/02" : DeleteTransfer(req, out)
                             Case "27/01" : ReadHeader(req, out)
                             Case "28/01" : ReadLines(req, out, "GL_DETAIL")
@@ -126,7 +128,8 @@ Namespace StandIn
 
 #Region "Fund pages: R04, R05, R09, R10, R11, R12"
 
-        ''' <summary>R04 27/06: the transfer search; each record is a D_GL_HEADER plus the 8-character warrant number.</summary>
+        ''' <summary>R04 27/06: the transfer search; each record is a D_GL_HEADER plus the 8-character warrant number.
+        ''' The audit and approval IDs (at most 4 characters on the form) match the start of the stored IDs.</summary>
         Private Sub HeaderSearch(req As ServerRequest, out As List(Of ServerReply))
             Dim f As String() = If(req.Data, "").Split("|"c).Select(Function(s) s.Trim()).ToArray()
             ReDim Preserve f(15)
@@ -143,12 +146,12 @@ Namespace StandIn
                 Dim warrant As String = Col(h, "WarrantNo").Trim()
                 If Not InRange(Dt8(Col(h, "DateStamp")), f(3), f(4)) Then Continue For
                 If f(5) <> "" AndAlso Not DescriptionMatches(h, f(5), f(15) = "Y") Then Continue For
-                If f(6) <> "" AndAlso Not SameText(Col(h, "AuditId"), f(6)) Then Continue For
+                If Not Col(h, "AuditId").Trim().StartsWith(f(6), StringComparison.OrdinalIgnoreCase) Then Continue For
                 If (f(7) = "2" AndAlso Not approved) OrElse (f(7) = "3" AndAlso approved) Then Continue For
                 If (f(8) <> "" OrElse f(9) <> "") AndAlso (warrant = "" OrElse Not InRange(Num(warrant, 8), f(8), f(9))) Then Continue For
                 If Not InRange(Num(Col(h, "No"), 6), f(10), f(11)) Then Continue For
                 If (f(12) <> "" OrElse f(13) <> "") AndAlso (Not approved OrElse Not InRange(Dt8(appDate), f(12), f(13))) Then Continue For
-                If f(14) <> "" AndAlso Not SameText(Col(h, "AppOprId"), f(14)) Then Continue For
+                If Not Col(h, "AppOprId").Trim().StartsWith(f(14), StringComparison.OrdinalIgnoreCase) Then Continue For
                 recs.Add(HeaderRecord(h) & If(warrant = "", Txt("", 8), Num(warrant, 8)))
             Next
             RecordsThenDone(req, out, recs, HeaderSize + 8)

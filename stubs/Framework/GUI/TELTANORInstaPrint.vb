@@ -51,7 +51,7 @@ Namespace TELTANORSystem
         End Sub
 
         ' Saves the lines to "instaprint_yyyyMMdd_HHmmss.txt" under FileSaveLocation, then shows them
-        ' in a modal window (the argument is not used here; callers pass False).
+        ' in a modal window that Close or Escape shuts (the argument is not used here; callers pass False).
         Public Sub ShowInstaPrint(b As Boolean)
             Dim title As String = If(String.IsNullOrWhiteSpace(Caption), "Print Preview", Caption)
             Try
@@ -81,7 +81,11 @@ Namespace TELTANORSystem
                 txt.Dock = DockStyle.Fill
                 txt.Font = If(_font, New Font("Courier New", 10))
                 txt.Text = String.Join(Environment.NewLine, _lines)
+                Dim btnClose As New Button() With {.Text = "Close", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.Cancel}
+                frm.CancelButton = btnClose
                 frm.Controls.Add(txt)
+                frm.Controls.Add(btnClose)
+                AddHandler frm.Shown, Sub() txt.Select(0, 0)
                 frm.ShowDialog()
             End Using
         End Sub

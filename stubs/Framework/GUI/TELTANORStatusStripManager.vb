@@ -39,6 +39,7 @@ Namespace TELTANORSystem.TELTANORNetBase
             If _strip Is Nothing Then
                 _strip = New StatusStrip()
                 _strip.Name = "TELTANORStatusStrip"
+                _strip.MinimumSize = New Drawing.Size(0, 22) ' keeps its height while the status text is empty
                 _statusLabel = New ToolStripStatusLabel("Ready")
                 _statusLabel.Name = "StatusPanel"
                 _statusLabel.Spring = True
