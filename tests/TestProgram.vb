@@ -35,7 +35,8 @@ Public Module TestProgram
     Private Sub RunProgram()
         Dim onIdle As EventHandler = Nothing
         onIdle = Sub(s As Object, e As EventArgs)
-                     If LORRALIN.EntryPoint.MainForm IsNot Nothing AndAlso LORRALIN.EntryPoint.MainForm.Visible Then
+                     ' frmMain_Load runs Application.DoEvents before it fills the tree: wait for the tree.
+                     If LORRALIN.EntryPoint.MainForm IsNot Nothing AndAlso LORRALIN.EntryPoint.MainForm.Visible AndAlso LORRALIN.EntryPoint.MainForm.treeAP.Nodes.Count > 0 Then
                          RemoveHandler Application.Idle, onIdle
                          _shown.Set()
                      End If
