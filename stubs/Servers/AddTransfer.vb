@@ -74,10 +74,12 @@ Namespace StandIn
                 Stages(If(req.UserName, "")) = stage
             End If
             Dim mode As String = Mid(p, 16, 1), count As Integer = CInt(Val(Mid(p, 17, 2)))
+            Dim previous As String = stage.LastMode
+            stage.LastMode = mode
             Dim info As String
             Select Case mode
                 Case "L"
-                    If stage.LastMode <> "L" Then stage.Loaded.Clear()
+                    If previous <> "L" Then stage.Loaded.Clear()
                     For i As Integer = 0 To count - 1
                         Dim line As String = Mid(p, 85 + i * 97, 97).PadRight(97)
                         stage.Loaded.Add(New WorkLine With {.PlSeq = Num(Mid(line, 1, 2), 2), .AcctSeq = Num(Mid(line, 3, 2), 2),
@@ -98,7 +100,6 @@ Namespace StandIn
                         Return
                     End If
                     Dim recs As List(Of String) = lines.Concat(offsets).Select(Function(l) TransferLine(l)).ToList()
-                    stage.LastMode = mode
                     Reply(req, out, "02", String.Concat(recs), TransferLineSize, recs.Count)
                     Reply(req, out, "03", "")
                     Return
@@ -123,7 +124,6 @@ Namespace StandIn
                     Reply(req, out, "04", "Error: Mode must be L, V or U.")
                     Return
             End Select
-            stage.LastMode = mode
             Reply(req, out, "02", info, info.Length, 1)
             Reply(req, out, "03", "")
         End Sub

@@ -1,0 +1,439 @@
+Imports System.Windows.Forms
+Imports LORRALIN
+Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
+
+''' <summary>
+''' Adding a transfer (J19-J24): Add on PG01/PG02 opens frmAddTrans; a warrant found through the
+''' employee lookup is split in frmAddTransWarrant and saved from frmAddTransPayTran. Each test works
+''' on employees and warrants of its own (SSNs 7770000nn, warrants 00097nnn).
+''' </summary>
+Public Class AddTransferTests
+
+#Region " Helpers "
+
+    ''' <summary>Answers the next visible window that matches (from a timer started before the call
+    ''' that shows it modally): keeps its text and runs act on it. After 10 s it closes the active window.</summary>
+    Private Class Answer
+        Public Text As String
+        Private ReadOnly _timer As New Timer With {.Interval = 100}
+        Private _ticks As Integer
+
+        Public Sub New(match As Func(Of Form, Boolean), act As Action(Of Form))
+            AddHandler _timer.Tick, Sub()
+                                        _ticks += 1
+                                        Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso match(x))
+                                        If f IsNot Nothing Then
+                                            _timer.Stop()
+                                            Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                            Text = If(message Is Nothing, f.Text, CStr(message.GetValue(f)))
+                                            act(f)
+                                        ElseIf _ticks > 100 Then
+                                            _timer.Stop()
+                                            If Form.ActiveForm IsNot EntryPoint.MainForm Then Form.ActiveForm?.Close()
+                                        End If
+                                    End Sub
+            _timer.Start()
+        End Sub
+
+        ''' <summary>The next message box: its text is kept and it is closed.</summary>
+        Public Shared Function Message() As Answer
+            Return New Answer(Function(f) f.GetType().Name = "MessageBoxForm", Sub(f) f.Close())
+        End Function
+    End Class
+
+    Private Shared Function Window(Of T As Form)(act As Action(Of T)) As Answer
+        Return New Answer(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T)))
+    End Function
+
+    ''' <summary>Opens the page of the tree node (PG01 or PG02) as a double-click does.</summary>
+    Private Shared Sub OpenPage(id As String)
+        Dim main As frmMain = EntryPoint.MainForm
+        Dim node As TreeNode = AllNodes(main.treeAP.Nodes).First(Function(n) TypeOf n Is LinkNode AndAlso DirectCast(n, LinkNode).MasterFileID.Trim = id)
+        main.treeAP.SelectedNode = node
+        GetType(frmMain).GetMethod("treeAP_NodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.treeAP, Nothing})
+    End Sub
+
+    Private Shared Function AllNodes(nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        Return nodes.Cast(Of TreeNode).SelectMany(Function(n) {n}.Concat(AllNodes(n.Nodes)))
+    End Function
+
+    Private Shared Function Node(id As String) As LinkNode
+        Return AllNodes(EntryPoint.MainForm.treeAP.Nodes).OfType(Of LinkNode).First(Function(n) n.MasterFileID.Trim = id)
+    End Function
+
+    Private Shared Function AddRow(table As String, ParamArray pairs As String()) As DataRow
+        Dim row As DataRow = StandIn.Store.Data.Tables(table).NewRow()
+        For i As Integer = 0 To pairs.Length - 2 Step 2
+            row(pairs(i)) = pairs(i + 1)
+        Next
+        StandIn.Store.Data.Tables(table).Rows.Add(row)
+        Return row
+    End Function
+
+    Private Shared Sub AddEmployee(district As String, ssn As String, last As String, Optional terminated As Boolean = False, Optional histLast As String = "")
+        AddRow("EMPLOYEE", "District", district, "Ssn", ssn, "ExtRef", ssn.Substring(3), "LastName", last, "FirstName", "PAT", "MiddleName", "Q",
+               "HistLastName", histLast, "EmpType", "CL", "TermFlag", If(terminated, "Y", "N"), "TermDate", If(terminated, "20261101", "00000000"),
+               "Gender", "F", "WorkLocation", "0100", "WorkArea", "555", "WorkNumber", "5550100")
+    End Sub
+
+    ''' <summary>A warrant of (district, number, SSN, paid CCYYMMDD) with paylines written as
+    ''' "01:0100001100=600,0165001100=400;02:0100001100=250".</summary>
+    Private Shared Sub AddWarrant(district As String, no As String, ssn As String, paid As String, paylines As String)
+        AddRow("WARRANT", "District", district, "Year", "27", "WarrantNo", no, "Ssn", ssn, "Name", "TEST, PAT Q", "Source", "R", "Status", "P",
+               "DatePaid", paid, "PeriodEnd", paid, "Gross", "0", "Net", "100.00", "Comment", "TEST PAY " & paid)
+        For Each pl In paylines.Split(";"c)
+            Dim seq = pl.Split(":"c)(0), splits = pl.Split(":"c)(1).Split(","c)
+            Dim total = splits.Sum(Function(s) CDec(s.Split("="c)(1)))
+            AddRow("WARRANT_PAYLINE", "District", district, "Year", "27", "WarrantNo", no, "Seq", seq, "PayType", "REG", "AdjGross", total.ToString("0.00"), "PlTotal", total.ToString("0.00"))
+            For i = 0 To splits.Length - 1
+                AddRow("WARRANT_PAYLINE_ACCOUNT", "District", district, "Year", "27", "WarrantNo", no, "PlSeq", seq, "AcctSeq", (i + 1).ToString("00"),
+                       "AcctClass", splits(i).Split("="c)(0), "Amount", splits(i).Split("="c)(1))
+            Next
+        Next
+    End Sub
+
+    ''' <summary>R13 and R14 for the warrant, as frmAddTrans sends them.</summary>
+    Private Shared Function LoadWarrant(district As String, no As String, code As String) As PayTransfer
+        Dim pt As New PayTransfer
+        Assert.True(pt.ValidateAdd(New PayTransfer.ValidateAddBuffer With {.District = district, .FiscalYear = "2027", .WarrantNo = no, .ProcessBen = "N",
+            .GenBenCredits = "N", .ForceRemap = "N", .TransCode = code, .TransYear = "2027", .ValidationType = PayTransfer.ValidateAddBuffer.ValType.Warrant}))
+        Assert.True(pt.GetWarrantAddRecords(New PayTransfer.GetWarrantAddBuffer With {.District = district, .FiscalYear = "2027", .WarrantNo = no}))
+        Return pt
+    End Function
+
+    ''' <summary>Sets payline split rows as the user types them (account, amount).</summary>
+    Private Shared Sub Split(pt As PayTransfer, payline As Integer, ParamArray accountAmounts As String())
+        Dim table = pt.WarrantData.PLAccountDataSet.Tables("Payline" & pt.WarrantData.PaylineData(payline).PLSeqNo)
+        For i = 0 To accountAmounts.Length \ 2 - 1
+            If i >= table.Rows.Count Then pt.AddRowToWarrantPayline(i + 1, payline)
+            table.Rows(i)("gAcct") = accountAmounts(2 * i)
+            table.Rows(i)("gAdjGross") = accountAmounts(2 * i + 1)
+        Next
+    End Sub
+
+    Private Shared Function Header(district As String, warrant As String) As DataRow
+        Return StandIn.Store.Data.Tables("GL_HEADER").Select("RefDist = '" & district & "' AND WarrantNo = '" & warrant & "'").SingleOrDefault()
+    End Function
+
+    Private Shared Function Lines(table As String, h As DataRow) As String()
+        Return StandIn.Store.Data.Tables(table).Select("RefDist = '" & h("RefDist").ToString & "' AND TransCode = '" & h("TransCode").ToString &
+            "' AND No = '" & h("No").ToString & "'", "Seq").Select(Function(r) r("AcctClass").ToString & "=" & r("Amount").ToString).ToArray()
+    End Function
+
+#End Region
+
+    <Fact>
+    Public Sub AddFromAWarrantSplitsThePaylineAndSavesANumberedTransferTheFundSearchFinds()
+        TestProgram.Run(Sub()
+                            AddWarrant("01", "00097001", "777000001", "20261030", "01:0100001100=1000")
+                            OpenPage("PG01")
+                            Dim saved As Answer = Nothing
+                            Window(Of frmAddTrans)(Sub(f)
+                                                       f.txtWarrNo.Text = "97001"
+                                                       Window(Of frmAddTransWarrant)(Sub(w)
+                                                                                         w.grdMain.SetCellValue(3, 0, "600")
+                                                                                         w.tsbAddAccount.PerformClick()
+                                                                                         w.grdMain.SetCellValue(2, 1, "0165001100")
+                                                                                         w.grdMain.SetCellValue(3, 1, "400")
+                                                                                         Window(Of frmAddTransPayTran)(Sub(p)
+                                                                                                                           saved = Answer.Message()
+                                                                                                                           p.tsbSave.PerformClick()
+                                                                                                                       End Sub)
+                                                                                         w.tsbProcess.PerformClick()
+                                                                                     End Sub)
+                                                       f.tsbProcess.PerformClick()
+                                                   End Sub)
+                            EntryPoint.MainForm.tsbAdd.PerformClick()
+
+                            Dim h = Header("01", "00097001")
+                            Assert.Equal("Transfer Number : " & h("No").ToString & " has been added.", saved.Text)
+                            Assert.Equal({"0165001100=400.00", "0100001100=-400.00"}, Lines("GL_DETAIL", h))
+                            Assert.Empty(Lines("GL_CONTROL", h))
+                            Assert.Equal(h("No").ToString, StandIn.Store.Data.Tables("ODOMETER").Select("District = '01' AND Code = 'TP'")(0)("LastNo").ToString)
+                            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is frmAddTrans OrElse TypeOf f Is frmAddTransWarrant)
+                            Dim search As New GlobalServerCalls.GLHeaderRecordData With {.District = "01", .Year = "27", .TransferLow = h("No").ToString,
+                                .TransferHigh = h("No").ToString, .TypeOfSearch = GlobalServerCalls.GLHeaderRecordData.SearchType.SingleFund,
+                                .ApprovalStatus = GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Both}
+                            GlobalServerCalls.GetGLHeaderRecords(search)
+                            Assert.Equal("00097001", search.WarrantNumbers.Single().Trim)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ProcessRefusesNoSourceBothSourcesAndAnUnknownWarrantWithTheFormsMessages()
+        TestProgram.Run(Sub()
+                            Dim f As New frmAddTrans(DATA_FORM_MODE.DATA_FORM_ADD_NEW_MODE, Node("PG01"), FundModes.SingleFund)
+                            f.Show()
+                            Try
+                                Dim said As New List(Of String)
+                                For Each source In {({"", ""}), ({"97002", "101"}), ({"97999", ""})}
+                                    f.txtWarrNo.Text = source(0)
+                                    f.txtTransNo.Text = source(1)
+                                    Dim message = Answer.Message()
+                                    f.tsbProcess.PerformClick()
+                                    said.Add(message.Text)
+                                Next
+                                Assert.Equal({"You must enter a warrant number or a transfer number to copy.",
+                                              "You can only enter either warrant number or a transfer number to copy.",
+                                              "Error: Warrant 00097999 not found."}, said)
+                                Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(x) TypeOf x Is frmAddTransWarrant)
+                            Finally
+                                f.Close()
+                            End Try
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeLookupAndViewWarrantsReturnTheChosenWarrantToTheAddForm()
+        TestProgram.Run(Sub()
+                            AddEmployee("01", "777000003", "LOOKUPTEST")
+                            AddWarrant("01", "00097003", "777000003", "20261130", "01:0100001100=100")
+                            Dim f As New frmAddTrans(DATA_FORM_MODE.DATA_FORM_ADD_NEW_MODE, Node("PG01"), FundModes.SingleFund)
+                            f.Show()
+                            Try
+                                Window(Of frmEmployeeLookup)(Sub(l)
+                                                                 l.txtSSN.Text = "777000003"
+                                                                 l.tsbSearch.PerformClick()
+                                                                 Window(Of frmViewWarrants)(Sub(v)
+                                                                                                v.tsbView.PerformClick()
+                                                                                                v.tsbReturn.PerformClick()
+                                                                                            End Sub)
+                                                                 l.mnuViewWarrants.PerformClick()
+                                                             End Sub)
+                                f.btnEmpLookup.PerformClick()
+                                Assert.Equal("00097003", f.txtWarrNo.Text)
+                                Assert.True(f.btnWarrantGrid.Enabled)
+                                Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(x) TypeOf x Is frmEmployeeLookup OrElse TypeOf x Is frmViewWarrants)
+                            Finally
+                                f.Close()
+                            End Try
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeSearchMatchesSsnPatternExtRefOrNameAndTakesTerminatedOnlyWhenAsked()
+        TestProgram.Run(Sub()
+                            AddEmployee("01", "777000041", "SEARCHTEST")
+                            AddEmployee("01", "777000042", "OTHERNAME", histLast:="SEARCHTESTER")
+                            AddEmployee("01", "777000043", "SEARCHTEST", terminated:=True)
+                            Dim l As New frmEmployeeLookup With {._SuppressProgressForEmpSearch = True}
+                            Dim find = Function(category As frmEmployeeLookup.EMP_SEARCH_CATEGORY, value As String, flag As frmEmployeeLookup.EMP_TERM_FLAG)
+                                           Dim found = l.Search(New frmEmployeeLookup.EMPLOYEE_SEARCH_SPEC With {.District = "01", .FiscalYear = "27",
+                                               .SearchCategory = category, .Value = value, .TermFlag = flag, .SearchCoverage = frmEmployeeLookup.EMP_SEARCH_COVERAGE.Employees})
+                                           Return If(found, {}).Select(Function(e) e.SSN).ToArray()
+                                       End Function
+                            Assert.Equal({"777000042", "777000041"}, find(frmEmployeeLookup.EMP_SEARCH_CATEGORY.SearchByLastName, "searchtest", frmEmployeeLookup.EMP_TERM_FLAG.ActiveOnly))
+                            Assert.Equal(3, find(frmEmployeeLookup.EMP_SEARCH_CATEGORY.SearchBySSN, "7770000??", frmEmployeeLookup.EMP_TERM_FLAG.Both).Count(Function(s) s.StartsWith("77700004")))
+                            Assert.Equal({"777000043"}, find(frmEmployeeLookup.EMP_SEARCH_CATEGORY.SearchByExternalReference, "000043", frmEmployeeLookup.EMP_TERM_FLAG.TerminatedOnly))
+                            Assert.Empty(find(frmEmployeeLookup.EMP_SEARCH_CATEGORY.SearchByExternalReference, "000043", frmEmployeeLookup.EMP_TERM_FLAG.ActiveOnly))
+                            l.Dispose()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SearchWithAnEmptySsnBoxMarksTheBoxAndSendsNothing()
+        TestProgram.Run(Sub()
+                            Dim l As New frmEmployeeLookup
+                            l.Show()
+                            Try
+                                l.tsbSearch.PerformClick()
+                                Assert.Equal("Please type a SSN to search", l.ErrorProvider1.GetError(l.txtSSN))
+                                Assert.Equal(0, l.grdResults.RowCount)
+                            Finally
+                                l.Close()
+                            End Try
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ViewWarrantsListsTheEmployeesWarrantsPaidInTheRangeByDatePaid()
+        TestProgram.Run(Sub()
+                            AddWarrant("01", "00097052", "777000005", "20261130", "01:0100001100=100")
+                            AddWarrant("01", "00097051", "777000005", "20261015", "01:0100001100=100")
+                            AddWarrant("01", "00097053", "777000005", "20270115", "01:0100001100=100")
+                            Dim look = Function(fromDate As String, toDate As String)
+                                           Dim d As New GlobalServerCalls.WarrantLookupData With {.District = "01", .Year = "2027", .SSN = "777000005", .FromDate = fromDate, .ToDate = toDate}
+                                           GlobalServerCalls.CheckForWarrants(d)
+                                           Return d.Warrant_DataSet.Tables("Table1").Rows.Cast(Of DataRow).Select(Function(r) r("gWarrant").ToString).ToArray()
+                                       End Function
+                            Assert.Equal({"00097051", "00097052", "00097053"}, look("", ""))
+                            Assert.Equal({"00097052"}, look("11/01/2026", "12/31/2026"))
+                            Assert.Empty(look("02/01/2027", ""))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WarrantGridReShowsTheLastListAndReturnsThePickedWarrant()
+        TestProgram.Run(Sub()
+                            AddWarrant("01", "00097061", "777000006", "20261015", "01:0100001100=100")
+                            AddWarrant("01", "00097062", "777000006", "20261115", "01:0100001100=100")
+                            Dim d As New GlobalServerCalls.WarrantLookupData With {.District = "01", .Year = "2027", .SSN = "777000006"}
+                            GlobalServerCalls.CheckForWarrants(d)
+                            _Warrant_DataTable = d.Warrant_DataSet.Tables("Table1").Copy()
+                            Dim f As New frmAddTrans(DATA_FORM_MODE.DATA_FORM_ADD_NEW_MODE, Node("PG01"), FundModes.SingleFund)
+                            f.Show()
+                            Try
+                                Assert.True(f.btnWarrantGrid.Enabled)
+                                Dim shown As Integer
+                                Window(Of frmWarrantGrid)(Sub(g)
+                                                              shown = g.grdMain.RowCount
+                                                              g.grdMain.GoToRow(1)
+                                                              g.tsbReturn.PerformClick()
+                                                          End Sub)
+                                f.btnWarrantGrid.PerformClick()
+                                Assert.Equal(2, shown)
+                                Assert.Equal("00097062", f.txtWarrNo.Text)
+                            Finally
+                                f.Close()
+                            End Try
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SplitRefusesAnUnbalancedPaylineAndAPercentOver100WithTheFormsMessages()
+        TestProgram.Run(Sub()
+                            AddWarrant("01", "00097007", "777000007", "20261030", "01:0100001100=1000")
+                            Dim w As New frmAddTransWarrant(DATA_FORM_MODE.ADD_MODE, Node("PG01"), FundModes.SingleFund, LoadWarrant("01", "00097007", "TP"))
+                            w.Show()
+                            Try
+                                w.grdMain.SetCellValue(3, 0, "900")
+                                Dim unbalanced = Answer.Message()
+                                w.tsbProcess.PerformClick()
+                                Assert.Equal("The difference must be 0.", unbalanced.Text)
+
+                                w.grdMain.CurrentCell = w.grdMain(4, 0)
+                                w.grdMain.BeginEdit(True)
+                                w.grdMain.EditingControl.Text = "150"
+                                Dim percent = Answer.Message()
+                                w.grdMain.EndEdit()
+                                Assert.Equal("The percent cannot be greater than 100.", percent.Text)
+                                w.grdMain.CancelEdit()
+                                Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(x) TypeOf x Is frmAddTransPayTran)
+                                Assert.Null(Header("01", "00097007"))
+                            Finally
+                                w.Close()
+                            End Try
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NextPaylineAfterAddingAnAccountShowsThatPaylinesSplitsAndTotals()
+        TestProgram.Run(Sub()
+                            AddWarrant("01", "00097008", "777000008", "20261030", "01:0100001100=1000;02:0165001100=250")
+                            Dim w As New frmAddTransWarrant(DATA_FORM_MODE.ADD_MODE, Node("PG01"), FundModes.SingleFund, LoadWarrant("01", "00097008", "TP"))
+                            w.Show()
+                            Try
+                                w.tsbAddAccount.PerformClick()
+                                w.grdMain.SetCellValue(2, 1, "0165001100")
+                                w.grdMain.SetCellValue(3, 0, "700")
+                                w.grdMain.SetCellValue(3, 1, "300")
+                                w.tsbNextAccount.PerformClick()
+                                Assert.Equal("Payline 2 of 2", w.GroupBox3.Text)
+                                Assert.Equal(1, w.grdMain.RowCount)
+                                Assert.Equal("250.00", w.txtPLAdjGross.Text)
+                                Assert.Equal("0.00", w.txtDifference.Text)
+                                w.tsbPrevious.PerformClick()
+                                Assert.Equal(2, w.grdMain.RowCount)
+                            Finally
+                                w.Close()
+                            End Try
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReviewRefusesARowFromAnotherFundOnASingleFundAdd()
+        TestProgram.Run(Sub()
+                            AddWarrant("01", "00097009", "777000009", "20261030", "01:0100001100=1000")
+                            Dim pt = LoadWarrant("01", "00097009", "TP")
+                            Split(pt, 0, "0100001100", "500", "0165001100", "500")
+                            Assert.True(pt.ValidateAddFromWarrant())
+                            Dim p As New frmAddTransPayTran(DATA_FORM_MODE.ADD_MODE, Node("PG01"), FundModes.SingleFund, pt)
+                            p.Show()
+                            Try
+                                p.grdMain.SetCellValue(2, 1, "1353102200")
+                                Dim refused = Answer.Message()
+                                p.tsbSave.PerformClick()
+                                Assert.Equal("Row 2:  All funds must be the same on a single fund transfer.", refused.Text)
+                                Assert.Null(Header("01", "00097009"))
+                            Finally
+                                p.Close()
+                            End Try
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWithoutAnOdometerAsksForTheNumberRefusesAnEmptyOneAndUsesTheOneGiven()
+        TestProgram.Run(Sub()
+                            Assert.Empty(StandIn.Store.Data.Tables("ODOMETER").Select("District = '02' AND Code = 'TQ'"))
+                            AddWarrant("02", "00097010", "777000010", "20261130", "01:0100002100=800")
+                            Dim pt = LoadWarrant("02", "00097010", "TQ")
+                            Split(pt, 0, "0100002100", "500", "0165001100", "300")
+                            Assert.True(pt.ValidateAddFromWarrant())
+                            Dim p As New frmAddTransPayTran(DATA_FORM_MODE.ADD_MODE, Node("PG02"), FundModes.CrossFund, pt)
+                            p.Show()
+                            Try
+                                Dim empty As Answer = Nothing, added As Answer = Nothing
+                                Window(Of frmManualNumber)(Sub(m)
+                                                               empty = Answer.Message()
+                                                               m.btnOK.PerformClick()
+                                                               m.txtPONumber.Text = "7310"
+                                                               added = Answer.Message()
+                                                               m.btnOK.PerformClick()
+                                                           End Sub)
+                                p.tsbSave.PerformClick()
+                                Assert.Equal("A Transaction Number must be entered.", empty.Text)
+                                Assert.Equal("Transfer Number : 007310 has been added.", added.Text)
+                                Dim h = Header("02", "00097010")
+                                Assert.Equal({"TQ", "007310"}, {h("Code").ToString, h("No").ToString})
+                                Assert.Equal({"0165001100=300.00", "0100002100=-300.00"}, Lines("GL_DETAIL", h))
+                            Finally
+                                p.Close()
+                            End Try
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ServerOffsetsEachFundAndRefusesUnchangedSplitsAndATakenNumber()
+        TestProgram.Run(Sub()
+                            AddWarrant("01", "00097011", "777000011", "20261030", "01:0100002200=1000")
+                            Dim pt = LoadWarrant("01", "00097011", "TQ")
+                            Assert.False(pt.ValidateAddFromWarrant())
+                            Assert.Equal("Error: The account splits are unchanged; there is nothing to transfer.", pt.DBErrorMessage)
+
+                            Split(pt, 0, "0100002200", "600", "1353102200", "400")
+                            Assert.True(pt.ValidateAddFromWarrant())
+                            pt.BuildWarrantAccountDataSet()
+                            Dim rows = Function(ds As DataSet) ds.Tables("Table1").Rows.Cast(Of DataRow).Select(Function(r) r("gAccount").ToString.Trim & "=" & CDec(r("gDebit")) - CDec(r("gCredit"))).ToArray()
+                            Assert.Equal({"1353102200=400.00", "0100002200=-400.00"}, rows(pt.AccountDataAsDataset))
+                            Assert.Equal({"1300009110=-400.00", "0100009110=400.00"}, rows(pt.OffSetData_DataSet))
+
+                            Assert.False(pt.UpdateAddFromWarrant("TAKEN NUMBER", #12/1/2026#, "000201"))
+                            Assert.Equal("Error: Transfer number 000201 already exists.", pt.DBErrorMessage)
+                            Assert.Null(Header("01", "00097011"))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveOfMoreThan50RowsIsSentInBatchesAndStoresEveryRow()
+        TestProgram.Run(Sub()
+                            AddWarrant("01", "00097012", "777000012", "20261030", "01:0100001100=1000")
+                            Dim pt = LoadWarrant("01", "00097012", "TP")
+                            Split(pt, 0, "0100001100", "900", "0165001100", "100")
+                            Assert.True(pt.ValidateAddFromWarrant())
+                            pt.BuildWarrantAccountDataSet()
+                            Dim table = pt.AccountDataAsDataset.Tables("Table1")
+                            For i = 1 To 60
+                                pt.AddRowToDetailRecords(table.Rows.Count + 1, 1)
+                                Dim r = table.Rows(table.Rows.Count - 1)
+                                r("gAccount") = If(i Mod 2 = 0, "0100001100", "0165001100")
+                                r("gDebit") = If(i Mod 2 = 0, 1D, 0D)
+                                r("gCredit") = If(i Mod 2 = 0, 0D, 1D)
+                            Next
+                            Assert.True(pt.UpdateAddFromWarrant("SIXTY TWO ROWS", #12/1/2026#))
+                            Dim h = Header("01", "00097012")
+                            Assert.Equal(pt.AddedTransferNumber, h("No").ToString)
+                            Assert.Equal(62, Lines("GL_DETAIL", h).Length)
+                        End Sub)
+    End Sub
+
+End Class
