@@ -7,9 +7,30 @@ Imports System.Windows.Forms
 Namespace TELTANORSystem.GUI.Controls
 
     ' Text / FormattedText hold the account as displayed (with separators); ClipText is the stored
-    ' form without "-", "." and spaces. A text starting with "*" is a pseudo-code.
+    ' form without "-", "." and spaces. Typing "*" at the start of the box switches to pseudo-code
+    ' entry (Text is then the pseudo-code); typing it again, or ToggleAccountMode, switches back.
     Public Class TELTANORAccountClass
         Inherits TextBox
+
+        Private _pseudoMode As Boolean
+        Private _accountBackColor As Color
+
+        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+            If e.KeyChar = "*"c AndAlso SelectionStart = 0 Then
+                SetPseudoMode(Not _pseudoMode)
+                e.Handled = True
+                Return
+            End If
+            MyBase.OnKeyPress(e)
+        End Sub
+
+        ' Pseudo-code entry shows on the info back colour.
+        Friend Sub SetPseudoMode(value As Boolean)
+            If value = _pseudoMode Then Return
+            _pseudoMode = value
+            If value Then _accountBackColor = BackColor
+            BackColor = If(value, SystemColors.Info, _accountBackColor)
+        End Sub
 
         Public Property ClipText As String
             Get
@@ -28,7 +49,7 @@ Namespace TELTANORSystem.GUI.Controls
 
         Public ReadOnly Property PseudoMode As Boolean
             Get
-                Return If(Text, "").TrimStart().StartsWith("*")
+                Return _pseudoMode
             End Get
         End Property
 
@@ -42,10 +63,9 @@ Namespace TELTANORSystem.GUI.Controls
         Private _rowIndex As Integer
         Private _valueChanged As Boolean
 
-        ' Switches between pseudo-code entry ("*" in front) and account entry.
+        ' Switches between pseudo-code entry and account entry.
         Public Sub ToggleAccountMode()
-            Dim t As String = If(Text, "").TrimStart()
-            If t.StartsWith("*") Then Text = t.Substring(1) Else Text = "*" & t
+            SetPseudoMode(Not PseudoMode)
         End Sub
 
         Public Property EditingControlDataGridView As DataGridView Implements IDataGridViewEditingControl.EditingControlDataGridView
@@ -114,7 +134,9 @@ Namespace TELTANORSystem.GUI.Controls
             Return Text
         End Function
 
+        ' The editing control takes the focus, so the keys typed into the cell reach it.
         Public Sub PrepareEditingControlForEdit(selectAll As Boolean) Implements IDataGridViewEditingControl.PrepareEditingControlForEdit
+            Focus()
             If selectAll Then Me.SelectAll() Else SelectionStart = TextLength
         End Sub
 
@@ -158,6 +180,7 @@ Namespace TELTANORSystem.GUI.Controls
                 ctl.EditingControlDataGridView = DataGridView
                 ctl.EditingControlRowIndex = rowIndex
                 ctl.Text = If(initialFormattedValue, "").ToString()
+                ctl.SetPseudoMode(False)
                 ctl.ApplyCellStyleToEditingControl(dataGridViewCellStyle)
                 ctl.EditingControlValueChanged = False
             End If

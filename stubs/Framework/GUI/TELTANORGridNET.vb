@@ -282,7 +282,60 @@ Namespace TELTANORSystem.GUI.Controls
 
         Protected Overrides Sub OnCellEndEdit(e As DataGridViewCellEventArgs)
             _userEditing = False
+            If _keptCell IsNot Nothing AndAlso _keptCell.RowIndex = e.RowIndex AndAlso _keptCell.ColumnIndex = e.ColumnIndex Then
+                Dim kept As DataGridViewCell = _keptCell
+                _keptCell = Nothing
+                If Not Equals(kept.Value, _keptValue) Then kept.Value = _keptValue
+            End If
             MyBase.OnCellEndEdit(e)
+        End Sub
+
+        ' EndEdit from code commits the typed value without validating the cell again (as the
+        ' framework grid does), so a CellValidating handler may call it.
+        Private _endingEditInCode As Boolean
+
+        Public Shadows Function EndEdit() As Boolean
+            If _endingEditInCode Then Return True
+            _endingEditInCode = True
+            Try
+                Return MyBase.EndEdit()
+            Finally
+                _endingEditInCode = False
+            End Try
+        End Function
+
+        ' The value a CellValidating handler left in the cell or its editor (e.g. an account resolved
+        ' from a pseudo-code) is the one kept, as the framework grid commits the editor's value after
+        ' validation rather than the text that was validated.
+        Private _keptCell As DataGridViewCell
+        Private _keptValue As Object
+
+        Protected Overrides Sub OnCellValidating(e As DataGridViewCellValidatingEventArgs)
+            If _endingEditInCode Then Return
+            _keptCell = Nothing
+            MyBase.OnCellValidating(e)
+            If e.Cancel OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            Dim cell As DataGridViewCell = Rows(e.RowIndex).Cells(e.ColumnIndex)
+            Dim editor As IDataGridViewEditingControl = TryCast(EditingControl, IDataGridViewEditingControl)
+            If Not cell.IsInEditMode Then
+                _keptCell = cell : _keptValue = cell.Value
+            ElseIf editor IsNot Nothing AndAlso Not Equals(editor.GetEditingControlFormattedValue(DataGridViewDataErrorContexts.Commit), e.FormattedValue) Then
+                _keptCell = cell
+                _keptValue = cell.ParseFormattedValue(editor.GetEditingControlFormattedValue(DataGridViewDataErrorContexts.Commit), cell.InheritedStyle, Nothing, Nothing)
+            End If
+        End Sub
+
+        ' When a bound list is swapped for a shorter one, its position is brought into range once the
+        ' old rows are gone and before the grid moves to it (Mono's grid would fail on the old one).
+        Protected Overrides Sub OnRowsRemoved(e As DataGridViewRowsRemovedEventArgs)
+            MyBase.OnRowsRemoved(e)
+            If DataSource Is Nothing OrElse BindingContext Is Nothing Then Return
+            Dim cm As CurrencyManager = TryCast(BindingContext(DataSource, DataMember), CurrencyManager)
+            If cm Is Nothing OrElse cm.Count = 0 OrElse cm.Position < cm.Count Then Return
+            ' Set through the manager's protected listposition field: the Position setter would first
+            ' end the edit of the item at the old position, which the new list does not have.
+            Dim field As Reflection.FieldInfo = GetType(CurrencyManager).GetField("listposition", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If field IsNot Nothing Then field.SetValue(cm, cm.Count - 1)
         End Sub
 
         Protected Overrides Sub OnCellValueChanged(e As DataGridViewCellEventArgs)
