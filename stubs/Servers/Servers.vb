@@ -22,6 +22,7 @@ Namespace StandIn
             Try
                 Select Case UCase(If(req.Socket, ""))
                     Case "GL"
+                        If Updates.Commands.Contains(command) Then Updates.Handle(req, out) : Return out
                         If NoReplySteps.Contains(command & "/" & req.SubOpt) Then Return out
                         Select Case command
                             Case "36/01" : AppDates(req, out)
