@@ -1031,6 +1031,7 @@ Public Class PayTransfer
             End If
         Catch
         End Try
+        Return True
     End Function
 
     ''' <summary>

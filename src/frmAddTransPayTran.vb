@@ -874,7 +874,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
             'third update the payroll transfer 
             _CurrentRec.HeaderDescription = txtDescription.Text
             _CurrentRec.HeaderDate = dtpDate.ValueOnScreen
-            If _CurrentRec.UpdatePayrollTransfer(True, FundMode, TransferNumber) = False Then
+            If _CurrentRec.UpdatePayrollTransfer(True, FundMode, TransferNumber) = True Then
                 MsgBox("Transfer Number : " + TransferNumber + " has been added.", MsgBoxStyle.OkOnly, "Add Payroll Transfer")
                 _IsDirty = False
                 Me.Close()

@@ -176,9 +176,9 @@ Partial Public Class frmPayTrans
         _CurrentRec.HeaderDescription = txtDescription.Text
         _CurrentRec.HeaderDate = dtpDate.ValueOnScreen
 
-        ' A False result from UpdatePayrollTransfer is the success path; a True result means the
+        ' A True result from UpdatePayrollTransfer is the success path; a False result means the
         ' save failed and DBErrorMessage holds the text shown to the user.
-        If Not _CurrentRec.UpdatePayrollTransfer(False, FundMode, "") Then
+        If _CurrentRec.UpdatePayrollTransfer(False, FundMode, "") Then
             MsgBox("Transfer Number : " & _CurrentRec.TransferNumber & " has been updated.", MsgBoxStyle.OkOnly, "Payroll Transfer")
             _IsDirty = False
             Me.Close()
