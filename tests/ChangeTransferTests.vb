@@ -36,7 +36,7 @@ Public Class ChangeTransferTests
     End Sub
 
     <Fact>
-    Public Sub CellChecksRefuseADebitWithACreditAndAnUnknownAccountAndResolvePseudoCodes()
+    Public Sub CellChecksRefuseADebitWithACreditAndUnknownAccountsSkipTheCssfRangesAndResolvePseudoCodes()
         Dim no As String = NewTransfer("TP", "0100002200", "80.00", "0100002100", "-80.00")
         TestProgram.Run(Sub()
                             Dim frm As frmPayTrans = Inspect(FundModes.SingleFund, no)
@@ -47,6 +47,8 @@ Public Class ChangeTransferTests
                             Assert.Empty(AnswerMessages(Sub() EditCell(frm.grdMain, 1, 2, "CERTSAL", pseudo:=True)))
                             Assert.Equal("0100001100", frm.grdMain.GetCellValue(2, 1))
                             Assert.Equal("0100002200", frm.grdMain.GetCellValue(2, 0))
+                            Assert.Empty(AnswerMessages(Sub() EditCell(frm.grdMain, 0, 2, "0199999150")))
+                            Assert.Equal("0199999150", frm.grdMain.GetCellValue(2, 0))
                             CloseWithoutSaving(frm)
                         End Sub)
     End Sub
