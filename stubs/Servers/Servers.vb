@@ -35,6 +35,7 @@ Namespace StandIn
                             Case "59/01" : ReadLines(req, out, "GL_CONTROL")
                             Case "03/01" : ValidateAdd(req, out)
                             Case "03/02" : WarrantAddRecords(req, out)
+                            Case "04/03" : MergeTransfers(req, out)
                             Case Else : Unsupported(req, out)
                         End Select
                     Case Else
@@ -139,6 +140,7 @@ Namespace StandIn
             Dim recs As New List(Of String)
             For Each h As DataRow In TableRows("GL_HEADER").OrderBy(Function(r) Num(Col(r, "No"), 6))
                 If Col(h, "RefDist") <> district OrElse Col(h, "RefYear") <> year OrElse Not SameText(Col(h, "TransCode"), code) Then Continue For
+                If Col(h, "MergedInto").Trim() <> "" Then Continue For
                 Dim appDate As String = Col(h, "AppDate"), approved As Boolean = Not IsZeroDate(Col(h, "AppDate"))
                 Dim warrant As String = Col(h, "WarrantNo").Trim()
                 If Not InRange(Dt8(Col(h, "DateStamp")), f(3), f(4)) Then Continue For
@@ -200,6 +202,7 @@ Namespace StandIn
                                                                        SameText(Col(n, "Type"), code) AndAlso Num(Col(n, "RefNo"), 6) = no).ToList()
                         note.Delete()
                     Next
+                    ReleaseMerged(h)
                     h.Delete()
                     Save()
                 End If

@@ -29,7 +29,7 @@ Namespace StandIn
             "MODULE_SECURITY: UserName, App, Module, Flag",
             "USER_SETTING: UserName, App, Program, Section, Key, Value",
             "REPORT_PRESET: UserName, System, Program, Key1, Key2, Tag, Value",
-            "GL_HEADER: RefDist, RefYear, TransCode, No, Dist, Year, Code, Desc, DateStamp, AppDate, AppOprId, AppTime, AuditDate, AuditId, AuditTime, WarrantNo",
+            "GL_HEADER: RefDist, RefYear, TransCode, No, Dist, Year, Code, Desc, DateStamp, AppDate, AppOprId, AppTime, AuditDate, AuditId, AuditTime, WarrantNo, MergedInto",
             "GL_DETAIL: RefDist, RefYear, TransCode, No, Seq, DiNo, YrNo, AcctClass, Amount, Desc, ArFlag, MiscFlag",
             "GL_CONTROL: RefDist, RefYear, TransCode, No, Seq, DiNo, YrNo, AcctClass, Amount, Desc, ArFlag, MiscFlag",
             "ACCOUNT: District, Year, AcctClass, Description, Active",
