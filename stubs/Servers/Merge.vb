@@ -22,9 +22,8 @@ Namespace StandIn
             Dim p As String = If(req.Data, "").PadRight(270)
             Dim district As String = Dist2(Mid(p, 4, 3)), year As String = Yy(Mid(p, 7, 4)), code As String = Mid(p, 19, 2).Trim()
             Dim description As String = Mid(p, 221, 30).Trim()
-            Dim problem As String = Nothing
-            Dim sources As List(Of DataRow) = SelectTransfers(req.UserName, p, district, year, code, problem)
-            If problem Is Nothing Then problem = CheckDate(year, Mid(p, 11, 8))
+            Dim problem As String = CheckDate(year, Mid(p, 11, 8))
+            Dim sources As List(Of DataRow) = If(problem Is Nothing, SelectTransfers(req.UserName, p, district, year, code, problem), Nothing)
             If problem IsNot Nothing Then
                 out.Add(New ServerReply(req.Cmd, req.Opt, "04", problem))
                 Return

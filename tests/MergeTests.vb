@@ -1,0 +1,179 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports LORRALIN
+
+''' <summary>
+''' Merge pages PG03/PG04 (J25): uctlMerge validates through MergeTransfer (R29 "N"), frmMerge saves
+''' (R29 "Y"). Each test merges transfers of its own in district 02 (numbers 7xx).
+''' </summary>
+Public Class MergeTests
+
+    ''' <summary>Adds an unapproved (or approved) transfer with lines "T|O:account:amount" to the store.</summary>
+    Private Shared Sub AddTransfer(code As String, no As String, approved As Boolean, ParamArray lines As String())
+        TestProgram.Run(Sub()
+                            Dim data = StandIn.Store.Data
+                            Dim h = data.Tables("GL_HEADER").NewRow()
+                            For Each pair In {"RefDist=02", "Dist=02", "RefYear=27", "Year=27", "TransCode=" & code, "Code=" & code, "No=" & no,
+                                              "Desc=TEST " & no, "DateStamp=20261201", "AppDate=" & If(approved, "20261202", "")}
+                                h(pair.Split("="c)(0)) = pair.Split("="c)(1)
+                            Next
+                            data.Tables("GL_HEADER").Rows.Add(h)
+                            For i = 0 To lines.Length - 1
+                                Dim part = lines(i).Split(":"c)
+                                Dim l = data.Tables(If(part(0) = "O", "GL_CONTROL", "GL_DETAIL")).NewRow()
+                                For Each pair In {"RefDist=02", "DiNo=02", "RefYear=27", "YrNo=27", "TransCode=" & code, "No=" & no, "Seq=" & (i + 1),
+                                                  "AcctClass=" & part(1), "Amount=" & part(2), "Desc=LINE " & no}
+                                    l(pair.Split("="c)(0)) = pair.Split("="c)(1)
+                                Next
+                                l.Table.Rows.Add(l)
+                            Next
+                        End Sub)
+    End Sub
+
+    Private Shared Function Stored(table As String, filter As String) As DataRow()
+        Return StandIn.Store.Data.Tables(table).Select(filter)
+    End Function
+
+    ''' <summary>Sends R29 through MergeTransfer as uctlMerge and frmMerge fill it (district 02).</summary>
+    Private Shared Function Merge(code As String, numbers As String(), Optional summary As String = "D", Optional rangeStart As String = "",
+                                  Optional rangeEnd As String = "", Optional post As Boolean = False, Optional manualNo As String = "",
+                                  Optional day As Date = #12/15/2026#) As MergeTransfer
+        Return TestProgram.Run(Function()
+                                   Dim m As New MergeTransfer With {.District = "02", .UpdateDate = day, .TransType = code, .RangeStart = rangeStart, .RangeEnd = rangeEnd,
+                                       .SummaryFlag = summary, .TransNumber = numbers, .Description = "", .ManualTransNumber = manualNo,
+                                       .UpdateMode = If(post, MergeTransfer.UpdateModes.UpdateMode, MergeTransfer.UpdateModes.ValidateMode)}
+                                   m.UpdateTransfer()
+                                   Return m
+                               End Function)
+    End Function
+
+    ''' <summary>Runs action on the UI thread while a timer answers what it opens: message boxes are
+    ''' closed and their texts returned; frmManualNumber gets manualNumber and OK.</summary>
+    Private Shared Function Answering(action As Action, Optional manualNumber As String = Nothing) As List(Of String)
+        Return TestProgram.Run(Function()
+                                   Dim texts As New List(Of String)
+                                   Dim timer As New Timer With {.Interval = 100}
+                                   AddHandler timer.Tick, Sub()
+                                                              For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList()
+                                                                  Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                                                  If text IsNot Nothing Then
+                                                                      texts.Add(CStr(text.GetValue(f)))
+                                                                      f.DialogResult = DialogResult.OK
+                                                                  ElseIf TypeOf f Is frmManualNumber Then
+                                                                      DirectCast(f, frmManualNumber).txtPONumber.Text = manualNumber
+                                                                      DirectCast(f, frmManualNumber).btnOK.PerformClick()
+                                                                  End If
+                                                              Next
+                                                          End Sub
+                                   timer.Start()
+                                   Try
+                                       action()
+                                   Finally
+                                       timer.Dispose()
+                                   End Try
+                                   Return texts
+                               End Function)
+    End Function
+
+    ''' <summary>Fills a merge page as a user does and presses Add; returns the frmMerge it opens.</summary>
+    Private Shared Function OpenMerge(mode As FundModes, summary As String, ParamArray numbers As String()) As frmMerge
+        Return TestProgram.Run(Function()
+                                   Dim host As New Form
+                                   Dim page As New uctlMerge(mode)
+                                   page.CallingLinkNode = LinkNode.RetrieveAll(EntryPoint.GLSocketProxy).First(Function(n) n.MasterFileID = If(mode = FundModes.SingleFund, "PG03", "PG04"))
+                                   host.Controls.Add(page)
+                                   host.Show()
+                                   page.cboDistrict.SelectedValue = "02"
+                                   page.cboSummType.SelectedValue = summary
+                                   For i = 0 To numbers.Length - 1
+                                       page.Controls.Find("txtTranNum" & (i + 1), True)(0).Text = numbers(i)
+                                   Next
+                                   Assert.Empty(Answering(Sub() page.ValidateData()))
+                                   host.Close()
+                                   Return Application.OpenForms.OfType(Of frmMerge)().Last()
+                               End Function)
+    End Function
+
+    <Fact>
+    Public Sub MergeFromThePagePostsOneTransferWithTheSummedLinesAndTheSearchFindsIt()
+        AddTransfer("TP", "000711", False, "T:0100001100:40.00", "T:0100002100:-40.00")
+        AddTransfer("TP", "000712", False, "T:0100001100:60.00", "T:0100002200:-60.00")
+        Dim expected = (CInt(Stored("ODOMETER", "District = '02' AND Year = '27' AND Code = 'TP'")(0)("LastNo")) + 1).ToString("000000")
+
+        Dim form = OpenMerge(FundModes.SingleFund, "S", "711", "712")
+        Assert.Equal(3, TestProgram.Run(Function() form.grdMain.Rows.Count))
+        Assert.Equal(String.Format("{0:C}", 100), TestProgram.Run(Function() form.txtTotalDebits.Text))
+        Assert.Equal({expected}, Answering(Sub() form.tsbSave.PerformClick()))
+
+        Dim lines = Stored("GL_DETAIL", "RefDist = '02' AND TransCode = 'TP' AND No = '" & expected & "'")
+        Assert.Equal({"0100001100 100.00", "0100002100 -40.00", "0100002200 -60.00"}, lines.Select(Function(l) l("AcctClass") & " " & l("Amount")))
+        Assert.Equal(2, Stored("GL_HEADER", "RefDist = '02' AND MergedInto = '" & expected & "'").Length)
+        Dim search As New GlobalServerCalls.GLHeaderRecordData With {.District = "02", .Year = "27", .TransferLow = expected, .TransferHigh = "000799",
+            .TypeOfSearch = GlobalServerCalls.GLHeaderRecordData.SearchType.SingleFund, .ApprovalStatus = GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Unapproved}
+        TestProgram.Run(Function() GlobalServerCalls.GetGLHeaderRecords(search))
+        Assert.Contains(expected, search.Records.Select(Function(r) r.No))
+        Assert.DoesNotContain("000711", search.Records.Select(Function(r) r.No))
+    End Sub
+
+    <Fact>
+    Public Sub MergeIsRefusedWithTheServersTextWhenTheTransfersCannotBeMerged()
+        AddTransfer("TP", "000721", False, "T:0100001100:10.00", "T:0100002100:-10.00")
+        AddTransfer("TP", "000722", True, "T:0100001100:10.00", "T:0100002100:-10.00")
+        AddTransfer("TQ", "000723", False, "T:1153102200:10.00", "T:0100002100:-10.00")
+        AddTransfer("TP", "000724", False, "T:0100001100:10.00", "T:0100002100:-10.00")
+        Dim refused = Function(m As MergeTransfer) m.DBErrorMessage
+
+        Assert.Equal("Error: The transfer date must be in fiscal year 2027.", refused(Merge("TP", {"000721", "000724"}, day:=#7/1/2027#)))
+        Assert.Equal("Error: No transfers selected to merge.", refused(Merge("TP", Nothing)))
+        Assert.Equal("Error: Transfer 000729 not found.", refused(Merge("TP", {"000729", "000721"})))
+        Assert.Equal("Error: Transfer 000722 is approved and cannot be merged.", refused(Merge("TP", {"000722", "000721"})))
+        Assert.Equal("Error: Transfer 000723 is a TQ transfer, not TP.", refused(Merge("TP", {"000723", "000721"})))
+        Assert.Equal("Error: At least two unapproved transfers are needed to merge; 1 found.", refused(Merge("TQ", {"000723"})))
+        Assert.Equal("Error: Transfer 000722 already exists.", refused(Merge("TP", {"000721", "000724"}, post:=True, manualNo:="000722")))
+        Dim right = Stored("USER_SECURITY", "UserName = 'PAYADMIN' AND Id = 'PG02TP'")(0)
+        Dim kept = CStr(right("Data"))
+        right("Data") = kept.Substring(0, 10) & "N" & kept.Substring(11)
+        Try
+            Assert.Equal("Error: Merge Transaction Number is required.", refused(Merge("TP", {"000721", "000724"}, post:=True)))
+        Finally
+            right("Data") = kept
+        End Try
+        Assert.Equal("000725", Merge("TP", {"000721", "000724"}, post:=True, manualNo:="000725").TransactionNumber)
+        Assert.Equal("Error: Transfer 000721 was already merged into 000725.", refused(Merge("TP", {"000721", "000724"})))
+    End Sub
+
+    <Fact>
+    Public Sub DetailKeepsEveryLineAndSummaryOfARangeAddsUpEachAccountWithTheOffsets()
+        AddTransfer("TQ", "000731", False, "T:1153102200:10.00", "T:0100002100:-10.00", "O:0100009110:10.00", "O:1100009110:-10.00")
+        AddTransfer("TQ", "000732", True, "T:1153102200:99.00", "T:0100002100:-99.00")
+        AddTransfer("TQ", "000733", False, "T:1153102200:20.00", "T:0100002200:-20.00", "O:0100009110:20.00", "O:1100009110:-20.00")
+        Dim lines = Function(m As MergeTransfer) m.Accounts.Select(Function(a) a.AccountType & a.AccountClass.Trim & " " & a.DebitAmount.Trim & "/" & a.CreditAmount.Trim).ToArray()
+
+        Dim detail = Merge("TQ", {"000731", "000733"})
+        Assert.Equal({"T1153102200 10.00/", "T0100002100 /10.00", "T1153102200 20.00/", "T0100002200 /20.00",
+                      "O0100009110 10.00/", "O1100009110 /10.00", "O0100009110 20.00/", "O1100009110 /20.00"}, lines(detail))
+        Assert.Equal("TEST 000731", detail.Accounts(0).TransferDescription.Trim)
+        Assert.Equal("CASH - ADULT ED FUND", detail.Accounts(5).AccountDescription.Trim)
+        Assert.Equal({"T0100002100 /10.00", "T0100002200 /20.00", "T1153102200 30.00/", "O0100009110 30.00/", "O1100009110 /30.00"},
+                     lines(Merge("TQ", Nothing, "S", "000731", "000733")))
+    End Sub
+
+    <Fact>
+    Public Sub SaveRefusesUnbalancedLinesAndAsksForANumberWhereTheOdometerHasNone()
+        AddTransfer("TP", "000741", False, "T:0100003101:5.00", "O:0100009110:-5.00")
+        AddTransfer("TP", "000742", False, "T:0100001100:10.00", "T:0100002100:-10.00")
+        Dim unbalanced = OpenMerge(FundModes.SingleFund, "D", "741", "742")
+        Assert.Equal({"Debits and Credits must balance."}, Answering(Sub() unbalanced.tsbSave.PerformClick()))
+        Assert.True(TestProgram.Run(Function() unbalanced.Visible))
+        Assert.Equal("", Stored("GL_HEADER", "RefDist = '02' AND No = '000741'")(0)("MergedInto").ToString)
+        TestProgram.Run(Sub() unbalanced.Close())
+
+        AddTransfer("TQ", "000743", False, "T:1153102200:10.00", "T:0100002100:-10.00", "O:0100009110:10.00", "O:1100009110:-10.00")
+        AddTransfer("TQ", "000744", False, "T:1153102200:20.00", "T:0100002100:-20.00", "O:0100009110:20.00", "O:1100009110:-20.00")
+        Assert.Empty(Stored("ODOMETER", "District = '02' AND Code = 'TQ'"))
+        Dim form = OpenMerge(FundModes.CrossFund, "D", "743", "744")
+        Assert.Equal({"000745"}, Answering(Sub() form.tsbSave.PerformClick(), "745"))
+        Assert.Equal(4, Stored("GL_CONTROL", "RefDist = '02' AND TransCode = 'TQ' AND No = '000745'").Length)
+    End Sub
+
+End Class
