@@ -42,6 +42,7 @@ Namespace StandIn
                 For Each h As DataRow In TableRows("GL_HEADER")
                     If Col(h, "RefDist") <> district OrElse Col(h, "RefYear") <> Yy(fy) OrElse Not IsZeroDate(Col(h, "AppDate")) Then Continue For
                     If Not types.Any(Function(t) SameText(t, Col(h, "TransCode"))) Then Continue For
+                    If Col(h, "MergedInto").Trim() <> "" Then Continue For ' merged into another transfer
                     Dim no As String = Num(Col(h, "No"), 6)
                     If Mid(p, 14, 6).Trim() <> "" AndAlso no <> Num(Mid(p, 14, 6), 6) Then Continue For
                     If Not Between(Dt8(Col(h, "DateStamp")), Mid(p, 20, 10), Mid(p, 30, 10)) Then Continue For

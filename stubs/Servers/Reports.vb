@@ -34,7 +34,7 @@ Namespace StandIn
             Dim selected As List(Of DataRow) = TableRows("GL_HEADER").Where(Function(h) Col(h, "RefYear") = year AndAlso
                 SameText(Col(h, "TransCode"), code) AndAlso DistrictSelected(flags, Col(h, "RefDist")) AndAlso
                 Between(Dt8(Col(h, "DateStamp")), dateFrom, dateTo) AndAlso Between(Num(Col(h, "No"), 6), noFrom, noTo) AndAlso
-                Between(Dt8(Col(h, "AuditDate")), entFrom, entTo) AndAlso ApprovalMatches(h, approval)).
+                Between(Dt8(Col(h, "AuditDate")), entFrom, entTo) AndAlso ApprovalMatches(h, approval) AndAlso Col(h, "MergedInto").Trim() = "").
                 OrderBy(Function(h) SortKey(h, sort)).ThenBy(Function(h) Col(h, "RefDist")).ThenBy(Function(h) Num(Col(h, "No"), 6)).ToList()
 
             Dim jobNo As String = "J" & (TableRows("JOB").Select(Function(j) CInt(Val(Mid(Col(j, "JobNo"), 2)))).DefaultIfEmpty(0).Max() + 1).ToString("0000000")
