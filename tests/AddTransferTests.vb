@@ -160,6 +160,35 @@ Public Class AddTransferTests
     End Sub
 
     <Fact>
+    Public Sub CopyOfACrossFundTransferIsSavedUnderTheNextNumberWithAnOffsetPerFund()
+        TestProgram.Run(Sub()
+                            Dim key = {"RefDist", "01", "RefYear", "27", "TransCode", "TQ", "No", "000791"}
+                            Dim source = AddRow("GL_HEADER", key.Concat({"Dist", "01", "Year", "27", "Code", "TQ", "Desc", "COPY SOURCE", "DateStamp", "20261120"}).ToArray())
+                            AddRow("GL_DETAIL", key.Concat({"Seq", "1", "DiNo", "01", "YrNo", "27", "AcctClass", "1353102200", "Amount", "200.00"}).ToArray())
+                            AddRow("GL_DETAIL", key.Concat({"Seq", "2", "DiNo", "01", "YrNo", "27", "AcctClass", "0100002200", "Amount", "-200.00"}).ToArray())
+                            OpenPage("PG02")
+                            Dim saved As Answer = Nothing
+                            Window(Of frmAddTrans)(Sub(f)
+                                                       f.txtTransNo.Text = "791"
+                                                       Window(Of frmAddTransPayTran)(Sub(p)
+                                                                                         saved = Answer.Message()
+                                                                                         p.tsbSave.PerformClick()
+                                                                                     End Sub)
+                                                       f.tsbProcess.PerformClick()
+                                                   End Sub)
+                            EntryPoint.MainForm.tsbAdd.PerformClick()
+
+                            Dim no = StandIn.Store.Data.Tables("ODOMETER").Select("District = '01' AND Code = 'TQ'")(0)("LastNo").ToString
+                            Assert.Equal("Transfer Number : " & no & " has been added.", saved.Text)
+                            Dim h = StandIn.Store.Data.Tables("GL_HEADER").Select("RefDist = '01' AND TransCode = 'TQ' AND No = '" & no & "'").Single()
+                            Assert.Equal("COPY SOURCE", h("Desc").ToString)
+                            Assert.Equal({"1353102200=200.00", "0100002200=-200.00"}, Lines("GL_DETAIL", h))
+                            Assert.Equal({"1300009110=-200.00", "0100009110=200.00"}, Lines("GL_CONTROL", h))
+                            Assert.Equal({"1353102200=200.00", "0100002200=-200.00"}, Lines("GL_DETAIL", source))
+                        End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ProcessRefusesNoSourceBothSourcesAndAnUnknownWarrantWithTheFormsMessages()
         TestProgram.Run(Sub()
                             Dim f As New frmAddTrans(DATA_FORM_MODE.DATA_FORM_ADD_NEW_MODE, Node("PG01"), FundModes.SingleFund)
@@ -305,7 +334,7 @@ Public Class AddTransferTests
                                 w.grdMain.BeginEdit(True)
                                 w.grdMain.EditingControl.Text = "150"
                                 Dim percent = Answer.Message()
-                                w.grdMain.EndEdit()
+                                w.grdMain.CurrentCell = w.grdMain(3, 0)
                                 Assert.Equal("The percent cannot be greater than 100.", percent.Text)
                                 w.grdMain.CancelEdit()
                                 Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(x) TypeOf x Is frmAddTransPayTran)

@@ -22,6 +22,7 @@ Namespace StandIn
             Try
                 Select Case UCase(If(req.Socket, ""))
                     Case "GL"
+                        If Updates.Commands.Contains(command) Then Updates.Handle(req, out) : Return out
                         If NoReplySteps.Contains(command & "/" & req.SubOpt) Then Return out
                         Select Case command
                             Case "36/01" : AppDates(req, out)
@@ -40,6 +41,7 @@ Namespace StandIn
                             Case "03/03" : AddTransfer.WarrantTransfer(req, out)
                             Case "10/02" : AddTransfer.EmployeeWarrants(req, out)
                             Case "58/01" : ApprovalMaintenance(req, out)
+                            Case "04/03" : MergeTransfers(req, out)
                             Case Else : Unsupported(req, out)
                         End Select
                     Case "EMPSOCKET" : Personnel.Handle(req, out)
@@ -148,6 +150,7 @@ Namespace StandIn
             Dim recs As New List(Of String)
             For Each h As DataRow In TableRows("GL_HEADER").OrderBy(Function(r) Num(Col(r, "No"), 6))
                 If Col(h, "RefDist") <> district OrElse Col(h, "RefYear") <> year OrElse Not SameText(Col(h, "TransCode"), code) Then Continue For
+                If Col(h, "MergedInto").Trim() <> "" Then Continue For
                 Dim appDate As String = Col(h, "AppDate"), approved As Boolean = Not IsZeroDate(Col(h, "AppDate"))
                 Dim warrant As String = Col(h, "WarrantNo").Trim()
                 If Not InRange(Dt8(Col(h, "DateStamp")), f(3), f(4)) Then Continue For
@@ -209,6 +212,7 @@ Namespace StandIn
                                                                        SameText(Col(n, "Type"), code) AndAlso Num(Col(n, "RefNo"), 6) = no).ToList()
                         note.Delete()
                     Next
+                    ReleaseMerged(h)
                     h.Delete()
                     Save()
                 End If
