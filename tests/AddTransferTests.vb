@@ -11,63 +11,9 @@ Public Class AddTransferTests
 
 #Region " Helpers "
 
-    ''' <summary>Answers the next visible window that matches (from a timer started before the call
-    ''' that shows it modally): keeps its text and runs act on it. After 10 s it closes the active window.</summary>
-    Private Class Answer
-        Public Text As String
-        Private ReadOnly _timer As New Timer With {.Interval = 100}
-        Private _ticks As Integer
-
-        Public Sub New(match As Func(Of Form, Boolean), act As Action(Of Form))
-            AddHandler _timer.Tick, Sub()
-                                        _ticks += 1
-                                        Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso match(x))
-                                        If f IsNot Nothing Then
-                                            _timer.Stop()
-                                            Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                            Text = If(message Is Nothing, f.Text, CStr(message.GetValue(f)))
-                                            act(f)
-                                        ElseIf _ticks > 100 Then
-                                            _timer.Stop()
-                                            If Form.ActiveForm IsNot EntryPoint.MainForm Then Form.ActiveForm?.Close()
-                                        End If
-                                    End Sub
-            _timer.Start()
-        End Sub
-
-        ''' <summary>The next message box: its text is kept and it is closed.</summary>
-        Public Shared Function Message() As Answer
-            Return New Answer(Function(f) f.GetType().Name = "MessageBoxForm", Sub(f) f.Close())
-        End Function
-    End Class
-
+    ''' <summary>Answers the next window of type T (the last opened): runs act on it.</summary>
     Private Shared Function Window(Of T As Form)(act As Action(Of T)) As Answer
-        Return New Answer(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T)))
-    End Function
-
-    ''' <summary>Opens the page of the tree node (PG01 or PG02) as a double-click does.</summary>
-    Private Shared Sub OpenPage(id As String)
-        Dim main As frmMain = EntryPoint.MainForm
-        Dim node As TreeNode = AllNodes(main.treeAP.Nodes).First(Function(n) TypeOf n Is LinkNode AndAlso DirectCast(n, LinkNode).MasterFileID.Trim = id)
-        main.treeAP.SelectedNode = node
-        GetType(frmMain).GetMethod("treeAP_NodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.treeAP, Nothing})
-    End Sub
-
-    Private Shared Function AllNodes(nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
-        Return nodes.Cast(Of TreeNode).SelectMany(Function(n) {n}.Concat(AllNodes(n.Nodes)))
-    End Function
-
-    Private Shared Function Node(id As String) As LinkNode
-        Return AllNodes(EntryPoint.MainForm.treeAP.Nodes).OfType(Of LinkNode).First(Function(n) n.MasterFileID.Trim = id)
-    End Function
-
-    Private Shared Function AddRow(table As String, ParamArray pairs As String()) As DataRow
-        Dim row As DataRow = StandIn.Store.Data.Tables(table).NewRow()
-        For i As Integer = 0 To pairs.Length - 2 Step 2
-            row(pairs(i)) = pairs(i + 1)
-        Next
-        StandIn.Store.Data.Tables(table).Rows.Add(row)
-        Return row
+        Return New Answer(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T)), latest:=True)
     End Function
 
     Private Shared Sub AddEmployee(district As String, ssn As String, last As String, Optional terminated As Boolean = False, Optional histLast As String = "")
@@ -151,10 +97,7 @@ Public Class AddTransferTests
                             Assert.Empty(Lines("GL_CONTROL", h))
                             Assert.Equal(h("No").ToString, StandIn.Store.Data.Tables("ODOMETER").Select("District = '01' AND Code = 'TP'")(0)("LastNo").ToString)
                             Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is frmAddTrans OrElse TypeOf f Is frmAddTransWarrant)
-                            Dim search As New GlobalServerCalls.GLHeaderRecordData With {.District = "01", .Year = "27", .TransferLow = h("No").ToString,
-                                .TransferHigh = h("No").ToString, .TypeOfSearch = GlobalServerCalls.GLHeaderRecordData.SearchType.SingleFund,
-                                .ApprovalStatus = GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Both}
-                            GlobalServerCalls.GetGLHeaderRecords(search)
+                            Dim search = FundSearch("01", "27", h("No").ToString, h("No").ToString, GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Both)
                             Assert.Equal("00097001", search.WarrantNumbers.Single().Trim)
                         End Sub)
     End Sub
@@ -162,10 +105,9 @@ Public Class AddTransferTests
     <Fact>
     Public Sub CopyOfACrossFundTransferIsSavedUnderTheNextNumberWithAnOffsetPerFund()
         TestProgram.Run(Sub()
-                            Dim key = {"RefDist", "01", "RefYear", "27", "TransCode", "TQ", "No", "000791"}
-                            Dim source = AddRow("GL_HEADER", key.Concat({"Dist", "01", "Year", "27", "Code", "TQ", "Desc", "COPY SOURCE", "DateStamp", "20261120"}).ToArray())
-                            AddRow("GL_DETAIL", key.Concat({"Seq", "1", "DiNo", "01", "YrNo", "27", "AcctClass", "1353102200", "Amount", "200.00"}).ToArray())
-                            AddRow("GL_DETAIL", key.Concat({"Seq", "2", "DiNo", "01", "YrNo", "27", "AcctClass", "0100002200", "Amount", "-200.00"}).ToArray())
+                            Dim source = AddHeader("01", "27", "TQ", "000791", "Desc", "COPY SOURCE", "DateStamp", "20261120")
+                            AddLine(source, "GL_DETAIL", 1, "1353102200", "200.00")
+                            AddLine(source, "GL_DETAIL", 2, "0100002200", "-200.00")
                             OpenPage("PG02")
                             Dim saved As Answer = Nothing
                             Window(Of frmAddTrans)(Sub(f)

@@ -20,18 +20,15 @@ Public Class ApprovalTests
                                 Dim report = CloseModalWhenShown("Print Preview")
                                 f.tsbApprove.PerformClick()
 
-                                Assert.Contains("APPROVAL TRANSACTIONS", report())
-                                Assert.Contains("TQ - Payroll Transfer (Cross Fund)", report())
+                                Assert.Contains("APPROVAL TRANSACTIONS", report.Text)
+                                Assert.Contains("TQ - Payroll Transfer (Cross Fund)", report.Text)
                                 Assert.Equal("APPROVED", f.grdMain.GetCellValue(11, 1).ToString)
                                 Assert.Equal("PAYADMIN", tp("AppOprId").ToString)
                                 Assert.Equal(8, tq("AppDate").ToString.Length)
                                 f.tsbSearch.PerformClick()
                                 Assert.Equal(0, f.grdMain.RowCount)
 
-                                Dim search As New GlobalServerCalls.GLHeaderRecordData With {.District = "01", .Year = EntryPoint.MainForm.CurrentYear,
-                                    .TypeOfSearch = GlobalServerCalls.GLHeaderRecordData.SearchType.SingleFund, .TransferLow = "871", .TransferHigh = "871",
-                                    .ApprovalStatus = GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Approved}
-                                GlobalServerCalls.GetGLHeaderRecords(search)
+                                Dim search = FundSearch("01", EntryPoint.MainForm.CurrentYear, "871", "871", GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Approved)
                                 Assert.Equal("PAYADMIN", search.Records.Single().AppOprId.Trim)
                                 search.ApprovalStatus = GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Unapproved
                                 GlobalServerCalls.GetGLHeaderRecords(search)
@@ -97,7 +94,7 @@ Public Class ApprovalTests
                                 Dim message = CloseModalWhenShown("Payroll Transfers")
                                 f.tsbSearch.PerformClick()
 
-                                Assert.Equal("Payroll Transfers", message())
+                                Assert.Equal("Payroll Transfers", message.Text)
                                 Assert.Equal(98, f.grdMain.RowCount)
                                 Assert.Equal("880098", f.grdMain.GetCellValue(3, 97).ToString)
                             Finally
@@ -130,34 +127,25 @@ Public Class ApprovalTests
 
     ''' <summary>Adds an unapproved transfer header of the current year to the store.</summary>
     Private Function AddTransfer(district As String, code As String, no As String) As DataRow
-        Dim table = StandIn.Store.Data.Tables("GL_HEADER")
-        Dim year = EntryPoint.MainForm.CurrentYear
-        Return table.Rows.Add(district, year, code, no, district, year, code, "APPROVAL TEST " & no, "20261201", "", "", "", "20261201", "PAYADMIN", "120000", "")
+        Return AddHeader(district, EntryPoint.MainForm.CurrentYear, code, no, "Desc", "APPROVAL TEST " & no, "DateStamp", "20261201",
+                         "AppDate", "", "AppOprId", "", "AppTime", "", "AuditDate", "20261201", "AuditId", "PAYADMIN", "AuditTime", "120000", "WarrantNo", "")
     End Function
 
     ''' <summary>The approval form for the PG07 node, shown as the main window shows it but modeless.</summary>
     Private Function OpenForm() As frmApprovalMaint
-        Dim node = LinkNode.RetrieveAll(EntryPoint.GLSocketProxy).First(Function(n) n.MasterFileID.Trim = "PG07")
-        Dim f As New frmApprovalMaint(TELTANOREnumerations.DATA_FORM_MODE.DATA_FORM_SEARCH_MODE, node)
+        Dim f As New frmApprovalMaint(TELTANOREnumerations.DATA_FORM_MODE.DATA_FORM_SEARCH_MODE, ListedNode("PG07"))
         f.Show()
         Return f
     End Function
 
-    ''' <summary>Closes the next modal window with a caption starting with caption; the function gives
-    ''' its text box text (or its caption when it has none).</summary>
-    Private Function CloseModalWhenShown(caption As String) As Func(Of String)
-        Dim seen As String = Nothing
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(w) w.Modal AndAlso w.Text.StartsWith(caption))
-                                   If dialog Is Nothing Then Exit Sub
-                                   timer.Stop()
-                                   Dim box = dialog.Controls.OfType(Of TextBox).FirstOrDefault()
-                                   seen = If(box Is Nothing, dialog.Text, box.Text)
-                                   dialog.Close()
-                               End Sub
-        timer.Start()
-        Return Function() seen
+    ''' <summary>Closes the next modal window with a caption starting with caption; its Text is its
+    ''' text box's text (or its caption when it has none).</summary>
+    Private Function CloseModalWhenShown(caption As String) As Answer
+        Return New Answer(Function(w) w.Modal AndAlso w.Text.StartsWith(caption), Sub(w) w.Close(),
+                          textOf:=Function(w)
+                                      Dim box = w.Controls.OfType(Of TextBox).FirstOrDefault()
+                                      Return If(box Is Nothing, w.Text, box.Text)
+                                  End Function)
     End Function
 
 #End Region

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports LORRALIN
 Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
@@ -146,22 +145,13 @@ Public Class ChangeTransferTests
                                        _nextNo += 1
                                        no = _nextNo.ToString("000000")
                                    Loop While StoredHeader(code, no) IsNot Nothing
-                                   Dim key As String() = {"RefDist", "01", "RefYear", "27", "TransCode", code, "No", no}
-                                   AddRow("GL_HEADER", key.Concat({"Dist", "01", "Year", "27", "Code", code, "Desc", "TEST TRANSFER " & no, "DateStamp", "20261120",
-                                                        "AppDate", appDate, "AuditDate", "20261120", "AuditId", "PAYADMIN", "AuditTime", "141500"}).ToArray())
-                                   AddRow("GL_DETAIL", key.Concat({"Seq", "1", "DiNo", "01", "YrNo", "27", "AcctClass", acct1, "Amount", amt1, "Desc", "LINE 1"}).ToArray())
-                                   AddRow("GL_DETAIL", key.Concat({"Seq", "2", "DiNo", "01", "YrNo", "27", "AcctClass", acct2, "Amount", amt2, "Desc", "LINE 2"}).ToArray())
+                                   Dim header = AddHeader("01", "27", code, no, "Desc", "TEST TRANSFER " & no, "DateStamp", "20261120",
+                                                          "AppDate", appDate, "AuditDate", "20261120", "AuditId", "PAYADMIN", "AuditTime", "141500")
+                                   AddLine(header, "GL_DETAIL", 1, acct1, amt1, "Desc", "LINE 1")
+                                   AddLine(header, "GL_DETAIL", 2, acct2, amt2, "Desc", "LINE 2")
                                    Return no
                                End Function)
     End Function
-
-    Private Shared Sub AddRow(table As String, pairs As String())
-        Dim row As DataRow = StandIn.Store.Data.Tables(table).NewRow()
-        For i As Integer = 0 To pairs.Length - 2 Step 2
-            row(pairs(i)) = pairs(i + 1)
-        Next
-        StandIn.Store.Data.Tables(table).Rows.Add(row)
-    End Sub
 
     Private Shared Function StoredHeader(code As String, no As String) As DataRow
         Return StandIn.Store.Data.Tables("GL_HEADER").Select("TransCode = '" & code & "' AND No = '" & no & "' AND RefDist = '01'").FirstOrDefault()
@@ -182,7 +172,7 @@ Public Class ChangeTransferTests
         page.txtTranLow.Text = no
         page.txtTranHigh.Text = no
         page.PerformSearch()
-        Dim node As LinkNode = LinkNode.RetrieveAll(EntryPoint.GLSocketProxy).First(Function(n) n.MasterFileID.Trim() = If(mode = FundModes.SingleFund, "PG01", "PG02"))
+        Dim node As LinkNode = ListedNode(If(mode = FundModes.SingleFund, "PG01", "PG02"))
         page.CallingLinkNode = node
         Dim frm As New frmPayTrans(DATA_FORM_MODE.VIEW_MODE, node, mode, page)
         AddHandler frm.FormClosed, Sub() host.Close()
@@ -207,23 +197,11 @@ Public Class ChangeTransferTests
 
     ''' <summary>Runs a on the UI thread while each message box that opens is answered; returns their texts.</summary>
     Private Shared Function AnswerMessages(a As Action, Optional answer As DialogResult = DialogResult.OK) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible).ToList()
-                                       Dim text As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       seen.Add(If(text Is Nothing, box.Text, CStr(text.GetValue(box))))
-                                       box.DialogResult = answer
-                                   Next
-                               End Sub
-        timer.Start()
-        Try
-            a()
-        Finally
-            timer.Stop()
-            timer.Dispose()
-        End Try
-        Return seen
+        Return WhileAnswering(a, Function(f) IsMessageBox(f) AndAlso f.Visible,
+                              Sub(box, seen)
+                                  seen.Add(MessageBoxText(box, Function(b) b.Text))
+                                  box.DialogResult = answer
+                              End Sub)
     End Function
 
 #End Region

@@ -11,19 +11,6 @@ Public Class FundPageTests
 
 #Region " Helpers "
 
-    ''' <summary>Opens the page of the tree node (PG01 or PG02) as a double-click does.</summary>
-    Private Shared Function OpenPage(id As String) As uctlSingleFund
-        Dim main As frmMain = EntryPoint.MainForm
-        Dim node As LinkNode = AllNodes(main.treeAP.Nodes).OfType(Of LinkNode).First(Function(n) n.MasterFileID.Trim = id)
-        main.treeAP.SelectedNode = node
-        GetType(frmMain).GetMethod("treeAP_NodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.treeAP, Nothing})
-        Return If(id = "PG01", main.ctlSingleFund, main.ctlCrossFund)
-    End Function
-
-    Private Shared Function AllNodes(nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
-        Return nodes.Cast(Of TreeNode).SelectMany(Function(n) {n}.Concat(AllNodes(n.Nodes)))
-    End Function
-
     ''' <summary>Clears the page, fills the criteria and presses Retrieve Data; returns the grid's transfer numbers.</summary>
     Private Shared Function Search(page As uctlSingleFund, criteria As Action(Of uctlSingleFund)) As List(Of String)
         page.ClearScreen()
@@ -38,56 +25,6 @@ Public Class FundPageTests
 
     Private Shared Sub SelectRow(page As uctlSingleFund, tranNo As String)
         page.grdMain.GoToRow(TranNos(page).IndexOf(tranNo))
-    End Sub
-
-    ''' <summary>
-    ''' Answers the next window that matches: keeps its text and runs act on it (from a timer
-    ''' started before the call that shows it modally). After 10 seconds it closes the active window.
-    ''' </summary>
-    Private Class Answer
-        Public Text As String
-        Private ReadOnly _timer As New Timer With {.Interval = 100}
-        Private _ticks As Integer
-
-        Public Sub New(match As Func(Of Form, Boolean), act As Action(Of Form))
-            AddHandler _timer.Tick, Sub()
-                                        _ticks += 1
-                                        Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso match(x))
-                                        If f IsNot Nothing Then
-                                            _timer.Stop()
-                                            Text = AllText(f)
-                                            act(f)
-                                        ElseIf _ticks > 100 Then
-                                            _timer.Stop()
-                                            If Form.ActiveForm IsNot EntryPoint.MainForm Then Form.ActiveForm?.Close()
-                                        End If
-                                    End Sub
-            _timer.Start()
-        End Sub
-
-        Public Shared Function Button(caption As String) As Action(Of Form)
-            Return Sub(f) AllControls(f).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = caption).PerformClick()
-        End Function
-
-        ''' <summary>The window's labels and text boxes, or a message box's message (drawn, not a control).</summary>
-        Private Shared Function AllText(f As Form) As String
-            Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            If message IsNot Nothing Then Return CStr(message.GetValue(f))
-            Return String.Join(vbLf, AllControls(f).Where(Function(c) TypeOf c Is Label OrElse TypeOf c Is TextBoxBase).Select(Function(c) c.Text))
-        End Function
-
-        Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
-            Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
-        End Function
-    End Class
-
-    ''' <summary>Adds a store row from pairs of column name and value (a record of the test's own).</summary>
-    Private Shared Sub AddStoreRow(table As String, pairs As String())
-        Dim row As DataRow = StandIn.Store.Data.Tables(table).NewRow()
-        For i As Integer = 0 To pairs.Length - 2 Step 2
-            row(pairs(i)) = pairs(i + 1)
-        Next
-        StandIn.Store.Data.Tables(table).Rows.Add(row)
     End Sub
 
     Private Shared Function Titled(title As String) As Func(Of Form, Boolean)
@@ -323,11 +260,10 @@ Public Class FundPageTests
 
     <Fact>
     Public Sub DeleteAfterYesRemovesTheTransferAndItsLinesAndNoKeepsIt()
-        Dim key = {"RefDist", "01", "RefYear", "27", "TransCode", "TP", "No", "000090"}
         TestProgram.Run(Sub()
-                            AddStoreRow("GL_HEADER", key.Concat({"Dist", "01", "Year", "27", "Code", "TP", "Desc", "DELETE ME", "DateStamp", "20261201"}).ToArray())
-                            AddStoreRow("GL_DETAIL", key.Concat({"Seq", "1", "DiNo", "01", "YrNo", "27", "AcctClass", "0100001100", "Amount", "10.00"}).ToArray())
-                            AddStoreRow("GL_DETAIL", key.Concat({"Seq", "2", "DiNo", "01", "YrNo", "27", "AcctClass", "0100002100", "Amount", "-10.00"}).ToArray())
+                            Dim header = AddHeader("01", "27", "TP", "000090", "Desc", "DELETE ME", "DateStamp", "20261201")
+                            AddLine(header, "GL_DETAIL", 1, "0100001100", "10.00")
+                            AddLine(header, "GL_DETAIL", 2, "0100002100", "-10.00")
                             StandIn.Store.Save()
                             Dim page = OpenPage("PG01")
                             Dim find = Sub(p As uctlSingleFund)

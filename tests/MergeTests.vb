@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports LORRALIN
 
@@ -11,21 +10,10 @@ Public Class MergeTests
     ''' <summary>Adds an unapproved (or approved) transfer with lines "T|O:account:amount" to the store.</summary>
     Private Shared Sub AddTransfer(code As String, no As String, approved As Boolean, ParamArray lines As String())
         TestProgram.Run(Sub()
-                            Dim data = StandIn.Store.Data
-                            Dim h = data.Tables("GL_HEADER").NewRow()
-                            For Each pair In {"RefDist=02", "Dist=02", "RefYear=27", "Year=27", "TransCode=" & code, "Code=" & code, "No=" & no,
-                                              "Desc=TEST " & no, "DateStamp=20261201", "AppDate=" & If(approved, "20261202", "")}
-                                h(pair.Split("="c)(0)) = pair.Split("="c)(1)
-                            Next
-                            data.Tables("GL_HEADER").Rows.Add(h)
+                            Dim h = AddHeader("02", "27", code, no, "Desc", "TEST " & no, "DateStamp", "20261201", "AppDate", If(approved, "20261202", ""))
                             For i = 0 To lines.Length - 1
                                 Dim part = lines(i).Split(":"c)
-                                Dim l = data.Tables(If(part(0) = "O", "GL_CONTROL", "GL_DETAIL")).NewRow()
-                                For Each pair In {"RefDist=02", "DiNo=02", "RefYear=27", "YrNo=27", "TransCode=" & code, "No=" & no, "Seq=" & (i + 1),
-                                                  "AcctClass=" & part(1), "Amount=" & part(2), "Desc=LINE " & no}
-                                    l(pair.Split("="c)(0)) = pair.Split("="c)(1)
-                                Next
-                                l.Table.Rows.Add(l)
+                                AddLine(h, If(part(0) = "O", "GL_CONTROL", "GL_DETAIL"), i + 1, part(1), part(2), "Desc", "LINE " & no)
                             Next
                         End Sub)
     End Sub
@@ -50,29 +38,16 @@ Public Class MergeTests
     ''' <summary>Runs action on the UI thread while a timer answers what it opens: message boxes are
     ''' closed and their texts returned; frmManualNumber gets manualNumber and OK.</summary>
     Private Shared Function Answering(action As Action, Optional manualNumber As String = Nothing) As List(Of String)
-        Return TestProgram.Run(Function()
-                                   Dim texts As New List(Of String)
-                                   Dim timer As New Timer With {.Interval = 100}
-                                   AddHandler timer.Tick, Sub()
-                                                              For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList()
-                                                                  Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                                                  If text IsNot Nothing Then
-                                                                      texts.Add(CStr(text.GetValue(f)))
-                                                                      f.DialogResult = DialogResult.OK
-                                                                  ElseIf TypeOf f Is frmManualNumber Then
-                                                                      DirectCast(f, frmManualNumber).txtPONumber.Text = manualNumber
-                                                                      DirectCast(f, frmManualNumber).btnOK.PerformClick()
-                                                                  End If
-                                                              Next
-                                                          End Sub
-                                   timer.Start()
-                                   Try
-                                       action()
-                                   Finally
-                                       timer.Dispose()
-                                   End Try
-                                   Return texts
-                               End Function)
+        Return TestProgram.Run(Function() WhileAnswering(action, Function(x) x.Visible,
+                                                         Sub(f, texts)
+                                                             If IsMessageBox(f) Then
+                                                                 texts.Add(MessageBoxText(f))
+                                                                 f.DialogResult = DialogResult.OK
+                                                             ElseIf TypeOf f Is frmManualNumber Then
+                                                                 DirectCast(f, frmManualNumber).txtPONumber.Text = manualNumber
+                                                                 DirectCast(f, frmManualNumber).btnOK.PerformClick()
+                                                             End If
+                                                         End Sub, interval:=100))
     End Function
 
     ''' <summary>Fills a merge page as a user does and presses Add; returns the frmMerge it opens.</summary>
@@ -80,7 +55,7 @@ Public Class MergeTests
         Return TestProgram.Run(Function()
                                    Dim host As New Form
                                    Dim page As New uctlMerge(mode)
-                                   page.CallingLinkNode = LinkNode.RetrieveAll(EntryPoint.GLSocketProxy).First(Function(n) n.MasterFileID = If(mode = FundModes.SingleFund, "PG03", "PG04"))
+                                   page.CallingLinkNode = ListedNode(If(mode = FundModes.SingleFund, "PG03", "PG04"))
                                    host.Controls.Add(page)
                                    host.Show()
                                    page.cboDistrict.SelectedValue = "02"
@@ -108,9 +83,7 @@ Public Class MergeTests
         Dim lines = Stored("GL_DETAIL", "RefDist = '02' AND TransCode = 'TP' AND No = '" & expected & "'")
         Assert.Equal({"0100001100 100.00", "0100002100 -40.00", "0100002200 -60.00"}, lines.Select(Function(l) l("AcctClass") & " " & l("Amount")))
         Assert.Equal(2, Stored("GL_HEADER", "RefDist = '02' AND MergedInto = '" & expected & "'").Length)
-        Dim search As New GlobalServerCalls.GLHeaderRecordData With {.District = "02", .Year = "27", .TransferLow = expected, .TransferHigh = "000799",
-            .TypeOfSearch = GlobalServerCalls.GLHeaderRecordData.SearchType.SingleFund, .ApprovalStatus = GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Unapproved}
-        TestProgram.Run(Function() GlobalServerCalls.GetGLHeaderRecords(search))
+        Dim search = TestProgram.Run(Function() FundSearch("02", "27", expected, "000799", GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Unapproved))
         Assert.Contains(expected, search.Records.Select(Function(r) r.No))
         Assert.DoesNotContain("000711", search.Records.Select(Function(r) r.No))
     End Sub

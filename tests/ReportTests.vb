@@ -15,7 +15,7 @@ Public Class ReportTests
 
     ''' <summary>Opens the report the way frmMain's PG06 node does (call on the UI thread).</summary>
     Private Shared Function OpenFromNode() As frmTP0100
-        Dim node As LinkNode = LinkNode.RetrieveAll(EntryPoint.GLSocketProxy).First(Function(n) n.MasterFileID.Trim = "PG06")
+        Dim node As LinkNode = ListedNode("PG06")
         Dim req As New ReportRequest With {.Caller = EntryPoint.MainForm, .IsExternal = False, .ModID = "PG06", .RepName = node.ModuleTaskName.Trim}
         ReportLauncher.LaunchReport(EntryPoint.MainForm, node, req)
         Return DirectCast(ReportLauncher.CurrLaunchedReportsDictionary.First(Function(kv) kv.Key.Equals(req)).Value, frmTP0100)
@@ -41,23 +41,12 @@ Public Class ReportTests
 
     ''' <summary>Runs f on the UI thread, closing each modal dialog it opens; gives the dialogs' texts.</summary>
     Private Shared Function DialogsOf(f As Action) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim closer As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler closer.Tick, Sub()
-                                    For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                        Dim viewer As frmJobScriptViewer = TryCast(d, frmJobScriptViewer)
-                                        seen.Add(If(viewer IsNot Nothing, viewer.Text & vbLf & viewer.txtJobScript.Text,
-                                                 CStr(d.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(d))))
-                                        d.Close()
-                                    Next
-                                End Sub
-        closer.Start()
-        Try
-            f()
-        Finally
-            closer.Dispose()
-        End Try
-        Return seen
+        Return WhileAnswering(f, Function(x) x.Modal,
+                              Sub(d, seen)
+                                  Dim viewer As frmJobScriptViewer = TryCast(d, frmJobScriptViewer)
+                                  seen.Add(If(viewer IsNot Nothing, viewer.Text & vbLf & viewer.txtJobScript.Text, MessageBoxText(d)))
+                                  d.Close()
+                              End Sub)
     End Function
 
     ''' <summary>Makes the command-line dictionary as EntryPoint.main does for args, runs f, puts it back.</summary>
