@@ -1,4 +1,4 @@
-﻿#Region " Imports "
+#Region " Imports "
 Imports TELTANORSystem.TELTANORNetBase
 Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
 

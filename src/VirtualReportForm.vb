@@ -1,4 +1,4 @@
-﻿Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
+Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
 Imports TELTANORSystem.GUI
 Imports TELTANORSystem.GUI.Controls
 Imports TELTANORSystem.TELTANORNetBase

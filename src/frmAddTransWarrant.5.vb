@@ -1,5 +1,5 @@
 Imports TELTANORNetDatabases.clsDataAccess
-Imports QSSNETBase.clsStrings
+Imports TELTANORSystem.TELTANORNetBase.clsStrings
 Imports System.Data.SqlClient
 
 Partial Public Class frmAddTransWarrant

@@ -21,10 +21,15 @@ Public Module modGlobal
     ''' <summary>Shows the message in the first label of the form's status strip ("" clears it).</summary>
     Public Sub SetFormDisplayStatus(target As Control, Optional message As String = Nothing)
         If target Is Nothing Then Exit Sub
-        Dim frm As Control = If(target.FindForm(), target)
+        Dim frm As Control = target.FindForm()
+        If frm Is Nothing Then frm = target
         For Each ss As StatusStrip In frm.Controls.OfType(Of StatusStrip)()
             If ss.Items.Count > 0 Then
-                ss.Items(0).Text = If(message, "")
+                If message Is Nothing Then
+                    ss.Items(0).Text = ""
+                Else
+                    ss.Items(0).Text = message
+                End If
                 ss.Refresh()
                 Exit Sub
             End If
@@ -35,13 +40,15 @@ Public Module modGlobal
         ClearControl(frm)
     End Sub
 
-    ''' <summary>Empties the text boxes and date pickers inside ctl; lists and grids keep their rows.</summary>
+    ''' <summary>Empties the text boxes and date pickers and unticks the check boxes inside ctl; lists and grids keep their rows.</summary>
     Public Sub ClearControl(ctl As Control)
         For Each child As Control In ctl.Controls
             If TypeOf child Is TELTANORDateTimePicker2 Then
                 DirectCast(child, TELTANORDateTimePicker2).ClearDate()
             ElseIf TypeOf child Is TextBoxBase Then
                 DirectCast(child, TextBoxBase).Clear()
+            ElseIf TypeOf child Is CheckBox Then
+                DirectCast(child, CheckBox).Checked = False
             End If
             If child.HasChildren Then ClearControl(child)
         Next
@@ -71,7 +78,11 @@ Public Module modGlobal
     ''' <summary>Two-digit year to four digits (00-49 are 20xx).</summary>
     Public Function getFullYear(yy As String) As String
         Dim y As Integer = CInt(Val(yy))
-        If y < 100 Then y += If(y < 50, 2000, 1900)
+        If y < 50 Then
+            y += 2000
+        ElseIf y < 100 Then
+            y += 1900
+        End If
         Return y.ToString("0000")
     End Function
 
@@ -127,7 +138,13 @@ Public Module modGlobal
 
     ''' <summary>The number with precision decimals, right-aligned in length characters (no thousands separators unless flag).</summary>
     Public Function GetFormattedNumericValue(value As String, precision As Integer, length As Integer, flag As Boolean) As String
-        Dim fmt As String = If(flag, "#,##0", "0") & If(precision > 0, "." & New String("0"c, precision), "")
+        Dim fmt As String
+        If flag Then
+            fmt = "#,##0"
+        Else
+            fmt = "0"
+        End If
+        If precision > 0 Then fmt &= "." & New String("0"c, precision)
         Dim text As String = CDec(value).ToString(fmt)
         If length > 0 AndAlso text.Length < length Then text = text.PadLeft(length)
         Return text
@@ -196,7 +213,11 @@ Public Module modGlobal
         col.Width = width
         col.ReadOnly = isReadOnly
         col.Visible = visible
-        col.Resizable = If(resizable, DataGridViewTriState.True, DataGridViewTriState.False)
+        If resizable Then
+            col.Resizable = DataGridViewTriState.True
+        Else
+            col.Resizable = DataGridViewTriState.False
+        End If
         col.DefaultCellStyle.Alignment = cellAlign
         col.HeaderCell.Style.Alignment = headerAlign
         If isNumeric Then col.ValueType = GetType(Decimal)

@@ -240,8 +240,11 @@ Namespace TELTANORSystem.GUI.Controls
             Return v
         End Function
 
+        ' A cell whose editor is open gets the value in the editor too, so that EndEdit keeps it.
         Public Sub SetCellValue(col As Integer, row As Integer, value As Object)
-            Rows(row).Cells(col).Value = value
+            Dim cell As DataGridViewCell = Rows(row).Cells(col)
+            cell.Value = value
+            If cell.IsInEditMode Then EditingControl.Text = CStr(cell.FormattedValue)
         End Sub
 
         ' Writes the visible columns (headers, then rows) as tab-separated text to

@@ -1,5 +1,5 @@
 ' Stand-in (not the real product) for TELTANORSystem.GUI.Controls.TELTANORLabel: a Label that can
-' draw a dashed border.
+' draw a dashed border and, like Windows, shows text taller than its box.
 
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
@@ -59,6 +59,17 @@ Namespace TELTANORSystem.GUI.Controls
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
+            ' Mono leaves out text taller than the box; Windows draws it centred and clipped to the box.
+            Dim textHeight As Integer = TextRenderer.MeasureText(Text, Font).Height
+            If Text <> "" AndAlso textHeight > ClientSize.Height Then
+                Dim flags As TextFormatFlags = TextFormatFlags.VerticalCenter
+                If (TextAlign And (ContentAlignment.TopRight Or ContentAlignment.MiddleRight Or ContentAlignment.BottomRight)) <> 0 Then
+                    flags = flags Or TextFormatFlags.Right
+                ElseIf (TextAlign And (ContentAlignment.TopCenter Or ContentAlignment.MiddleCenter Or ContentAlignment.BottomCenter)) <> 0 Then
+                    flags = flags Or TextFormatFlags.HorizontalCenter
+                End If
+                TextRenderer.DrawText(e.Graphics, Text, Font, New Rectangle(0, (ClientSize.Height - textHeight) \ 2, ClientSize.Width, textHeight), ForeColor, flags)
+            End If
             If Not _willDrawBorder OrElse _borderDashStyle = DashStyle.Custom Then Return
             Using pen As New Pen(_borderColor, _borderWidth)
                 pen.DashStyle = _borderDashStyle

@@ -1,8 +1,8 @@
 ' Stand-in (not the real product) for framework namespaces that the project only imports and uses
 ' nothing from; each holds one small marker type so that its Imports statement resolves.
 
-Namespace QSSNETBase
-    ''' <summary>Imported as QSSNETBase.clsStrings; nothing in it is used.</summary>
+Namespace TELTANORSystem.TELTANORNetBase
+    ''' <summary>Imported as TELTANORSystem.TELTANORNetBase.clsStrings; nothing in it is used.</summary>
     Public NotInheritable Class clsStrings
         Private Sub New()
         End Sub
