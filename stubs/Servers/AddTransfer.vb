@@ -24,35 +24,22 @@ Namespace StandIn
 
         Private ReadOnly Stages As New Dictionary(Of String, AddStage)(StringComparer.OrdinalIgnoreCase)
 
-        Private Sub Reply(req As ServerRequest, out As List(Of ServerReply), status As String, info As String, Optional recSize As Integer = 0, Optional numRecs As Integer = 0)
-            out.Add(New ServerReply(req.Cmd, req.Opt, status, info, recSize, numRecs))
-        End Sub
-
 #Region "R08 10/02: warrants of an employee"
 
         ''' <summary>R08 10/02: the warrants of (district, fiscal year, SSN) paid in the date range, by date paid.</summary>
         Friend Sub EmployeeWarrants(req As ServerRequest, out As List(Of ServerReply))
-            Dim p As String = If(req.Data, "").PadRight(66)
+            Dim p As String = Payload(req, 66)
             Dim district As String = Mid(p, 1, 3), year As String = Mid(p, 4, 4), ssn As String = Num(Mid(p, 8, 9), 9)
             Dim fromDate As String = Ymd(Mid(p, 17, 10)), toDate As String = Ymd(Mid(p, 27, 10))
             Dim recs As New List(Of String)
             For Each w As DataRow In TableRows("WARRANT").Where(Function(r) Col(r, "District") = Dist2(district) AndAlso Col(r, "Year") = Yy(year) AndAlso
                                                                     Num(Col(r, "Ssn"), 9) = ssn).OrderBy(Function(r) Col(r, "DatePaid"))
-                Dim paid As String = Dt8(Col(w, "DatePaid"))
-                If (fromDate <> "" AndAlso String.CompareOrdinal(paid, fromDate) < 0) OrElse (toDate <> "" AndAlso String.CompareOrdinal(paid, toDate) > 0) Then Continue For
+                If Not InRange(Dt8(Col(w, "DatePaid")), fromDate, toDate) Then Continue For
                 recs.Add(Num(Col(w, "WarrantNo"), 8) & Txt(Mdy10(Col(w, "DatePaid")), 10) & Txt(Mdy10(Col(w, "PeriodEnd")), 10) & Txt(Col(w, "Status"), 1) &
                          RTxt(AmtText(Col(w, "Net")), 14) & Txt(Col(w, "Comment"), 30))
             Next
-            If recs.Count > 0 Then Reply(req, out, "02", String.Concat(recs), WarrantLineSize, recs.Count)
-            Reply(req, out, "03", "", WarrantLineSize, recs.Count)
+            RecordsThenDone(req, out, recs, WarrantLineSize, Integer.MaxValue)
         End Sub
-
-        ''' <summary>MM/DD/YYYY as CCYYMMDD ("" when blank).</summary>
-        Private Function Ymd(mdy As String) As String
-            Dim d As Date
-            If Not Date.TryParseExact(mdy.Trim(), "MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d) Then Return ""
-            Return d.ToString("yyyyMMdd")
-        End Function
 
 #End Region
 
@@ -61,7 +48,7 @@ Namespace StandIn
         ''' <summary>R15 03/03: mode L stages the payline splits, V returns the transfer (T) and offset (O)
         ''' lines, U (with S/C/D batches) creates the transfer. Every success is a "02" then "03".</summary>
         Friend Sub WarrantTransfer(req As ServerRequest, out As List(Of ServerReply))
-            Dim p As String = If(req.Data, "").PadRight(84)
+            Dim p As String = Payload(req, 84)
             Dim work As Servers.WarrantWork = Nothing
             If Not Servers.WorkAreas.TryGetValue(If(req.UserName, ""), work) OrElse work.District <> Dist2(Mid(p, 1, 3)) OrElse
                work.Year <> Yy(Mid(p, 4, 4)) OrElse work.WarrantNo <> Num(Mid(p, 8, 8), 8) Then
@@ -168,7 +155,7 @@ Namespace StandIn
         ''' account with the opposite amount. "" when all is well, else the message.</summary>
         Private Function ComputeOffsets(work As Servers.WarrantWork, lines As List(Of WorkLine), ByRef offsets As List(Of WorkLine)) As String
             offsets = New List(Of WorkLine)
-            For Each g In lines.GroupBy(Function(l) l.District & "|" & FundOf(l.District, work.Year, l.Account))
+            For Each g In lines.GroupBy(Function(l) l.District & "|" & FundPart(l.District, work.Year, l.Account))
                 Dim amount As Decimal = g.Sum(Function(l) l.Amount)
                 If amount = 0 Then Continue For
                 Dim district As String = g.First().District, fund As String = g.Key.Split("|"c)(1)
@@ -177,12 +164,6 @@ Namespace StandIn
                 offsets.Add(New WorkLine With {.District = district, .Type = "O", .Account = AccountKey(Col(offset, "AcctClass")), .Amount = -amount})
             Next
             Return ""
-        End Function
-
-        Private Function FundOf(district As String, year As String, account As String) As String
-            Dim d As DataRow = TableRows("DISTRICT").FirstOrDefault(Function(r) Col(r, "No") = district AndAlso Col(r, "YrNo") = year)
-            If d Is Nothing Then Return ""
-            Return Mid(account, CInt(Val(Col(d, "FundStart"))), CInt(Val(Col(d, "FundLength"))))
         End Function
 
         ''' <summary>The 96-character line: district, type, account, debit, credit.</summary>
@@ -208,8 +189,7 @@ Namespace StandIn
             Dim no As String = Mid(p, 19, 6).Trim()
             Dim odometer As DataRow = Nothing
             If no = "" Then
-                odometer = TableRows("ODOMETER").FirstOrDefault(Function(r) Col(r, "District") = district AndAlso Col(r, "Year") = year AndAlso
-                                                                    SameText(Col(r, "Code"), code) AndAlso SameText(Col(r, "Enabled"), "Y"))
+                odometer = FindOdometer(district, year, code)
                 If odometer Is Nothing Then Return OdometerNotFound
                 Dim nextNo As Integer = CInt(Val(Col(odometer, "LastNo")))
                 Do
@@ -235,11 +215,9 @@ Namespace StandIn
                            "AcctClass", l.Account, "Amount", l.Amount.ToString("0.00", Globalization.CultureInfo.InvariantCulture), "Desc", desc, "ArFlag", "", "MiscFlag", "")
                 Next
             Next
-            Dim d As DataRow = TableRows("DISTRICT").FirstOrDefault(Function(r) Col(r, "No") = district AndAlso Col(r, "YrNo") = year)
-            Dim actbal As String = If(d Is Nothing, "", Col(d, "ActbalFlag").Trim())
-            If approve AndAlso actbal <> "" AndAlso actbal <> "X" AndAlso actbal <> "N" Then
+            If approve AndAlso KeepsBalances(district, year) Then
                 For Each l As WorkLine In lines.Concat(offsets)
-                    PostBalance(l.District, year, l.Account, l.Amount, code, no, today)
+                    PostBalance(l.District, year, l.Account, l.Amount, code, no, "GL", today)
                 Next
             End If
             If odometer IsNot Nothing Then odometer("LastNo") = no
@@ -262,15 +240,6 @@ Namespace StandIn
             Save()
             Return no
         End Function
-
-        ''' <summary>Adds the amount to the account's balance and logs the posting.</summary>
-        Private Sub PostBalance(district As String, year As String, account As String, amount As Decimal, code As String, no As String, today As String)
-            Dim bal As DataRow = TableRows("ACCOUNT_BALANCE").FirstOrDefault(Function(r) Col(r, "District") = district AndAlso Col(r, "Year") = year AndAlso AccountKey(Col(r, "AcctClass")) = account)
-            If bal Is Nothing Then bal = AddRow("ACCOUNT_BALANCE", "District", district, "Year", year, "AcctClass", account, "Amount", "0")
-            bal("Amount") = (ParseAmt(Col(bal, "Amount")) + amount).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
-            AddRow("BALANCE_LOG", "District", district, "Year", year, "AcctClass", account, "Amount", amount.ToString("0.00", Globalization.CultureInfo.InvariantCulture),
-                   "RefType", code, "RefNo", no, "TransType", "GL", "PostDate", today)
-        End Sub
 
 #End Region
 

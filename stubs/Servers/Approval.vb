@@ -11,10 +11,10 @@ Namespace StandIn
 
         ''' <summary>R30 58/01: search or approve; 121-character records grouped by type, then "03".</summary>
         Friend Sub ApprovalMaintenance(req As ServerRequest, out As List(Of ServerReply))
-            Dim p As String = If(req.Data, "").PadRight(1577)
+            Dim p As String = Payload(req, 1577)
             Dim district As String = Dist2(Mid(p, 1, 3)), fy As String = Mid(p, 4, 4)
             If Not MayUseDistrict(req.UserName, district) Then
-                out.Add(New ServerReply(req.Cmd, req.Opt, "04", "Error: You are not authorized to approve transactions of district " & district & "."))
+                Reply(req, out, "04", "Error: You are not authorized to approve transactions of district " & district & ".")
                 Return
             End If
             Dim recs As New List(Of Tuple(Of String, String, String))   ' type, number, record
@@ -45,18 +45,13 @@ Namespace StandIn
                     If Col(h, "MergedInto").Trim() <> "" Then Continue For ' merged into another transfer
                     Dim no As String = Num(Col(h, "No"), 6)
                     If Mid(p, 14, 6).Trim() <> "" AndAlso no <> Num(Mid(p, 14, 6), 6) Then Continue For
-                    If Not Between(Dt8(Col(h, "DateStamp")), Mid(p, 20, 10), Mid(p, 30, 10)) Then Continue For
-                    If Not Between(Dt8(Col(h, "AuditDate")), Mid(p, 40, 10), Mid(p, 50, 10)) Then Continue For
+                    If Not InRange(Dt8(Col(h, "DateStamp")), Ymd(Mid(p, 20, 10)), Ymd(Mid(p, 30, 10))) Then Continue For
+                    If Not InRange(Dt8(Col(h, "AuditDate")), Ymd(Mid(p, 40, 10)), Ymd(Mid(p, 50, 10))) Then Continue For
                     If (Mid(p, 60, 6).Trim() <> "" AndAlso no < Num(Mid(p, 60, 6), 6)) OrElse (Mid(p, 66, 6).Trim() <> "" AndAlso no > Num(Mid(p, 66, 6), 6)) Then Continue For
                     recs.Add(Tuple.Create(Col(h, "TransCode").Trim(), no, ApprovalRecord(h, fy) & Space(30)))
                 Next
             End If
-            Dim sorted As List(Of String) = recs.OrderBy(Function(r) r.Item1, StringComparer.Ordinal).ThenBy(Function(r) r.Item2, StringComparer.Ordinal).Select(Function(r) r.Item3).ToList()
-            For i As Integer = 0 To sorted.Count - 1 Step 50
-                Dim part As List(Of String) = sorted.Skip(i).Take(50).ToList()
-                out.Add(New ServerReply(req.Cmd, req.Opt, "02", String.Concat(part), ApprovalSize, part.Count))
-            Next
-            out.Add(New ServerReply(req.Cmd, req.Opt, "03", "", ApprovalSize, sorted.Count))
+            RecordsThenDone(req, out, recs.OrderBy(Function(r) r.Item1, StringComparer.Ordinal).ThenBy(Function(r) r.Item2, StringComparer.Ordinal).Select(Function(r) r.Item3).ToList(), ApprovalSize)
         End Sub
 
         ''' <summary>The first 91 characters of a reply record: district, FY, number, type, entered, date, description, audit ID, approval date and ID.</summary>
@@ -64,17 +59,6 @@ Namespace StandIn
             Return Num(Col(h, "RefDist"), 3) & Txt(fy, 4) & Num(Col(h, "No"), 6) & Txt(Col(h, "TransCode"), 2) &
                 Txt(Mdy10(Col(h, "AuditDate")), 10) & Txt(Mdy10(Col(h, "DateStamp")), 10) & Txt(Col(h, "Desc"), 30) &
                 Txt(Col(h, "AuditId"), 8) & Txt(Mdy10(Col(h, "AppDate")), 10) & Txt(Col(h, "AppOprId"), 8)
-        End Function
-
-        ''' <summary>A CCYYMMDD date inside an MM/dd/yyyy range; a blank bound is open.</summary>
-        Private Function Between(value As String, fromMdy As String, toMdy As String) As Boolean
-            Dim low As String = Ymd(fromMdy), high As String = Ymd(toMdy)
-            Return (low = "" OrElse String.CompareOrdinal(value, low) >= 0) AndAlso (high = "" OrElse String.CompareOrdinal(value, high) <= 0)
-        End Function
-
-        Private Function Ymd(mdy As String) As String
-            If mdy.Trim() = "" Then Return ""
-            Return Mid(mdy, 7, 4) & Mid(mdy, 1, 2) & Mid(mdy, 4, 2)
         End Function
 
         ''' <summary>The user's own district, or any with the ATUPDT multi-district right ("1" at 2).</summary>
@@ -106,15 +90,10 @@ Namespace StandIn
             h("AppDate") = If(fy Is Nothing, Date.Today.ToString("yyyyMMdd"), ApplicationDate(fy))
             h("AppOprId") = userName.ToUpperInvariant()
             h("AppTime") = Date.Now.ToString("HHmmss")
-            Dim d As DataRow = TableRows("DISTRICT").FirstOrDefault(Function(r) Col(r, "No") = Col(h, "RefDist") AndAlso Col(r, "YrNo") = Col(h, "RefYear"))
-            If d Is Nothing OrElse {"", "X", "N"}.Contains(Col(d, "ActbalFlag").Trim().ToUpperInvariant()) Then Return
+            If Not KeepsBalances(Col(h, "RefDist"), Col(h, "RefYear")) Then Return
             For Each line As DataRow In TransferLines("GL_DETAIL", h).Concat(TransferLines("GL_CONTROL", h))
-                Dim lDist As String = Dist2(Col(line, "DiNo")), lYear As String = Yy(Col(line, "YrNo")), acct As String = Col(line, "AcctClass").Trim()
-                Dim bal As DataRow = TableRows("ACCOUNT_BALANCE").FirstOrDefault(Function(b) Col(b, "District") = lDist AndAlso Col(b, "Year") = lYear AndAlso Col(b, "AcctClass") = acct)
-                If bal Is Nothing Then bal = AddRow("ACCOUNT_BALANCE", "District", lDist, "Year", lYear, "AcctClass", acct, "Amount", "0.00")
-                bal("Amount") = AmtText((ParseAmt(Col(bal, "Amount")) + ParseAmt(Col(line, "Amount"))).ToString(Globalization.CultureInfo.InvariantCulture))
-                AddRow("BALANCE_LOG", "District", lDist, "Year", lYear, "AcctClass", acct, "Amount", AmtText(Col(line, "Amount")),
-                       "RefType", Col(h, "TransCode").Trim(), "RefNo", Num(Col(h, "No"), 6), "TransType", "GL", "PostDate", Col(h, "AppDate"))
+                PostBalance(Dist2(Col(line, "DiNo")), Yy(Col(line, "YrNo")), AccountKey(Col(line, "AcctClass")), ParseAmt(Col(line, "Amount")),
+                            Col(h, "TransCode").Trim(), Num(Col(h, "No"), 6), "GL", Col(h, "AppDate"))
             Next
         End Sub
 

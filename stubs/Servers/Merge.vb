@@ -8,7 +8,6 @@ Namespace StandIn
     Friend Module Merge
 
         Friend Const NumberRequired As String = "Error: Merge Transaction Number is required."
-        Friend Const OdometerOff As String = "Error: Odometer NOT FOUND, auto-numbering is disabled.  Send manually assigned number."
 
         ''' <summary>One account line of the merge: type "T" (transfer account) or "O" (offset).</summary>
         Private Class MergeLine
@@ -19,25 +18,20 @@ Namespace StandIn
         ''' <summary>R29 04/03: payload of 270 characters (district 4-6, CCYY 7-10, date 11-18, code 19-20,
         ''' range 21-32, D/S 33, N/Y 34, manual number 35-40, 30 numbers 41-220, description 221-250).</summary>
         Friend Sub MergeTransfers(req As ServerRequest, out As List(Of ServerReply))
-            Dim p As String = If(req.Data, "").PadRight(270)
+            Dim p As String = Payload(req, 270)
             Dim district As String = Dist2(Mid(p, 4, 3)), year As String = Yy(Mid(p, 7, 4)), code As String = Mid(p, 19, 2).Trim()
             Dim description As String = Mid(p, 221, 30).Trim()
             Dim problem As String = CheckDate(year, Mid(p, 11, 8))
             Dim sources As List(Of DataRow) = If(problem Is Nothing, SelectTransfers(req.UserName, p, district, year, code, problem), Nothing)
             If problem IsNot Nothing Then
-                out.Add(New ServerReply(req.Cmd, req.Opt, "04", problem))
+                Reply(req, out, "04", problem)
                 Return
             End If
             If description = "" Then description = Col(sources(0), "Desc").Trim()
             Dim lines As List(Of MergeLine) = MergedLines(sources, Mid(p, 33, 1) = "S", description)
 
             If Mid(p, 34, 1) <> "Y" Then
-                Dim recs As List(Of String) = lines.Select(Function(l) LineText(l, year)).ToList()
-                For i As Integer = 0 To recs.Count - 1 Step 50
-                    Dim part As List(Of String) = recs.Skip(i).Take(50).ToList()
-                    out.Add(New ServerReply(req.Cmd, req.Opt, "02", String.Concat(part), 174, part.Count))
-                Next
-                out.Add(New ServerReply(req.Cmd, req.Opt, "03", "", 174, recs.Count))
+                RecordsThenDone(req, out, lines.Select(Function(l) LineText(l, year)).ToList(), 174)
                 Return
             End If
 
@@ -45,14 +39,13 @@ Namespace StandIn
             Dim no As String = Num(Mid(p, 35, 6), 6).Trim()
             If no = "" Then
                 If Mid(UserSecurity(req.UserName, "PG02" & code).PadRight(11), 11, 1) <> "E" Then problem = NumberRequired
-                odometer = TableRows("ODOMETER").FirstOrDefault(Function(o) Col(o, "District") = district AndAlso Col(o, "Year") = year AndAlso
-                                                                    SameText(Col(o, "Code"), code) AndAlso SameText(Col(o, "Enabled"), "Y"))
-                If problem Is Nothing AndAlso odometer Is Nothing Then problem = OdometerOff
+                odometer = FindOdometer(district, year, code)
+                If problem Is Nothing AndAlso odometer Is Nothing Then problem = OdometerNotFound
                 If problem Is Nothing Then no = Num(CStr(CInt(Val(Col(odometer, "LastNo"))) + 1), 6)
             End If
             If problem Is Nothing AndAlso FindHeader(district, year, code, no) IsNot Nothing Then problem = "Error: Transfer " & no & " already exists."
             If problem IsNot Nothing Then
-                out.Add(New ServerReply(req.Cmd, req.Opt, "04", problem))
+                Reply(req, out, "04", problem)
                 Return
             End If
 
@@ -72,8 +65,8 @@ Namespace StandIn
             Next
             If odometer IsNot Nothing Then odometer("LastNo") = no
             Save()
-            out.Add(New ServerReply(req.Cmd, req.Opt, "02", no, no.Length, 1))
-            out.Add(New ServerReply(req.Cmd, req.Opt, "03", ""))
+            Reply(req, out, "02", no, no.Length, 1)
+            Reply(req, out, "03", "")
         End Sub
 
         ''' <summary>Deleting a merged transfer gives its merged transfers back (R09).</summary>

@@ -12,20 +12,15 @@ Namespace StandIn
 
         ''' <summary>06/02: the notes kept for the key.</summary>
         Sub ListNotes(req As ServerRequest, out As List(Of ServerReply))
-            Dim p As String = If(req.Data, "").PadRight(28)
-            Dim recs As List(Of String) = NotesOf(Mid(p, 1, 2), Mid(p, 3, 2), Mid(p, 5, 4), Mid(p, 9, 20)).
-                Select(Function(n) Txt(Col(n, "NoteDate"), 8) & Txt(Col(n, "UserName"), 10) & Txt(Col(n, "Text"), 200)).ToList()
-            For i As Integer = 0 To recs.Count - 1 Step 50
-                Dim part As List(Of String) = recs.Skip(i).Take(50).ToList()
-                out.Add(New ServerReply(req.Cmd, req.Opt, "02", String.Concat(part), NoteRecordSize, part.Count))
-            Next
-            out.Add(New ServerReply(req.Cmd, req.Opt, "03", "", NoteRecordSize, recs.Count))
+            Dim p As String = Payload(req, 28)
+            RecordsThenDone(req, out, NotesOf(Mid(p, 1, 2), Mid(p, 3, 2), Mid(p, 5, 4), Mid(p, 9, 20)).
+                Select(Function(n) Txt(Col(n, "NoteDate"), 8) & Txt(Col(n, "UserName"), 10) & Txt(Col(n, "Text"), 200)).ToList(), NoteRecordSize)
         End Sub
 
         ''' <summary>06/03: adds the note for the user when the text is there, the user may add notes
         ''' of that type (GLNOTE + type, position 1 "2" or "3") and the transfer exists.</summary>
         Sub AddNote(req As ServerRequest, out As List(Of ServerReply))
-            Dim p As String = If(req.Data, "").PadRight(228)
+            Dim p As String = Payload(req, 228)
             Dim district As String = Dist2(Mid(p, 1, 2)), year As String = Yy(Mid(p, 3, 2))
             Dim type As String = Mid(p, 5, 4).Trim(), ref As String = Mid(p, 9, 20).Trim(), text As String = Mid(p, 29, 200).Trim()
             Dim err As String = ""
@@ -37,14 +32,14 @@ Namespace StandIn
                 err = "Error: Transfer " & type & " " & ref & " not found."
             End If
             If err <> "" Then
-                out.Add(New ServerReply(req.Cmd, req.Opt, "04", err))
+                Reply(req, out, "04", err)
                 Return
             End If
             Dim seq As Integer = NotesOf(district, year, type, ref).Select(Function(n) CInt(Val(Col(n, "Seq")))).DefaultIfEmpty(0).Max() + 1
             AddRow("NOTE", "District", district, "Year", year, "Type", type, "RefNo", ref, "Seq", seq.ToString(),
                    "Text", text, "UserName", req.UserName, "NoteDate", Date.Today.ToString("yyyyMMdd"))
             Save()
-            out.Add(New ServerReply(req.Cmd, req.Opt, "03", ""))
+            Reply(req, out, "03", "")
         End Sub
 
         ''' <summary>The notes of (district, year, type, reference) in note order.</summary>

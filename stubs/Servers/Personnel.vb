@@ -12,7 +12,7 @@ Namespace StandIn
             If req.Cmd & "/" & req.Opt = "02/01" Then
                 EmployeeSearch(req, out)
             Else
-                out.Add(New ServerReply(req.Cmd, req.Opt, "04", "Command " & req.Cmd & "/" & req.Opt & " is not supported by the stand-in personnel server."))
+                Reply(req, out, "04", "Command " & req.Cmd & "/" & req.Opt & " is not supported by the stand-in personnel server.")
             End If
         End Sub
 
@@ -20,7 +20,7 @@ Namespace StandIn
         ''' the external reference, or the start of the (or the former) last name; terminated ones
         ''' only with term flag "I" (both) or "O" (terminated only).</summary>
         Private Sub EmployeeSearch(req As ServerRequest, out As List(Of ServerReply))
-            Dim p As String = If(req.Data, "").PadRight(49)
+            Dim p As String = Payload(req, 49)
             Dim district As String = Dist2(Mid(p, 2, 2)), category As String = UCase(Mid(p, 4, 2))
             Dim value As String = Mid(p, 6, 40).Trim(), termFlag As String = UCase(Mid(p, 46, 1))
             Dim recs As New List(Of String)
@@ -31,8 +31,7 @@ Namespace StandIn
                 If Not Matches(e, category, value) Then Continue For
                 recs.Add(EmployeeRecord(e))
             Next
-            If recs.Count > 0 Then out.Add(New ServerReply(req.Cmd, req.Opt, "02", String.Concat(recs), EmpRecordSize, recs.Count))
-            out.Add(New ServerReply(req.Cmd, req.Opt, "03", "", EmpRecordSize, recs.Count))
+            RecordsThenDone(req, out, recs, EmpRecordSize, Integer.MaxValue)
         End Sub
 
         Private Function Matches(e As DataRow, category As String, value As String) As Boolean

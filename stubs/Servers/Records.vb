@@ -1,5 +1,7 @@
 ' Stand-in (not the real product): the field formats and GLDSYS record layouts (server-commands.md
 ' section 8) that the stand-in accounting (GL) server writes, and the store look-ups its commands share.
+Imports TELTANORSystem.Databases.GLDSYS
+
 Namespace StandIn
 
     Friend Module Records
@@ -9,7 +11,7 @@ Namespace StandIn
 
         ''' <summary>Left-aligned, blank-filled, cut to len.</summary>
         Function Txt(value As String, len As Integer) As String
-            Return If(value, "").PadRight(len).Substring(0, len)
+            Return RecordText.Txt(value, len)
         End Function
 
         ''' <summary>Right-aligned, blank-filled, cut to len.</summary>
@@ -72,23 +74,9 @@ Namespace StandIn
             Return If(negative, -amount, amount)
         End Function
 
-        ''' <summary>A 15-character record amount: sign ("-" or "0"), 11 digits, ".", 2 decimals.</summary>
-        Function Amt15(value As String) As String
-            Dim amount As Decimal = ParseAmt(value)
-            Return If(amount < 0, "-", "0") & Math.Abs(amount).ToString("00000000000.00", Globalization.CultureInfo.InvariantCulture)
-        End Function
-
         ''' <summary>A plain amount ("1250.00").</summary>
         Function AmtText(value As String) As String
             Return ParseAmt(value).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
-        End Function
-
-        ''' <summary>A zero-filled amount of len characters ("0001250.00").</summary>
-        Function AmtZero(value As String, len As Integer) As String
-            Dim amount As Decimal = ParseAmt(value)
-            Dim s As String = Math.Abs(amount).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
-            If amount < 0 Then Return "-" & s.PadLeft(len - 1, "0"c)
-            Return s.PadLeft(len, "0"c)
         End Function
 
         Function SameText(a As String, b As String) As Boolean
@@ -100,20 +88,31 @@ Namespace StandIn
             Mid(buffer, pos, len) = If(right, RTxt(value, len), Txt(value, len))
         End Sub
 
-        ''' <summary>D_GL_HEADER, 100 characters.</summary>
-        Function HeaderRecord(h As DataRow) As String
-            Return Num(Col(h, "RefDist"), 2) & Num(Col(h, "RefYear"), 2) & Txt(Col(h, "TransCode"), 2) & Num(Col(h, "No"), 6) &
-                Num(Col(h, "Dist"), 2) & Num(Col(h, "Year"), 2) & Txt(Col(h, "Code"), 2) & Txt(Col(h, "Desc"), 30) &
-                Dt8(Col(h, "DateStamp")) & Dt8(Col(h, "AppDate")) & Txt(Col(h, "AppOprId"), 8) & Time6(Col(h, "AppTime")) &
-                Dt8(Col(h, "AuditDate")) & Txt(Col(h, "AuditId"), 8) & Time6(Col(h, "AuditTime"))
+        ''' <summary>MM/DD/YYYY as CCYYMMDD ("" when blank).</summary>
+        Function Ymd(mdy As String) As String
+            If mdy.Trim() = "" Then Return ""
+            Return Mid(mdy, 7, 4) & Mid(mdy, 1, 2) & Mid(mdy, 4, 2)
         End Function
 
-        ''' <summary>D_GL_DETAIL / D_GL_CONTROL, 129 characters.</summary>
+        ''' <summary>Inclusive range test on equal-width text; an empty bound is open.</summary>
+        Function InRange(value As String, low As String, high As String) As Boolean
+            Return (low = "" OrElse String.CompareOrdinal(value, low.PadLeft(value.Length, "0"c)) >= 0) AndAlso
+                   (high = "" OrElse String.CompareOrdinal(value, high.PadLeft(value.Length, "0"c)) <= 0)
+        End Function
+
+        ''' <summary>D_GL_HEADER, 100 characters, in the layout of its AsString.</summary>
+        Function HeaderRecord(h As DataRow) As String
+            Return (New D_GL_HEADER With {.RefDist = Col(h, "RefDist"), .RefYear = Col(h, "RefYear"), .TransCode = Col(h, "TransCode"), .No = Col(h, "No"),
+                .Dist = Col(h, "Dist"), .Year = Col(h, "Year"), .Code = Col(h, "Code"), .Desc = Col(h, "Desc"), .DateStamp = RecordText.GetDte(Col(h, "DateStamp"), 1),
+                .AppDate = RecordText.GetDte(Col(h, "AppDate"), 1), .AppOprId = Col(h, "AppOprId"), .AppTime = CInt(Val(Col(h, "AppTime"))),
+                .AuditDate = RecordText.GetDte(Col(h, "AuditDate"), 1), .AuditId = Col(h, "AuditId"), .AuditTime = CInt(Val(Col(h, "AuditTime")))}).AsString("")
+        End Function
+
+        ''' <summary>D_GL_DETAIL / D_GL_CONTROL, 129 characters, in the layout of D_GL_DETAIL.AsString.</summary>
         Function LineRecord(line As DataRow, code As String) As String
-            Return Num(Col(line, "RefDist"), 2) & Num(Col(line, "RefYear"), 2) & Txt(Col(line, "TransCode"), 2) & Num(Col(line, "No"), 6) &
-                Txt(code, 2) & Num(Col(line, "DiNo"), 2) & Num(Col(line, "YrNo"), 2) & Num(Col(line, "Seq"), 4) &
-                Txt(Col(line, "AcctClass"), 60) & Amt15(Col(line, "Amount")) & Txt(Col(line, "Desc"), 30) &
-                Txt(Col(line, "ArFlag"), 1) & Txt(Col(line, "MiscFlag"), 1)
+            Return (New D_GL_DETAIL With {.RefDist = Col(line, "RefDist"), .RefYear = Col(line, "RefYear"), .TransCode = Col(line, "TransCode"), .No = Col(line, "No"),
+                .Code = code, .DiNo = Col(line, "DiNo"), .YrNo = Col(line, "YrNo"), .TransSeq = CInt(Val(Col(line, "Seq"))), .Acctclass = Col(line, "AcctClass"),
+                .Amount = ParseAmt(Col(line, "Amount")), .Desc = Col(line, "Desc"), .ArFlag = Col(line, "ArFlag"), .MiscFlag = Col(line, "MiscFlag")}).AsString("")
         End Function
 
         ''' <summary>The single-fund and cross-fund transfer codes: program option PGUPDT (the district's, else district 00).</summary>
@@ -145,6 +144,39 @@ Namespace StandIn
         Function TransferLines(table As String, h As DataRow) As List(Of DataRow)
             Return TableRows(table).Where(Function(l) IsTransfer(l, Col(h, "RefDist"), Col(h, "RefYear"), Col(h, "TransCode"), Col(h, "No"))).
                 OrderBy(Function(l) Val(Col(l, "Seq"))).ToList()
+        End Function
+
+        ''' <summary>The district's DISTRICT row for the fiscal year, or Nothing.</summary>
+        Function DistrictRow(district As String, year As String) As DataRow
+            Return TableRows("DISTRICT").FirstOrDefault(Function(r) Col(r, "No") = Dist2(district) AndAlso Col(r, "YrNo") = Yy(year))
+        End Function
+
+        ''' <summary>The fund part of an account class (stored form) in the district's account structure.</summary>
+        Function FundPart(district As String, year As String, account As String) As String
+            Dim d As DataRow = DistrictRow(district, year)
+            If d Is Nothing Then Return ""
+            Return Mid(account, CInt(Val(Col(d, "FundStart"))), CInt(Val(Col(d, "FundLength"))))
+        End Function
+
+        ''' <summary>True when the district keeps account balances for the year (ActbalFlag not blank, "X" or "N").</summary>
+        Function KeepsBalances(district As String, year As String) As Boolean
+            Dim d As DataRow = DistrictRow(district, year)
+            Return d IsNot Nothing AndAlso Not {"", "X", "N"}.Contains(Col(d, "ActbalFlag").Trim().ToUpperInvariant())
+        End Function
+
+        ''' <summary>Adds the amount to the balance of (district, year, account class in stored form) and logs the posting.</summary>
+        Sub PostBalance(district As String, year As String, account As String, amount As Decimal, refType As String, refNo As String, transType As String, postDate As String)
+            Dim bal As DataRow = TableRows("ACCOUNT_BALANCE").FirstOrDefault(Function(r) Col(r, "District") = district AndAlso Col(r, "Year") = year AndAlso AccountKey(Col(r, "AcctClass")) = account)
+            If bal Is Nothing Then bal = AddRow("ACCOUNT_BALANCE", "District", district, "Year", year, "AcctClass", account, "Amount", "0")
+            bal("Amount") = (ParseAmt(Col(bal, "Amount")) + amount).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+            AddRow("BALANCE_LOG", "District", district, "Year", year, "AcctClass", account, "Amount", amount.ToString("0.00", Globalization.CultureInfo.InvariantCulture),
+                   "RefType", refType, "RefNo", refNo, "TransType", transType, "PostDate", postDate)
+        End Sub
+
+        ''' <summary>The enabled odometer (transfer numbering) of (district, year, code), or Nothing.</summary>
+        Function FindOdometer(district As String, year As String, code As String) As DataRow
+            Return TableRows("ODOMETER").FirstOrDefault(Function(r) Col(r, "District") = district AndAlso Col(r, "Year") = year AndAlso
+                                                            SameText(Col(r, "Code"), code) AndAlso SameText(Col(r, "Enabled"), "Y"))
         End Function
 
         Function FindWarrant(district As String, year As String, warrantNo As String) As DataRow

@@ -15,12 +15,12 @@ Namespace StandIn
         ''' <summary>R32: script lines in one 03/01 "02" message, then the job number alone in a 03/00 "03"
         ''' message; an unknown job gets its script and a blank 03/00 "04" (the client's "Error launching Job!").</summary>
         Friend Sub SubmitJob(req As ServerRequest, out As List(Of ServerReply))
-            Dim p As String = If(req.Data, "").PadRight(254)
+            Dim p As String = Payload(req, 254)
             Dim jobId As String = Mid(p, 1, 38).Trim()
             Dim script As New List(Of String) From {jobId}
             If Not jobId.StartsWith("TP0100", StringComparison.OrdinalIgnoreCase) OrElse Mid(p, 73, 4) <> "0178" Then
                 script.Add("NO SUCH JOB OR BAD REQUEST: " & Mid(p, 1, 6).Trim())
-                out.Add(New ServerReply("03", "01", "02", ScriptText(script), ScriptWidth, script.Count))
+                Reply(req, out, "02", ScriptText(script), ScriptWidth, script.Count)
                 out.Add(New ServerReply("03", "00", "04", "", 0, 0))
                 Return
             End If
@@ -33,8 +33,8 @@ Namespace StandIn
 
             Dim selected As List(Of DataRow) = TableRows("GL_HEADER").Where(Function(h) Col(h, "RefYear") = year AndAlso
                 SameText(Col(h, "TransCode"), code) AndAlso DistrictSelected(flags, Col(h, "RefDist")) AndAlso
-                Between(Dt8(Col(h, "DateStamp")), dateFrom, dateTo) AndAlso Between(Num(Col(h, "No"), 6), noFrom, noTo) AndAlso
-                Between(Dt8(Col(h, "AuditDate")), entFrom, entTo) AndAlso ApprovalMatches(h, approval) AndAlso Col(h, "MergedInto").Trim() = "").
+                InRange(Dt8(Col(h, "DateStamp")), dateFrom, dateTo) AndAlso InRange(Num(Col(h, "No"), 6), noFrom, noTo) AndAlso
+                InRange(Dt8(Col(h, "AuditDate")), entFrom, entTo) AndAlso ApprovalMatches(h, approval) AndAlso Col(h, "MergedInto").Trim() = "").
                 OrderBy(Function(h) SortKey(h, sort)).ThenBy(Function(h) Col(h, "RefDist")).ThenBy(Function(h) Num(Col(h, "No"), 6)).ToList()
 
             Dim jobNo As String = "J" & (TableRows("JOB").Select(Function(j) CInt(Val(Mid(Col(j, "JobNo"), 2)))).DefaultIfEmpty(0).Max() + 1).ToString("0000000")
@@ -53,7 +53,7 @@ Namespace StandIn
                    "Submitted", Now.ToString("yyyyMMddHHmmss"), "Status", "DONE", "Output", outputName,
                    "Script", String.Join(vbLf, script.Concat({jobNo})))
             Save()
-            out.Add(New ServerReply("03", "01", "02", ScriptText(script), ScriptWidth, script.Count))
+            Reply(req, out, "02", ScriptText(script), ScriptWidth, script.Count)
             out.Add(New ServerReply("03", "00", "03", jobNo, jobNo.Length, 1))
         End Sub
 
@@ -72,12 +72,6 @@ Namespace StandIn
         Private Function DistrictSelected(flags As String, district As String) As Boolean
             Dim n As Integer = CInt(Val(district))
             Return n >= 1 AndAlso n <= 99 AndAlso Mid(flags, n, 1) = "Y"
-        End Function
-
-        ''' <summary>Inclusive range on equal-width text; an empty bound is open.</summary>
-        Private Function Between(value As String, low As String, high As String) As Boolean
-            Return (low = "" OrElse String.CompareOrdinal(value, low.PadLeft(value.Length, "0"c)) >= 0) AndAlso
-                   (high = "" OrElse String.CompareOrdinal(value, high.PadLeft(value.Length, "0"c)) <= 0)
         End Function
 
         ''' <summary>"1" approved only, "2" unapproved only, anything else all.</summary>
@@ -104,7 +98,7 @@ Namespace StandIn
             sb.AppendLine("FISCAL YEAR " & year & "  TRANS CODE " & code & "  FORMAT " & Mid(p, 253, 1) & "  SORT " & Mid(p, 252, 1) & "  TYPE " & Mid(p, 254, 1))
             If format = "1" Then
                 For Each district As IGrouping(Of String, DataRow) In selected.GroupBy(Function(h) Col(h, "RefDist")).OrderBy(Function(g) g.Key)
-                    Dim d As DataRow = TableRows("DISTRICT").FirstOrDefault(Function(r) Col(r, "No") = district.Key AndAlso Col(r, "YrNo") = year)
+                    Dim d As DataRow = DistrictRow(district.Key, year)
                     sb.AppendLine().AppendLine("DISTRICT " & district.Key & "  " & If(d Is Nothing, "", Col(d, "Name")))
                     For Each h As DataRow In district
                         TransferText(sb, h, TransferLines("GL_DETAIL", h))

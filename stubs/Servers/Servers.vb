@@ -59,14 +59,14 @@ Namespace StandIn
 
 #Region "Replies"
 
-        Private Sub Reply(req As ServerRequest, out As List(Of ServerReply), status As String, info As String, Optional recSize As Integer = 0, Optional numRecs As Integer = 0)
+        Friend Sub Reply(req As ServerRequest, out As List(Of ServerReply), status As String, info As String, Optional recSize As Integer = 0, Optional numRecs As Integer = 0)
             out.Add(New ServerReply(req.Cmd, req.Opt, status, info, recSize, numRecs))
         End Sub
 
-        ''' <summary>"02" messages of whole records (50 a message), then the final "03" with the record size.</summary>
-        Private Sub RecordsThenDone(req As ServerRequest, out As List(Of ServerReply), recs As List(Of String), size As Integer)
-            For i As Integer = 0 To recs.Count - 1 Step 50
-                Dim part As List(Of String) = recs.Skip(i).Take(50).ToList()
+        ''' <summary>"02" messages of whole records (50 a message unless perMessage says otherwise), then the final "03" with the record size.</summary>
+        Friend Sub RecordsThenDone(req As ServerRequest, out As List(Of ServerReply), recs As List(Of String), size As Integer, Optional perMessage As Integer = 50)
+            For i As Integer = 0 To recs.Count - 1 Step perMessage
+                Dim part As List(Of String) = recs.Skip(i).Take(perMessage).ToList()
                 Reply(req, out, "02", String.Concat(part), size, part.Count)
             Next
             Reply(req, out, "03", "", size, recs.Count)
@@ -77,7 +77,7 @@ Namespace StandIn
         End Sub
 
         ''' <summary>Pads the payload so fixed positions can be read with Mid.</summary>
-        Private Function Payload(req As ServerRequest, len As Integer) As String
+        Friend Function Payload(req As ServerRequest, len As Integer) As String
             Return If(req.Data, "").PadRight(len)
         End Function
 
@@ -165,12 +165,6 @@ Namespace StandIn
             Next
             RecordsThenDone(req, out, recs, HeaderSize + 8)
         End Sub
-
-        ''' <summary>Inclusive range test on equal-width text; an empty bound is open.</summary>
-        Private Function InRange(value As String, low As String, high As String) As Boolean
-            Return (low = "" OrElse String.CompareOrdinal(value, low.PadLeft(value.Length, "0"c)) >= 0) AndAlso
-                   (high = "" OrElse String.CompareOrdinal(value, high.PadLeft(value.Length, "0"c)) <= 0)
-        End Function
 
         Private Function DescriptionMatches(h As DataRow, text As String, searchDetail As Boolean) As Boolean
             If Col(h, "Desc").IndexOf(text, StringComparison.OrdinalIgnoreCase) >= 0 Then Return True

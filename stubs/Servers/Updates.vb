@@ -28,7 +28,7 @@ Namespace StandIn
             Public BalanceKey As String = ""
             Public Balances As New List(Of BALANCE_POST)
             Public BalanceError As String = ""
-            Public Controls As New List(Of D_GL_CONTROL)
+            Public Controls As New List(Of D_GL_DETAIL)      ' the D_GL_CONTROL records, laid out as D_GL_DETAIL
             Public ControlError As String = ""
         End Class
 
@@ -60,7 +60,7 @@ Namespace StandIn
                     Case "29/01/02" : p.BalanceError &= AddRecords(req, p.Balances, Function(s) New BALANCE_POST("Initialize").FromString(s, DataType), BALANCE_POST.GetSize(DataType))
                     Case "29/01/03" : PostBalances(req, out, p)
                     Case "59/02/01" : p.Controls.Clear() : p.ControlError = HeaderMissing(p)
-                    Case "59/02/02" : p.ControlError &= AddRecords(req, p.Controls, Function(s) New D_GL_CONTROL("Initialize").FromString(s, DataType), D_GL_CONTROL.GetSize(DataType))
+                    Case "59/02/02" : p.ControlError &= AddRecords(req, p.Controls, Function(s) New D_GL_DETAIL("Initialize").FromString(s, DataType), D_GL_CONTROL.GetSize(DataType))
                     Case "59/02/03" : ReplaceControls(req, out, p)
                     Case Else : Reply(req, out, "04", "Command " & streamStep & " is not supported by the stand-in server.")
                 End Select
@@ -78,15 +78,11 @@ Namespace StandIn
             End Try
         End Sub
 
-        Private Sub Reply(req As ServerRequest, out As List(Of ServerReply), status As String, info As String, Optional recSize As Integer = 0, Optional numRecs As Integer = 0)
-            out.Add(New ServerReply(req.Cmd, req.Opt, status, info, recSize, numRecs))
-        End Sub
-
 #Region "R06, R07, R17: pseudo-codes, CSSF option, next number"
 
         ''' <summary>R06 18/03: district(2) YY(2) pseudo-code(12) to an account class; one "00" message.</summary>
         Private Sub ResolvePseudoCode(req As ServerRequest, out As List(Of ServerReply))
-            Dim key As String = If(req.Data, "").PadRight(16)
+            Dim key As String = Payload(req, 16)
             Dim code As String = Mid(key, 5, 12).Trim()
             Dim row As DataRow = TableRows("PSEUDO_CODE").FirstOrDefault(Function(r) Col(r, "District") = Dist2(Mid(key, 1, 2)) AndAlso
                 Col(r, "Year") = Yy(Mid(key, 3, 2)) AndAlso SameText(Col(r, "Code"), code))
@@ -113,12 +109,11 @@ Namespace StandIn
 
         ''' <summary>R17 10/01: takes the next number of the odometer (district, year, code), passing numbers already used.</summary>
         Private Sub NextNumber(req As ServerRequest, out As List(Of ServerReply))
-            Dim p As String = If(req.Data, "").PadRight(30)
+            Dim p As String = Payload(req, 30)
             Dim district As String = Dist2(Mid(p, 1, 3)), year As String = Yy(Mid(p, 4, 4)), code As String = Mid(p, 8, 2).Trim()
-            Dim odometer As DataRow = TableRows("ODOMETER").FirstOrDefault(Function(r) Col(r, "District") = district AndAlso
-                Col(r, "Year") = year AndAlso SameText(Col(r, "Code"), code))
-            If odometer Is Nothing OrElse Not SameText(Col(odometer, "Enabled"), "Y") Then
-                Reply(req, out, "04", "Error: Odometer NOT FOUND, auto-numbering is disabled.  Send manually assigned number.")
+            Dim odometer As DataRow = FindOdometer(district, year, code)
+            If odometer Is Nothing Then
+                Reply(req, out, "04", OdometerNotFound)
                 Return
             End If
             Dim number As Integer = CInt(Val(Col(odometer, "LastNo")))
@@ -174,16 +169,8 @@ Namespace StandIn
                 recs.Add(Num(parts(0), 3) & Txt(Col(offset, "AcctClass").Trim(), 60) &
                          RTxt(AmtText(Math.Max(-net.Value, 0D).ToString(Invariant)), 16) & RTxt(AmtText(Math.Max(net.Value, 0D).ToString(Invariant)), 16))
             Next
-            If recs.Count > 0 Then Reply(req, out, "02", String.Concat(recs), OffsetLineSize, recs.Count)
-            Reply(req, out, "03", "", OffsetLineSize, recs.Count)
+            RecordsThenDone(req, out, recs, OffsetLineSize, Integer.MaxValue)
         End Sub
-
-        ''' <summary>The fund part of an account class (stored form) in the district's account structure.</summary>
-        Private Function FundPart(district As String, year As String, account As String) As String
-            Dim d As DataRow = TableRows("DISTRICT").FirstOrDefault(Function(r) Col(r, "No") = district AndAlso Col(r, "YrNo") = year)
-            If d Is Nothing Then Return ""
-            Return Mid(account, CInt(Val(Col(d, "FundStart"))), CInt(Val(Col(d, "FundLength"))))
-        End Function
 
 #End Region
 
@@ -202,7 +189,7 @@ Namespace StandIn
             Dim right As Integer = If(adds, 4, 6)
             If h.RefDist = "" OrElse h.RefYear = "" OrElse h.TransCode = "" OrElse Not IsNumeric(h.No) Then
                 p.HeaderError = "Error: The transfer header has no key."
-            ElseIf Not TableRows("DISTRICT").Any(Function(r) Col(r, "No") = Dist2(h.RefDist) AndAlso Col(r, "YrNo") = Yy(h.RefYear)) Then
+            ElseIf DistrictRow(h.RefDist, h.RefYear) Is Nothing Then
                 p.HeaderError = "Error: District " & h.RefDist & " has no fiscal year " & h.RefYear & "."
             ElseIf Mid(UserSecurity(req.UserName, "PG02" & h.TransCode).PadRight(right), right, 1) <> "Y" Then
                 p.HeaderError = "Error: You are not authorized to " & If(adds, "add", "change") & " " & h.TransCode & " transfers."
@@ -271,7 +258,7 @@ Namespace StandIn
 
         ''' <summary>True when the account's object part lies in a CSSF option range (accepted unchecked).</summary>
         Private Function InCssfRange(district As String, year As String, account As String) As Boolean
-            Dim d As DataRow = TableRows("DISTRICT").FirstOrDefault(Function(r) Col(r, "No") = Dist2(district) AndAlso Col(r, "YrNo") = Yy(year))
+            Dim d As DataRow = DistrictRow(district, year)
             Dim o As DataRow = TableRows("CSSF_OPTION").FirstOrDefault()
             If d Is Nothing OrElse o Is Nothing Then Return False
             Dim objectPart As String = Mid(Services.AccountKey(account), CInt(Val(Col(d, "ObjectStart"))), CInt(Val(Col(d, "ObjectLength"))))
@@ -297,24 +284,25 @@ Namespace StandIn
             End If
             row("Desc") = h.Desc.Trim()
             row("DateStamp") = DateText(h.DateStamp)
-            For Each line As DataRow In TransferLines("GL_DETAIL", row).Concat(TransferLines("GL_CONTROL", row)).ToList()
-                line.Delete()
-            Next
-            Dim seq As Integer = 0
-            For Each d As D_GL_DETAIL In p.Details
-                seq += 1
-                AddLine("GL_DETAIL", row, seq, d.DiNo, d.YrNo, d.Acctclass, d.Amount, d.Desc, d.ArFlag, d.MiscFlag)
-            Next
+            ReplaceLines("GL_CONTROL", row, New List(Of D_GL_DETAIL))
+            ReplaceLines("GL_DETAIL", row, p.Details)
             Save()
             p.Committed = True
             Reply(req, out, "03", "Transaction committed")
         End Sub
 
-        Private Sub AddLine(table As String, h As DataRow, seq As Integer, diNo As String, yrNo As String, account As String, amount As Double, desc As String, arFlag As String, miscFlag As String)
-            AddRow(table, "RefDist", Col(h, "RefDist"), "RefYear", Col(h, "RefYear"), "TransCode", Col(h, "TransCode"), "No", Col(h, "No"),
-                   "Seq", seq.ToString(), "DiNo", Dist2(If(diNo.Trim() = "", Col(h, "Dist"), diNo)), "YrNo", Yy(If(yrNo.Trim() = "", Col(h, "Year"), yrNo)),
-                   "AcctClass", Services.AccountKey(account), "Amount", AmtText(amount.ToString("0.00", Invariant)),
-                   "Desc", desc.Trim(), "ArFlag", arFlag.Trim(), "MiscFlag", miscFlag.Trim())
+        ''' <summary>Replaces the transfer's lines in table (GL_DETAIL, or GL_CONTROL for offsets) with the staged ones, numbered from 1.</summary>
+        Private Sub ReplaceLines(table As String, h As DataRow, lines As List(Of D_GL_DETAIL))
+            For Each line As DataRow In TransferLines(table, h).ToList()
+                line.Delete()
+            Next
+            For i As Integer = 0 To lines.Count - 1
+                Dim d As D_GL_DETAIL = lines(i)
+                AddRow(table, "RefDist", Col(h, "RefDist"), "RefYear", Col(h, "RefYear"), "TransCode", Col(h, "TransCode"), "No", Col(h, "No"),
+                       "Seq", (i + 1).ToString(), "DiNo", Dist2(If(d.DiNo.Trim() = "", Col(h, "Dist"), d.DiNo)), "YrNo", Yy(If(d.YrNo.Trim() = "", Col(h, "Year"), d.YrNo)),
+                       "AcctClass", Services.AccountKey(d.Acctclass), "Amount", AmtText(d.Amount.ToString("0.00", Invariant)),
+                       "Desc", d.Desc.Trim(), "ArFlag", d.ArFlag.Trim(), "MiscFlag", d.MiscFlag.Trim())
+            Next
         End Sub
 
         ''' <summary>R25 29/01/03: adds each posting to the account balance of (district, year, account)
@@ -330,15 +318,8 @@ Namespace StandIn
                 Return
             End If
             For Each b As BALANCE_POST In p.Balances
-                Dim district As String = Dist2(If(b.DiNo.Trim() = "", Mid(key, 1, 2), b.DiNo))
-                Dim account As String = Services.AccountKey(b.Acctclass)
-                Dim balance As DataRow = TableRows("ACCOUNT_BALANCE").FirstOrDefault(Function(r) Col(r, "District") = district AndAlso
-                    Col(r, "Year") = year AndAlso Services.AccountKey(Col(r, "AcctClass")) = account)
-                If balance Is Nothing Then balance = AddRow("ACCOUNT_BALANCE", "District", district, "Year", year, "AcctClass", account, "Amount", "0.00")
-                Dim amount As Decimal = CDec(Math.Round(b.ExpAmount, 2))
-                balance("Amount") = AmtText((ParseAmt(Col(balance, "Amount")) + amount).ToString(Invariant))
-                AddRow("BALANCE_LOG", "District", district, "Year", year, "AcctClass", account, "Amount", AmtText(amount.ToString(Invariant)),
-                       "RefType", b.RefType, "RefNo", Num(b.RefNo, 6), "TransType", b.TransType, "PostDate", Date.Today.ToString("yyyyMMdd"))
+                PostBalance(Dist2(If(b.DiNo.Trim() = "", Mid(key, 1, 2), b.DiNo)), year, Services.AccountKey(b.Acctclass), CDec(Math.Round(b.ExpAmount, 2)),
+                            b.RefType, Num(b.RefNo, 6), b.TransType, Date.Today.ToString("yyyyMMdd"))
             Next
             p.Balances.Clear()
             Save()
@@ -357,14 +338,7 @@ Namespace StandIn
                 Reply(req, out, "04", fault)
                 Return
             End If
-            For Each line As DataRow In TransferLines("GL_CONTROL", row).ToList()
-                line.Delete()
-            Next
-            Dim seq As Integer = 0
-            For Each c As D_GL_CONTROL In p.Controls
-                seq += 1
-                AddLine("GL_CONTROL", row, seq, c.DiNo, c.YrNo, c.Acctclass, c.Amount, c.Desc, c.ArFlag, c.MiscFlag)
-            Next
+            ReplaceLines("GL_CONTROL", row, p.Controls)
             p.Controls.Clear()
             Save()
             Reply(req, out, "03", "")

@@ -72,6 +72,15 @@ Namespace TELTANORSystem.Databases.GLDSYS
             Return If(negative, -n, n)
         End Function
 
+        ''' <summary>A T holding the fields of record that have the same names (D_GL_CONTROL and D_GL_DETAIL share all).</summary>
+        Friend Shared Function Copy(Of T As Structure)(record As ValueType) As T
+            Dim r As ValueType = New T
+            For Each f As Reflection.FieldInfo In GetType(T).GetFields()
+                f.SetValue(r, record.GetType().GetField(f.Name).GetValue(record))
+            Next
+            Return CType(r, T)
+        End Function
+
     End Class
 
     ''' <summary>A district in one fiscal year (XDS master file object, not a socket record).</summary>
@@ -232,28 +241,11 @@ Namespace TELTANORSystem.Databases.GLDSYS
         End Function
 
         Public Function FromString(s As String, serverDataType As String) As D_GL_CONTROL
-            Dim r As New D_GL_CONTROL("Initialize")
-            r.RefDist = RecordText.GetKey(s, 1, 2)
-            r.RefYear = RecordText.GetKey(s, 3, 2)
-            r.TransCode = RecordText.GetKey(s, 5, 2)
-            r.No = RecordText.GetKey(s, 7, 6)
-            r.Code = RecordText.GetKey(s, 13, 2)
-            r.DiNo = RecordText.GetKey(s, 15, 2)
-            r.YrNo = RecordText.GetKey(s, 17, 2)
-            r.TransSeq = RecordText.GetInt(s, 19, 4)
-            r.Acctclass = RecordText.GetTxt(s, 23, 60)
-            r.Amount = RecordText.GetAmt(s, 83, 15)
-            r.Desc = RecordText.GetTxt(s, 98, 30)
-            r.ArFlag = RecordText.GetTxt(s, 128, 1)
-            r.MiscFlag = RecordText.GetTxt(s, 129, 1)
-            Return r
+            Return RecordText.Copy(Of D_GL_CONTROL)(New D_GL_DETAIL("Initialize").FromString(s, serverDataType))
         End Function
 
         Public Function AsString(serverDataType As String) As String
-            Return RecordText.Key(RefDist, 2) & RecordText.Key(RefYear, 2) & RecordText.Txt(TransCode, 2) &
-                   RecordText.Key(No, 6) & RecordText.Txt(Code, 2) & RecordText.Key(DiNo, 2) & RecordText.Key(YrNo, 2) &
-                   RecordText.Int(TransSeq, 4) & RecordText.Txt(Acctclass, 60) & RecordText.Amt(Amount) &
-                   RecordText.Txt(Desc, 30) & RecordText.Txt(ArFlag, 1) & RecordText.Txt(MiscFlag, 1)
+            Return RecordText.Copy(Of D_GL_DETAIL)(Me).AsString(serverDataType)
         End Function
     End Structure
 
