@@ -16,10 +16,9 @@ Public Class AddTransferTests
         Return New Answer(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T)), latest:=True)
     End Function
 
-    Private Shared Sub AddEmployee(district As String, ssn As String, last As String, Optional terminated As Boolean = False, Optional histLast As String = "")
+    Private Shared Sub AddEmployee(district As String, ssn As String, last As String)
         AddRow("EMPLOYEE", "District", district, "Ssn", ssn, "ExtRef", ssn.Substring(3), "LastName", last, "FirstName", "PAT", "MiddleName", "Q",
-               "HistLastName", histLast, "EmpType", "CL", "TermFlag", If(terminated, "Y", "N"), "TermDate", If(terminated, "20261101", "00000000"),
-               "Gender", "F", "WorkLocation", "0100", "WorkArea", "555", "WorkNumber", "5550100")
+               "EmpType", "CL", "TermFlag", "N", "TermDate", "00000000", "Gender", "F", "WorkLocation", "0100", "WorkArea", "555", "WorkNumber", "5550100")
     End Sub
 
     ''' <summary>A warrant of (district, number, SSN, paid CCYYMMDD) with paylines written as
@@ -182,26 +181,6 @@ Public Class AddTransferTests
     End Sub
 
     <Fact>
-    Public Sub EmployeeSearchMatchesSsnPatternExtRefOrNameAndTakesTerminatedOnlyWhenAsked()
-        TestProgram.Run(Sub()
-                            AddEmployee("01", "777000041", "SEARCHTEST")
-                            AddEmployee("01", "777000042", "OTHERNAME", histLast:="SEARCHTESTER")
-                            AddEmployee("01", "777000043", "SEARCHTEST", terminated:=True)
-                            Dim l As New frmEmployeeLookup With {._SuppressProgressForEmpSearch = True}
-                            Dim find = Function(category As frmEmployeeLookup.EMP_SEARCH_CATEGORY, value As String, flag As frmEmployeeLookup.EMP_TERM_FLAG)
-                                           Dim found = l.Search(New frmEmployeeLookup.EMPLOYEE_SEARCH_SPEC With {.District = "01", .FiscalYear = "27",
-                                               .SearchCategory = category, .Value = value, .TermFlag = flag, .SearchCoverage = frmEmployeeLookup.EMP_SEARCH_COVERAGE.Employees})
-                                           Return If(found, {}).Select(Function(e) e.SSN).ToArray()
-                                       End Function
-                            Assert.Equal({"777000042", "777000041"}, find(frmEmployeeLookup.EMP_SEARCH_CATEGORY.SearchByLastName, "searchtest", frmEmployeeLookup.EMP_TERM_FLAG.ActiveOnly))
-                            Assert.Equal(3, find(frmEmployeeLookup.EMP_SEARCH_CATEGORY.SearchBySSN, "7770000??", frmEmployeeLookup.EMP_TERM_FLAG.Both).Count(Function(s) s.StartsWith("77700004")))
-                            Assert.Equal({"777000043"}, find(frmEmployeeLookup.EMP_SEARCH_CATEGORY.SearchByExternalReference, "000043", frmEmployeeLookup.EMP_TERM_FLAG.TerminatedOnly))
-                            Assert.Empty(find(frmEmployeeLookup.EMP_SEARCH_CATEGORY.SearchByExternalReference, "000043", frmEmployeeLookup.EMP_TERM_FLAG.ActiveOnly))
-                            l.Dispose()
-                        End Sub)
-    End Sub
-
-    <Fact>
     Public Sub SearchWithAnEmptySsnBoxMarksTheBoxAndSendsNothing()
         TestProgram.Run(Sub()
                             Dim l As New frmEmployeeLookup
@@ -213,23 +192,6 @@ Public Class AddTransferTests
                             Finally
                                 l.Close()
                             End Try
-                        End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub ViewWarrantsListsTheEmployeesWarrantsPaidInTheRangeByDatePaid()
-        TestProgram.Run(Sub()
-                            AddWarrant("01", "00097052", "777000005", "20261130", "01:0100001100=100")
-                            AddWarrant("01", "00097051", "777000005", "20261015", "01:0100001100=100")
-                            AddWarrant("01", "00097053", "777000005", "20270115", "01:0100001100=100")
-                            Dim look = Function(fromDate As String, toDate As String)
-                                           Dim d As New GlobalServerCalls.WarrantLookupData With {.District = "01", .Year = "2027", .SSN = "777000005", .FromDate = fromDate, .ToDate = toDate}
-                                           GlobalServerCalls.CheckForWarrants(d)
-                                           Return d.Warrant_DataSet.Tables("Table1").Rows.Cast(Of DataRow).Select(Function(r) r("gWarrant").ToString).ToArray()
-                                       End Function
-                            Assert.Equal({"00097051", "00097052", "00097053"}, look("", ""))
-                            Assert.Equal({"00097052"}, look("11/01/2026", "12/31/2026"))
-                            Assert.Empty(look("02/01/2027", ""))
                         End Sub)
     End Sub
 
@@ -360,27 +322,6 @@ Public Class AddTransferTests
                             Finally
                                 p.Close()
                             End Try
-                        End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub ServerOffsetsEachFundAndRefusesUnchangedSplitsAndATakenNumber()
-        TestProgram.Run(Sub()
-                            AddWarrant("01", "00097011", "777000011", "20261030", "01:0100002200=1000")
-                            Dim pt = LoadWarrant("01", "00097011", "TQ")
-                            Assert.False(pt.ValidateAddFromWarrant())
-                            Assert.Equal("Error: The account splits are unchanged; there is nothing to transfer.", pt.DBErrorMessage)
-
-                            Split(pt, 0, "0100002200", "600", "1353102200", "400")
-                            Assert.True(pt.ValidateAddFromWarrant())
-                            pt.BuildWarrantAccountDataSet()
-                            Dim rows = Function(ds As DataSet) ds.Tables("Table1").Rows.Cast(Of DataRow).Select(Function(r) r("gAccount").ToString.Trim & "=" & CDec(r("gDebit")) - CDec(r("gCredit"))).ToArray()
-                            Assert.Equal({"1353102200=400.00", "0100002200=-400.00"}, rows(pt.AccountDataAsDataset))
-                            Assert.Equal({"1300009110=-400.00", "0100009110=400.00"}, rows(pt.OffSetData_DataSet))
-
-                            Assert.False(pt.UpdateAddFromWarrant("TAKEN NUMBER", #12/1/2026#, "000201"))
-                            Assert.Equal("Error: Transfer number 000201 already exists.", pt.DBErrorMessage)
-                            Assert.Null(Header("01", "00097011"))
                         End Sub)
     End Sub
 

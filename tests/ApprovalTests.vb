@@ -1,7 +1,7 @@
 Imports System.Reflection
+Imports System.Runtime.ExceptionServices
 Imports System.Windows.Forms
 Imports LORRALIN
-Imports TELTANORSystem.ConstantsAndStructures
 
 ''' <summary>J28: approval maintenance (PG07, frmApprovalMaint) on its own transfers.</summary>
 Public Class ApprovalTests
@@ -10,32 +10,29 @@ Public Class ApprovalTests
     Public Sub ApproveStampsTheTickedTransfersWhichTheFundSearchThenShowsAsApproved()
         TestProgram.Run(Sub()
                             Dim tp = AddTransfer("01", "TP", "000871"), tq = AddTransfer("01", "TQ", "000872")
-                            Dim f = OpenForm()
-                            Try
-                                f.txtTransFrom.Text = "871"
-                                f.txtTransTo.Text = "872"
-                                f.tsbSearch.PerformClick()
-                                Assert.Equal(2, f.grdMain.RowCount)
-                                f.tsbSelectAll.PerformClick()
-                                Dim report = CloseModalWhenShown("Print Preview")
-                                f.tsbApprove.PerformClick()
+                            FromNode(Sub(f)
+                                         f.txtTransFrom.Text = "871"
+                                         f.txtTransTo.Text = "872"
+                                         f.tsbSearch.PerformClick()
+                                         Assert.Equal(2, f.grdMain.RowCount)
+                                         f.tsbSelectAll.PerformClick()
+                                         Dim report = CloseModalWhenShown("Print Preview")
+                                         f.tsbApprove.PerformClick()
 
-                                Assert.Contains("APPROVAL TRANSACTIONS", report.Text)
-                                Assert.Contains("TQ - Payroll Transfer (Cross Fund)", report.Text)
-                                Assert.Equal("APPROVED", f.grdMain.GetCellValue(11, 1).ToString)
-                                Assert.Equal("PAYADMIN", tp("AppOprId").ToString)
-                                Assert.Equal(8, tq("AppDate").ToString.Length)
-                                f.tsbSearch.PerformClick()
-                                Assert.Equal(0, f.grdMain.RowCount)
+                                         Assert.Contains("APPROVAL TRANSACTIONS", report.Text)
+                                         Assert.Contains("TQ - Payroll Transfer (Cross Fund)", report.Text)
+                                         Assert.Equal("APPROVED", f.grdMain.GetCellValue(11, 1).ToString)
+                                         Assert.Equal("PAYADMIN", tp("AppOprId").ToString)
+                                         Assert.Equal(8, tq("AppDate").ToString.Length)
+                                         f.tsbSearch.PerformClick()
+                                         Assert.Equal(0, f.grdMain.RowCount)
+                                     End Sub)
 
-                                Dim search = FundSearch("01", EntryPoint.MainForm.CurrentYear, "871", "871", GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Approved)
-                                Assert.Equal("PAYADMIN", search.Records.Single().AppOprId.Trim)
-                                search.ApprovalStatus = GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Unapproved
-                                GlobalServerCalls.GetGLHeaderRecords(search)
-                                Assert.Null(search.Records)
-                            Finally
-                                f.Close()
-                            End Try
+                            Dim search = FundSearch("01", EntryPoint.MainForm.CurrentYear, "871", "871", GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Approved)
+                            Assert.Equal("PAYADMIN", search.Records.Single().AppOprId.Trim)
+                            search.ApprovalStatus = GlobalServerCalls.GLHeaderRecordData.ApprovalStatuses.Unapproved
+                            GlobalServerCalls.GetGLHeaderRecords(search)
+                            Assert.Null(search.Records)
                         End Sub)
     End Sub
 
@@ -43,19 +40,16 @@ Public Class ApprovalTests
     Public Sub ApproveWithNothingTickedStopsWithTheFormsMessageAndChangesNothing()
         TestProgram.Run(Sub()
                             Dim h = AddTransfer("01", "TP", "000873")
-                            Dim f = OpenForm()
-                            Try
-                                f.txtTransNum.Text = "873"
-                                f.tsbSearch.PerformClick()
-                                Assert.Equal(1, f.grdMain.RowCount)
+                            FromNode(Sub(f)
+                                         f.txtTransNum.Text = "873"
+                                         f.tsbSearch.PerformClick()
+                                         Assert.Equal(1, f.grdMain.RowCount)
 
-                                Assert.False(f.UpdateData(frmApprovalMaint.UpdateMode.Update))
-                                Assert.Equal("There were no transactions selected to process.",
-                                             GetType(frmApprovalMaint).GetField("_DBErrorMessage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
-                                Assert.Equal("", h("AppDate").ToString)
-                            Finally
-                                f.Close()
-                            End Try
+                                         Assert.False(f.UpdateData(frmApprovalMaint.UpdateMode.Update))
+                                         Assert.Equal("There were no transactions selected to process.",
+                                                      GetType(frmApprovalMaint).GetField("_DBErrorMessage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                                     End Sub)
+                            Assert.Equal("", h("AppDate").ToString)
                         End Sub)
     End Sub
 
@@ -66,16 +60,16 @@ Public Class ApprovalTests
                             Dim saved = EntryPoint.GlobalSecurityFlag
                             For Each flag In {saved, "R"}
                                 EntryPoint.GlobalSecurityFlag = flag
-                                Dim f = OpenForm()
                                 Try
-                                    Assert.False(f.tsbApprove.Enabled)
-                                    f.txtTransNum.Text = "874"
-                                    f.tsbSearch.PerformClick()
-                                    Assert.Equal(1, f.grdMain.RowCount)
-                                    Assert.Equal(flag <> "R", f.tsbApprove.Enabled)
-                                    Assert.Equal(flag <> "R", f.mnuApprove.Enabled)
+                                    FromNode(Sub(f)
+                                                 Assert.False(f.tsbApprove.Enabled)
+                                                 f.txtTransNum.Text = "874"
+                                                 f.tsbSearch.PerformClick()
+                                                 Assert.Equal(1, f.grdMain.RowCount)
+                                                 Assert.Equal(flag <> "R", f.tsbApprove.Enabled)
+                                                 Assert.Equal(flag <> "R", f.mnuApprove.Enabled)
+                                             End Sub)
                                 Finally
-                                    f.Close()
                                     EntryPoint.GlobalSecurityFlag = saved
                                 End Try
                             Next
@@ -86,19 +80,19 @@ Public Class ApprovalTests
     Public Sub ASearchPastNinetyEightRowsShowsTheFirstNinetyEightWithTheFormsMessage()
         TestProgram.Run(Sub()
                             Dim rows = Enumerable.Range(1, 99).Select(Function(i) AddTransfer("02", "TP", (880000 + i).ToString)).ToList()
-                            Dim f = OpenForm()
                             Try
-                                f.cboDistrict.SelectedValue = "02"
-                                f.txtTransFrom.Text = "880001"
-                                f.txtTransTo.Text = "880099"
-                                Dim message = CloseModalWhenShown("Payroll Transfers")
-                                f.tsbSearch.PerformClick()
+                                FromNode(Sub(f)
+                                             f.cboDistrict.SelectedValue = "02"
+                                             f.txtTransFrom.Text = "880001"
+                                             f.txtTransTo.Text = "880099"
+                                             Dim message = CloseModalWhenShown("Payroll Transfers")
+                                             f.tsbSearch.PerformClick()
 
-                                Assert.Equal("Payroll Transfers", message.Text)
-                                Assert.Equal(98, f.grdMain.RowCount)
-                                Assert.Equal("880098", f.grdMain.GetCellValue(3, 97).ToString)
+                                             Assert.Equal("Payroll Transfers", message.Text)
+                                             Assert.Equal(98, f.grdMain.RowCount)
+                                             Assert.Equal("880098", f.grdMain.GetCellValue(3, 97).ToString)
+                                         End Sub)
                             Finally
-                                f.Close()
                                 rows.ForEach(Sub(r) r.Table.Rows.Remove(r))
                             End Try
                         End Sub)
@@ -131,12 +125,22 @@ Public Class ApprovalTests
                          "AppDate", "", "AppOprId", "", "AppTime", "", "AuditDate", "20261201", "AuditId", "PAYADMIN", "AuditTime", "120000", "WarrantNo", "")
     End Function
 
-    ''' <summary>The approval form for the PG07 node, shown as the main window shows it but modeless.</summary>
-    Private Function OpenForm() As frmApprovalMaint
-        Dim f As New frmApprovalMaint(TELTANOREnumerations.DATA_FORM_MODE.DATA_FORM_SEARCH_MODE, ListedNode("PG07"))
-        f.Show()
-        Return f
-    End Function
+    ''' <summary>Opens the PG07 node from the main window's tree, which shows the approval form modally;
+    ''' act works on it, then it is closed. What act throws is thrown here.</summary>
+    Private Sub FromNode(act As Action(Of frmApprovalMaint))
+        Dim failed As Exception = New Exception("The approval form did not open.")
+        Dim opened As New Answer(Function(w) TypeOf w Is frmApprovalMaint, Sub(w)
+                                                                               failed = Nothing
+                                                                               Try
+                                                                                   act(DirectCast(w, frmApprovalMaint))
+                                                                               Catch ex As Exception
+                                                                                   failed = ex
+                                                                               End Try
+                                                                               w.Close()
+                                                                           End Sub)
+        OpenNode("PG07")
+        If failed IsNot Nothing Then ExceptionDispatchInfo.Capture(failed).Throw()
+    End Sub
 
     ''' <summary>Closes the next modal window with a caption starting with caption; its Text is its
     ''' text box's text (or its caption when it has none).</summary>

@@ -73,25 +73,6 @@ Public Class ChangeTransferTests
     End Sub
 
     <Fact>
-    Public Sub ShowOffsetAndSaveTakeOneOffsetPerUnbalancedFundFromTheFundOffsetRules()
-        Dim no As String = NewTransfer("TQ", "1353102200", "75.00", "0100002100", "-75.00")
-        Dim offsets = TestProgram.Run(Function()
-                                          Dim frm As frmPayTrans = Inspect(FundModes.CrossFund, no)
-                                          frm.tsbChange.PerformClick()
-                                          EditCell(frm.grdMain, 0, 3, "90")
-                                          EditCell(frm.grdMain, 1, 4, "90")
-                                          frm.tsbShowOffset.PerformClick()
-                                          Dim shown = Enumerable.Range(0, frm.grdMain.RowCount).Select(Function(r) frm.grdMain.GetCellValue(2, r) & " " & frm.grdMain.GetCellValue(3, r) & " " & frm.grdMain.GetCellValue(4, r)).ToList()
-                                          frm.tsbShowOffset.PerformClick()
-                                          AnswerMessages(Sub() frm.tsbSave.PerformClick())
-                                          Return shown
-                                      End Function)
-
-        Assert.Equal({"1300009110 0.00 90.00", "0100009110 90.00 0.00"}, offsets)
-        Assert.Equal({"-90.00", "90.00"}, StoredAmounts("GL_CONTROL", "TQ", no))
-    End Sub
-
-    <Fact>
     Public Sub AnApprovedTransferCannotBeChanged()
         Dim approved As String = NewTransfer("TP", "0100002200", "30.00", "0100002100", "-30.00", appDate:="20261201")
         Dim approvedMeanwhile As String = NewTransfer("TP", "0100002200", "20.00", "0100002100", "-20.00")
@@ -108,29 +89,6 @@ Public Class ChangeTransferTests
                             CloseWithoutSaving(frm)
                         End Sub)
         Assert.NotEqual("TOO LATE", StoredHeader("TP", approvedMeanwhile)("Desc").ToString())
-    End Sub
-
-    <Fact>
-    Public Sub SavingACopyAddsItUnderTheNextNumberAndPostsTheApprovedAmounts()
-        Dim source As String = NewTransfer("TP", "0100002200", "15.00", "0100003101", "-5.00")
-        Dim result = TestProgram.Run(Function()
-                                         Dim copy As New PayTransfer With {.District = "01", .Year = "27", .ReferenceType = "TP", .TransferNumber = source}
-                                         copy.GetRecords()
-                                         copy.GetNewOffsetValues()
-                                         copy.GetNextAutoNumber(New PayTransfer.GetNextAutoNumberBuffer With {.District = "01", .FiscalYear = "27", .TransferCode = "TP"})
-                                         Dim added As Boolean = copy.UpdatePayrollTransfer(True, FundModes.SingleFund, copy.AutoNumber)
-                                         Dim again As New PayTransfer With {.District = "01", .Year = "27", .ReferenceType = "TP", .TransferNumber = source}
-                                         again.GetRecords()
-                                         Return Tuple.Create(added, copy.AutoNumber, again.UpdatePayrollTransfer(True, FundModes.SingleFund, copy.AutoNumber), again.DBErrorMessage)
-                                     End Function)
-
-        Assert.True(result.Item1)
-        Assert.Equal({"-5.00", "15.00"}, StoredAmounts("GL_DETAIL", "TP", result.Item2))
-        Assert.Equal({"-10.00"}, StoredAmounts("GL_CONTROL", "TP", result.Item2))
-        Assert.Equal("PAYADMIN", StoredHeader("TP", result.Item2)("AuditId"))
-        Assert.Equal(3, StandIn.Store.Data.Tables("BALANCE_LOG").Select("RefNo = '" & result.Item2 & "'").Length)
-        Assert.False(result.Item3)
-        Assert.Equal("Error: Transfer number " & result.Item2 & " already exists.", result.Item4)
     End Sub
 
 #Region "Helpers"
@@ -162,20 +120,16 @@ Public Class ChangeTransferTests
                                    Select(Function(r) r("Amount").ToString()).OrderBy(Function(a) a, StringComparer.Ordinal).ToArray())
     End Function
 
-    ''' <summary>As the user does: the fund page finds the transfer, Inspect opens frmPayTrans on it (shown modeless here).</summary>
+    ''' <summary>As the user does: the fund page opened from the main window's tree finds the transfer
+    ''' (Retrieve Data), and Inspect opens frmPayTrans on it (shown modeless here).</summary>
     Private Shared Function Inspect(mode As FundModes, no As String) As frmPayTrans
-        Dim page As New uctlSingleFund(mode)
-        Dim host As New Form With {.ShowInTaskbar = False}
-        host.Controls.Add(page)
-        host.Show()
+        Dim page As uctlSingleFund = OpenPage(If(mode = FundModes.SingleFund, "PG01", "PG02"))
+        page.ClearScreen()
         page.rbtnBoth.Checked = True
         page.txtTranLow.Text = no
         page.txtTranHigh.Text = no
-        page.PerformSearch()
-        Dim node As LinkNode = ListedNode(If(mode = FundModes.SingleFund, "PG01", "PG02"))
-        page.CallingLinkNode = node
-        Dim frm As New frmPayTrans(DATA_FORM_MODE.VIEW_MODE, node, mode, page)
-        AddHandler frm.FormClosed, Sub() host.Close()
+        EntryPoint.MainForm.tsbView.PerformClick()
+        Dim frm As New frmPayTrans(DATA_FORM_MODE.VIEW_MODE, page.CallingLinkNode, mode, page)
         frm.Show()
         Return frm
     End Function

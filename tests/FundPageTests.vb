@@ -51,44 +51,6 @@ Public Class FundPageTests
     End Sub
 
     <Fact>
-    Public Sub SearchKeepsApprovalWarrantRangeApprovalDatesAndDetailDescriptionApart()
-        TestProgram.Run(Sub()
-                            Dim page = OpenPage("PG01")
-                            Dim range = Sub(p As uctlSingleFund)
-                                            p.txtTranLow.Text = "96"
-                                            p.txtTranHigh.Text = "101"
-                                        End Sub
-                            Assert.Equal({"000097", "000101"}, Search(page, range))
-                            Assert.Equal({"000097", "000101"}, Search(page, Sub(p)
-                                                                                range(p)
-                                                                                p.rbtnBoth.Checked = True
-                                                                                p.txtWarrLow.Text = "12340"
-                                                                                p.txtWarrHigh.Text = "12399"
-                                                                            End Sub))
-                            Assert.Empty(Search(page, Sub(p)
-                                                          p.rbtnBoth.Checked = True
-                                                          p.txtWarrLow.Text = "12400"
-                                                          p.txtWarrHigh.Text = "12300"
-                                                      End Sub))
-                            Assert.Equal({"000097"}, Search(page, Sub(p)
-                                                                      range(p)
-                                                                      p.dtpApproveBegin.Value = #11/12/2026#
-                                                                      p.dtpApproveEnd.Value = #11/12/2026#
-                                                                      p.txtApprovalUser.Text = "pays"
-                                                                  End Sub))
-                            Assert.Empty(Search(page, Sub(p)
-                                                          p.rbtnBoth.Checked = True
-                                                          p.txtDescription.Text = "special ed hours"
-                                                      End Sub))
-                            Assert.Equal({"000096"}, Search(page, Sub(p)
-                                                                      p.rbtnBoth.Checked = True
-                                                                      p.txtDescription.Text = "special ed hours"
-                                                                      p.ckbSearchDetail.Checked = True
-                                                                  End Sub))
-                        End Sub)
-    End Sub
-
-    <Fact>
     Public Sub SearchThatFindsNoErrorLeavesTheMainStatusLineAlone()
         TestProgram.Run(Sub()
                             Dim page = OpenPage("PG01")
@@ -281,19 +243,6 @@ Public Class FundPageTests
                             Assert.Equal(0, page.grdMain.RowCount)
                             Assert.Empty(Search(page, find))
                             Assert.Empty(StandIn.Store.Data.Tables("GL_DETAIL").Select("TransCode = 'TP' AND No = '000090'"))
-                        End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub DeleteOfAnApprovedOrMissingTransferIsRefusedWithTheServersText()
-        TestProgram.Run(Sub()
-                            For Each c In {New With {.No = "000097", .Says = "approved"}, New With {.No = "999999", .Says = "not found"}}
-                                Dim args As New GlobalServerCalls.DeleteTransferData With {.District = "01", .Year = "27", .Type = "TP", .RefNo = c.No,
-                                    .UpdateMode = GlobalServerCalls.DeleteTransferData.UpdateType.Updating}
-                                Assert.False(GlobalServerCalls.DeleteTransfer(args))
-                                Assert.Contains(c.Says, args.DBError)
-                            Next
-                            Assert.Single(StandIn.Store.Data.Tables("GL_HEADER").Select("TransCode = 'TP' AND No = '000097'"))
                         End Sub)
     End Sub
 

@@ -2,8 +2,31 @@ Imports System.Reflection
 
 Public Class MainWindowTests
 
-    Private Shared Sub CallPrivate(target As Object, name As String)
-        target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, Nothing)
+    Private Shared Sub CallPrivate(target As Object, name As String, ParamArray args As Object())
+        target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Sub
+
+    ''' <summary>Makes user the session's user and loads that user's rights as the program does at start:
+    ''' the fund-code rights (USERSEC_PG02xx, read once from the store) and the tree built on them.</summary>
+    Private Shared Sub SignInAs(user As String)
+        TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName = user
+        GetType(LORRALIN.UserSecurityManager.USERSEC_PG02xx).TypeInitializer.Invoke(Nothing, Nothing)
+        CallPrivate(LORRALIN.EntryPoint.MainForm, "SetupTree", LORRALIN.LinkNode.RetrieveAll(LORRALIN.EntryPoint.GLSocketProxy), True)
+    End Sub
+
+    <Fact>
+    Public Sub TheReadOnlyUserOpeningAMergeNodeIsToldItHasNoAccessAndGetsNoPage()
+        TestProgram.Run(Sub()
+                            Dim main = LORRALIN.EntryPoint.MainForm
+                            Try
+                                SignInAs("PAYVIEW")
+                                OpenNode("PG03")
+                                Assert.Equal("You do not have access to Single Fund Merge", main.Label1.Text)
+                                Assert.Empty(main.SplitContainer2.Panel1.Controls.OfType(Of LORRALIN.uctlMerge))
+                            Finally
+                                SignInAs("PAYADMIN")
+                            End Try
+                        End Sub)
     End Sub
 
     <Fact>

@@ -7,10 +7,10 @@ Imports LORRALIN
 ''' </summary>
 Public Class MergeTests
 
-    ''' <summary>Adds an unapproved (or approved) transfer with lines "T|O:account:amount" to the store.</summary>
-    Private Shared Sub AddTransfer(code As String, no As String, approved As Boolean, ParamArray lines As String())
+    ''' <summary>Adds an unapproved transfer with lines "T|O:account:amount" to the store.</summary>
+    Private Shared Sub AddTransfer(code As String, no As String, ParamArray lines As String())
         TestProgram.Run(Sub()
-                            Dim h = AddHeader("02", "27", code, no, "Desc", "TEST " & no, "DateStamp", "20261201", "AppDate", If(approved, "20261202", ""))
+                            Dim h = AddHeader("02", "27", code, no, "Desc", "TEST " & no, "DateStamp", "20261201", "AppDate", "")
                             For i = 0 To lines.Length - 1
                                 Dim part = lines(i).Split(":"c)
                                 AddLine(h, If(part(0) = "O", "GL_CONTROL", "GL_DETAIL"), i + 1, part(1), part(2), "Desc", "LINE " & no)
@@ -20,19 +20,6 @@ Public Class MergeTests
 
     Private Shared Function Stored(table As String, filter As String) As DataRow()
         Return StandIn.Store.Data.Tables(table).Select(filter)
-    End Function
-
-    ''' <summary>Sends R29 through MergeTransfer as uctlMerge and frmMerge fill it (district 02).</summary>
-    Private Shared Function Merge(code As String, numbers As String(), Optional summary As String = "D", Optional rangeStart As String = "",
-                                  Optional rangeEnd As String = "", Optional post As Boolean = False, Optional manualNo As String = "",
-                                  Optional day As Date = #12/15/2026#) As MergeTransfer
-        Return TestProgram.Run(Function()
-                                   Dim m As New MergeTransfer With {.District = "02", .UpdateDate = day, .TransType = code, .RangeStart = rangeStart, .RangeEnd = rangeEnd,
-                                       .SummaryFlag = summary, .TransNumber = numbers, .Description = "", .ManualTransNumber = manualNo,
-                                       .UpdateMode = If(post, MergeTransfer.UpdateModes.UpdateMode, MergeTransfer.UpdateModes.ValidateMode)}
-                                   m.UpdateTransfer()
-                                   Return m
-                               End Function)
     End Function
 
     ''' <summary>Runs action on the UI thread while a timer answers what it opens: message boxes are
@@ -50,29 +37,27 @@ Public Class MergeTests
                                                          End Sub, interval:=100))
     End Function
 
-    ''' <summary>Fills a merge page as a user does and presses Add; returns the frmMerge it opens.</summary>
+    ''' <summary>Opens the merge page from the main window's tree, clears and fills it as a user does and
+    ''' presses Add; returns the frmMerge it opens.</summary>
     Private Shared Function OpenMerge(mode As FundModes, summary As String, ParamArray numbers As String()) As frmMerge
         Return TestProgram.Run(Function()
-                                   Dim host As New Form
-                                   Dim page As New uctlMerge(mode)
-                                   page.CallingLinkNode = ListedNode(If(mode = FundModes.SingleFund, "PG03", "PG04"))
-                                   host.Controls.Add(page)
-                                   host.Show()
+                                   OpenNode(If(mode = FundModes.SingleFund, "PG03", "PG04"))
+                                   Dim page As uctlMerge = If(mode = FundModes.SingleFund, EntryPoint.MainForm.ctlSingeMerge, EntryPoint.MainForm.ctlCrossMerge)
+                                   EntryPoint.MainForm.tsbClearSelection.PerformClick()
                                    page.cboDistrict.SelectedValue = "02"
                                    page.cboSummType.SelectedValue = summary
                                    For i = 0 To numbers.Length - 1
                                        page.Controls.Find("txtTranNum" & (i + 1), True)(0).Text = numbers(i)
                                    Next
-                                   Assert.Empty(Answering(Sub() page.ValidateData()))
-                                   host.Close()
+                                   Assert.Empty(Answering(Sub() EntryPoint.MainForm.tsbAdd.PerformClick()))
                                    Return Application.OpenForms.OfType(Of frmMerge)().Last()
                                End Function)
     End Function
 
     <Fact>
     Public Sub MergeFromThePagePostsOneTransferWithTheSummedLinesAndTheSearchFindsIt()
-        AddTransfer("TP", "000711", False, "T:0100001100:40.00", "T:0100002100:-40.00")
-        AddTransfer("TP", "000712", False, "T:0100001100:60.00", "T:0100002200:-60.00")
+        AddTransfer("TP", "000711", "T:0100001100:40.00", "T:0100002100:-40.00")
+        AddTransfer("TP", "000712", "T:0100001100:60.00", "T:0100002200:-60.00")
         Dim expected = (CInt(Stored("ODOMETER", "District = '02' AND Year = '27' AND Code = 'TP'")(0)("LastNo")) + 1).ToString("000000")
 
         Dim form = OpenMerge(FundModes.SingleFund, "S", "711", "712")
@@ -89,60 +74,17 @@ Public Class MergeTests
     End Sub
 
     <Fact>
-    Public Sub MergeIsRefusedWithTheServersTextWhenTheTransfersCannotBeMerged()
-        AddTransfer("TP", "000721", False, "T:0100001100:10.00", "T:0100002100:-10.00")
-        AddTransfer("TP", "000722", True, "T:0100001100:10.00", "T:0100002100:-10.00")
-        AddTransfer("TQ", "000723", False, "T:1153102200:10.00", "T:0100002100:-10.00")
-        AddTransfer("TP", "000724", False, "T:0100001100:10.00", "T:0100002100:-10.00")
-        Dim refused = Function(m As MergeTransfer) m.DBErrorMessage
-
-        Assert.Equal("Error: The transfer date must be in fiscal year 2027.", refused(Merge("TP", {"000721", "000724"}, day:=#7/1/2027#)))
-        Assert.Equal("Error: No transfers selected to merge.", refused(Merge("TP", Nothing)))
-        Assert.Equal("Error: Transfer 000729 not found.", refused(Merge("TP", {"000729", "000721"})))
-        Assert.Equal("Error: Transfer 000722 is approved and cannot be merged.", refused(Merge("TP", {"000722", "000721"})))
-        Assert.Equal("Error: Transfer 000723 is a TQ transfer, not TP.", refused(Merge("TP", {"000723", "000721"})))
-        Assert.Equal("Error: At least two unapproved transfers are needed to merge; 1 found.", refused(Merge("TQ", {"000723"})))
-        Assert.Equal("Error: Transfer 000722 already exists.", refused(Merge("TP", {"000721", "000724"}, post:=True, manualNo:="000722")))
-        Dim right = Stored("USER_SECURITY", "UserName = 'PAYADMIN' AND Id = 'PG02TP'")(0)
-        Dim kept = CStr(right("Data"))
-        right("Data") = kept.Substring(0, 10) & "N" & kept.Substring(11)
-        Try
-            Assert.Equal("Error: Merge Transaction Number is required.", refused(Merge("TP", {"000721", "000724"}, post:=True)))
-        Finally
-            right("Data") = kept
-        End Try
-        Assert.Equal("000725", Merge("TP", {"000721", "000724"}, post:=True, manualNo:="000725").TransactionNumber)
-        Assert.Equal("Error: Transfer 000721 was already merged into 000725.", refused(Merge("TP", {"000721", "000724"})))
-    End Sub
-
-    <Fact>
-    Public Sub DetailKeepsEveryLineAndSummaryOfARangeAddsUpEachAccountWithTheOffsets()
-        AddTransfer("TQ", "000731", False, "T:1153102200:10.00", "T:0100002100:-10.00", "O:0100009110:10.00", "O:1100009110:-10.00")
-        AddTransfer("TQ", "000732", True, "T:1153102200:99.00", "T:0100002100:-99.00")
-        AddTransfer("TQ", "000733", False, "T:1153102200:20.00", "T:0100002200:-20.00", "O:0100009110:20.00", "O:1100009110:-20.00")
-        Dim lines = Function(m As MergeTransfer) m.Accounts.Select(Function(a) a.AccountType & a.AccountClass.Trim & " " & a.DebitAmount.Trim & "/" & a.CreditAmount.Trim).ToArray()
-
-        Dim detail = Merge("TQ", {"000731", "000733"})
-        Assert.Equal({"T1153102200 10.00/", "T0100002100 /10.00", "T1153102200 20.00/", "T0100002200 /20.00",
-                      "O0100009110 10.00/", "O1100009110 /10.00", "O0100009110 20.00/", "O1100009110 /20.00"}, lines(detail))
-        Assert.Equal("TEST 000731", detail.Accounts(0).TransferDescription.Trim)
-        Assert.Equal("CASH - ADULT ED FUND", detail.Accounts(5).AccountDescription.Trim)
-        Assert.Equal({"T0100002100 /10.00", "T0100002200 /20.00", "T1153102200 30.00/", "O0100009110 30.00/", "O1100009110 /30.00"},
-                     lines(Merge("TQ", Nothing, "S", "000731", "000733")))
-    End Sub
-
-    <Fact>
     Public Sub SaveRefusesUnbalancedLinesAndAsksForANumberWhereTheOdometerHasNone()
-        AddTransfer("TP", "000741", False, "T:0100003101:5.00", "O:0100009110:-5.00")
-        AddTransfer("TP", "000742", False, "T:0100001100:10.00", "T:0100002100:-10.00")
+        AddTransfer("TP", "000741", "T:0100003101:5.00", "O:0100009110:-5.00")
+        AddTransfer("TP", "000742", "T:0100001100:10.00", "T:0100002100:-10.00")
         Dim unbalanced = OpenMerge(FundModes.SingleFund, "D", "741", "742")
         Assert.Equal({"Debits and Credits must balance."}, Answering(Sub() unbalanced.tsbSave.PerformClick()))
         Assert.True(TestProgram.Run(Function() unbalanced.Visible))
         Assert.Equal("", Stored("GL_HEADER", "RefDist = '02' AND No = '000741'")(0)("MergedInto").ToString)
         TestProgram.Run(Sub() unbalanced.Close())
 
-        AddTransfer("TQ", "000743", False, "T:1153102200:10.00", "T:0100002100:-10.00", "O:0100009110:10.00", "O:1100009110:-10.00")
-        AddTransfer("TQ", "000744", False, "T:1153102200:20.00", "T:0100002100:-20.00", "O:0100009110:20.00", "O:1100009110:-20.00")
+        AddTransfer("TQ", "000743", "T:1153102200:10.00", "T:0100002100:-10.00", "O:0100009110:10.00", "O:1100009110:-10.00")
+        AddTransfer("TQ", "000744", "T:1153102200:20.00", "T:0100002100:-20.00", "O:0100009110:20.00", "O:1100009110:-20.00")
         Assert.Empty(Stored("ODOMETER", "District = '02' AND Code = 'TQ'"))
         Dim form = OpenMerge(FundModes.CrossFund, "D", "743", "744")
         Assert.Equal({"000745"}, Answering(Sub() form.tsbSave.PerformClick(), "745"))

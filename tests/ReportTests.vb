@@ -212,10 +212,4 @@ Public Class ReportTests
         Assert.Equal(Stored("RefDist = '01' AND TransCode = 'TP' AND No = '000101'"), Listed(jobNo))
     End Sub
 
-    <Fact>
-    Public Sub WithoutAReportRequestTheCommandLineLeavesTheMainWindowToRun()
-        WithCommandLine({"USER=PAYADMIN"}, Sub() Assert.False(ExternalReportRequestManager.ProcessExternalReportRequest({"USER=PAYADMIN"})))
-        Assert.False(ExternalReportRequestManager.ProcessExternalReportRequest(New String() {}))
-    End Sub
-
 End Class

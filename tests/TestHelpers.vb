@@ -24,12 +24,17 @@ Public Module TestHelpers
         Return LinkNode.RetrieveAll(EntryPoint.GLSocketProxy).First(Function(n) n.MasterFileID.Trim = id)
     End Function
 
-    ''' <summary>Opens the page of the tree node (PG01 or PG02) as a double-click does; returns the page.</summary>
-    Public Function OpenPage(id As String) As uctlSingleFund
+    ''' <summary>Opens the tree node with the id as a double-click does (a modal form it opens is shown until closed).</summary>
+    Public Sub OpenNode(id As String)
         Dim main As frmMain = EntryPoint.MainForm
         main.treeAP.SelectedNode = Node(id)
         GetType(frmMain).GetMethod("treeAP_NodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main.treeAP, Nothing})
-        Return If(id = "PG01", main.ctlSingleFund, main.ctlCrossFund)
+    End Sub
+
+    ''' <summary>Opens the page of the tree node (PG01 or PG02) as a double-click does; returns the page.</summary>
+    Public Function OpenPage(id As String) As uctlSingleFund
+        OpenNode(id)
+        Return If(id = "PG01", EntryPoint.MainForm.ctlSingleFund, EntryPoint.MainForm.ctlCrossFund)
     End Function
 
     ''' <summary>The fund pages' transfer search (single fund) for the numbers low to high; the request
