@@ -68,7 +68,7 @@ Public Class AddTransferTests
 #End Region
 
     <Fact>
-    Public Sub AddFromAWarrantSplitsThePaylineAndSavesANumberedTransferTheFundSearchFinds()
+    Public Sub AddFromAWarrantSplitsThePaylineWithAPastedAccountAndSavesANumberedTransferTheFundSearchFinds()
         TestProgram.Run(Sub()
                             AddWarrant("01", "00097001", "777000001", "20261030", "01:0100001100=1000")
                             OpenPage("PG01")
@@ -76,9 +76,12 @@ Public Class AddTransferTests
                             Window(Of frmAddTrans)(Sub(f)
                                                        f.txtWarrNo.Text = "97001"
                                                        Window(Of frmAddTransWarrant)(Sub(w)
+                                                                                         w.grdMain.CurrentCell = w.grdMain(2, 0)
+                                                                                         w.tsbCopyAccount.PerformClick()
+                                                                                         w.grdMain.SetCellValue(2, 0, "0165001100")
                                                                                          w.grdMain.SetCellValue(3, 0, "600")
                                                                                          w.tsbAddAccount.PerformClick()
-                                                                                         w.grdMain.SetCellValue(2, 1, "0165001100")
+                                                                                         w.tsbPasteAccount.DropDownItems(0).PerformClick()
                                                                                          w.grdMain.SetCellValue(3, 1, "400")
                                                                                          Window(Of frmAddTransPayTran)(Sub(p)
                                                                                                                            saved = Answer.Message()
@@ -92,7 +95,7 @@ Public Class AddTransferTests
 
                             Dim h = Header("01", "00097001")
                             Assert.Equal("Transfer Number : " & h("No").ToString & " has been added.", saved.Text)
-                            Assert.Equal({"0165001100=400.00", "0100001100=-400.00"}, Lines("GL_DETAIL", h))
+                            Assert.Equal({"0165001100=600.00", "0100001100=-600.00"}, Lines("GL_DETAIL", h))
                             Assert.Empty(Lines("GL_CONTROL", h))
                             Assert.Equal(h("No").ToString, StandIn.Store.Data.Tables("ODOMETER").Select("District = '01' AND Code = 'TP'")(0)("LastNo").ToString)
                             Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is frmAddTrans OrElse TypeOf f Is frmAddTransWarrant)

@@ -61,17 +61,19 @@ Public Class FundPageTests
     End Sub
 
     <Fact>
-    Public Sub ClearEmptiesTheGridAndResetsTheCriteria()
+    Public Sub ClearEmptiesTheGridAndResetsTheCriteriaAndTheDetailBox()
         TestProgram.Run(Sub()
                             Dim page = OpenPage("PG02")
                             Search(page, Sub(p)
                                              p.rbtnBoth.Checked = True
                                              p.txtDescription.Text = "cafe"
+                                             p.ckbSearchDetail.Checked = True
                                          End Sub)
                             Assert.NotEqual(0, page.grdMain.RowCount)
                             EntryPoint.MainForm.tsbClearSelection.PerformClick()
                             Assert.Equal(0, page.grdMain.RowCount)
                             Assert.Equal("", page.txtDescription.Text)
+                            Assert.False(page.ckbSearchDetail.Checked)
                             Assert.True(page.rbtnApproved.Checked)
                         End Sub)
     End Sub

@@ -122,7 +122,7 @@ End Module
 ''' Answers the next visible window that matches (from a timer started before the call that shows it
 ''' modally): keeps its text and runs act on it. Of several matching windows it takes the first opened,
 ''' or with latest the last. The text is textOf's, else a message box's message or the window's labels
-''' and text boxes. After 10 seconds it closes the active window.
+''' and text boxes. After 10 seconds it closes the last opened window, then each one under it, up to the main window.
 ''' </summary>
 Public Class Answer
     Public Text As String
@@ -140,8 +140,8 @@ Public Class Answer
                                         Text = textOf(f)
                                         act(f)
                                     ElseIf _ticks > 100 Then
-                                        _timer.Stop()
-                                        If Form.ActiveForm IsNot EntryPoint.MainForm Then Form.ActiveForm?.Close()
+                                        Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso x IsNot EntryPoint.MainForm)
+                                        If top Is Nothing Then _timer.Stop() Else top.Close()
                                     End If
                                 End Sub
         _timer.Start()

@@ -332,6 +332,17 @@ Namespace TELTANORSystem.GUI.Controls
         ' old rows are gone and before the grid moves to it (Mono's grid would fail on the old one).
         Protected Overrides Sub OnRowsRemoved(e As DataGridViewRowsRemovedEventArgs)
             MyBase.OnRowsRemoved(e)
+            ' Mono's grid keeps its current cell, and the editor open in it, on a removed row, and the
+            ' next move fails on leaving it: both are dropped, and the same column of a row still there
+            ' becomes current, as on Windows.
+            If CurrentCell IsNot Nothing AndAlso CurrentCell.OwningRow.DataGridView Is Nothing Then
+                Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                Dim col As Integer = CurrentCellAddress.X
+                Dim row As Integer = Math.Min(CurrentCellAddress.Y, RowCount - 1)
+                GetType(DataGridView).GetProperty("EditingControlInternal", flags).SetValue(Me, Nothing)
+                GetType(DataGridView).GetField("currentCell", flags).SetValue(Me, Nothing)
+                If row >= 0 Then CurrentCell = Rows(row).Cells(col)
+            End If
             If DataSource Is Nothing OrElse BindingContext Is Nothing Then Return
             Dim cm As CurrencyManager = TryCast(BindingContext(DataSource, DataMember), CurrencyManager)
             If cm Is Nothing OrElse cm.Count = 0 OrElse cm.Position < cm.Count Then Return
