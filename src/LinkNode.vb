@@ -255,7 +255,14 @@ Imports TELTANORSystem.TELTANORNetBase
         searchResults = Nothing
 
         SearchSocket.TaskInfo = New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerTaskInfo("GL01", "PAYXFR", "GENERAL")
-        SearchSocket.SendCommand(New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerCommandInfo(SearchSocket.TaskInfo, "02", "01", "00", "N", auxiliary))
+        Try
+            SearchSocket.SendCommand(New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerCommandInfo(SearchSocket.TaskInfo, "02", "01", "00", "N", auxiliary))
+        Catch
+            RemoveHandler GLSCB.NotifyReceiveComplete, AddressOf ProcessLinkNodeRetrieval
+            RemoveHandler GLSCB.NotifyServerTimeout, AddressOf HandleTimeout
+            IsProcessing = False
+            Throw
+        End Try
 
         ' The wait ends when the completion handler or the timeout handler clears IsProcessing.
         While IsProcessing
