@@ -285,6 +285,7 @@ Public Class MergeTransfer
         _TransactionNumber = ""
         _DBErrorSuccess = True
         _NumOfRecsReturned = -1
+        If Me._UpdateMode = UpdateModes.ValidateMode Then _Accounts = Nothing
 
         Dim outgoingMessage As String = Me.ParmsAsString
 
