@@ -258,10 +258,12 @@ Public Class ReportRequest
     ''' Only RepName is compared; VB string comparison treats Nothing and an empty string as equal.
     ''' </summary>
     Public Overloads Function Equals(other As ReportRequest) As Boolean Implements IEquatable(Of ReportRequest).Equals
+        If other Is Nothing Then Return False
         Return (Me.RepName = other.RepName)
     End Function
 
     Public Shared Operator =(a As ReportRequest, b As ReportRequest) As Boolean
+        If a Is Nothing Then Return b Is Nothing
         Return a.Equals(b)
     End Operator
 
