@@ -149,6 +149,7 @@ Public Class frmAddTrans
         EnableDisableFields()
 
         RemoveHandler lookup.WarrantSelected, AddressOf HandleWarranSelected
+        lookup.Dispose()
     End Sub
 
     Private Sub btnWarrantGrid_Click(sender As Object, e As EventArgs) Handles btnWarrantGrid.Click
@@ -162,6 +163,7 @@ Public Class frmAddTrans
         End Try
 
         RemoveHandler grid.WarrantSelected, AddressOf HandleWarranSelected
+        grid.Dispose()
 
     End Sub
 
@@ -422,7 +424,11 @@ Public Class frmAddTrans
                     Try
                         addT.ShowDialog(Me)
                     Catch ex As Exception
-
+                        MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Payroll Transfers")
+                        Return False
+                    Finally
+                        RemoveHandler addT.CloseAllForms, AddressOf CalledFromClosing
+                        addT.Dispose()
                     End Try
                 End If
             Else
@@ -434,11 +440,16 @@ Public Class frmAddTrans
 
                     addTran.ShowDialog(Me)
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Payroll Transfers")
+                    Return False
+                Finally
+                    RemoveHandler addTran.CloseAllForms, AddressOf CalledFromClosing
+                    addTran.Dispose()
                 End Try
             End If
         Else
             MsgBox(payTran.DBErrorMessage, MsgBoxStyle.OkOnly, "Payroll Transfers")
+            Return False
         End If
 
         Return True
