@@ -219,6 +219,8 @@ Partial Public Class frmAddTransWarrant
             myFrm.ShowDialog(CType(Me, IWin32Window))
         Catch ex As Exception
 
+        Finally
+            myFrm.Dispose()
         End Try
 
     End Sub
@@ -363,7 +365,7 @@ Partial Public Class frmAddTransWarrant
                     End If
                 End If
             Catch ex As Exception
-
+                Me.Enabled = True
             End Try
         End If
 
