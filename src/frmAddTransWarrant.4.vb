@@ -339,7 +339,7 @@ Partial Public Class frmAddTransWarrant
         ''' fields shift left in that row's text.
         ''' </summary>
         Public Overrides Function ToString() As String
-            If ColumnCount < 0 Then Return Nothing
+            If Columns Is Nothing Then Return Nothing
             Dim sbfRow As New Text.StringBuilder
             For Each col In Columns
                 Try
