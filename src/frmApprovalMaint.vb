@@ -679,6 +679,7 @@ Public Class frmApprovalMaint
             MsgBox(_DBErrorMessage, , "Payroll Transfers")
         End If
         Me.grdMain.Rows.Clear()
+        _DataValidated = False
         If Not IsNothing(_UpdateRecords) Then
             ' Approve is enabled only after a search has returned at least one record.
             _DataValidated = True
@@ -928,6 +929,8 @@ Public Class frmApprovalMaint
             Application.DoEvents()
         Loop
         IsProcessing = True
+        _UpdateRecords = Nothing
+        _NumOfRecsReturned = -1
 
         ' Caching is off and earlier records are reset, so each search or approval reads fresh
         ' server data.
@@ -936,6 +939,8 @@ Public Class frmApprovalMaint
         GLSCB.SuppressStatus = True
         ' The handlers are attached before sending so no reply is missed. They are detached after
         ' the wait so later requests on the same callback do not reach this form.
+        RemoveHandler GLSCB.NotifyProcessCommand, AddressOf ProcessUpdateData
+        RemoveHandler GLSCB.NotifyServerTimeout, AddressOf HandleTimeout
         AddHandler GLSCB.NotifyProcessCommand, AddressOf ProcessUpdateData
         AddHandler GLSCB.NotifyServerTimeout, AddressOf HandleTimeout
 
