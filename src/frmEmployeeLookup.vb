@@ -286,6 +286,7 @@ Public Class frmEmployeeLookup
 			End Try
 
 			RemoveHandler frm.WarrantSelected, AddressOf HandleWarranSelected
+			frm.Dispose()
 
 		End If
 	End Sub
@@ -666,8 +667,8 @@ Public Class frmEmployeeLookup
 				SetFormDisplayStatus(Me, "Registering Callback Delegate..")
 				ShowProgress(ApplicationFriendlyName, "Registering Callback Delegate", 36, True, False, 0)
 			End If
-			' These handlers are added on every search. ProcessEmployeeSearch removes the receive
-			' handler when a reply arrives; HandleTimeout removes both.
+			' These handlers are added on every search. ProcessEmployeeSearch removes both when a
+			' reply arrives; HandleTimeout removes both.
 			AddHandler EntryPoint.HRSCB.NotifyReceiveComplete, AddressOf ProcessEmployeeSearch
 			AddHandler EntryPoint.HRSCB.NotifyServerTimeout, AddressOf HandleTimeout
 
@@ -741,6 +742,7 @@ Public Class frmEmployeeLookup
 
 		' Stop monitoring for a response
 		RemoveHandler EntryPoint.HRSCB.NotifyReceiveComplete, AddressOf ProcessEmployeeSearch
+		RemoveHandler EntryPoint.HRSCB.NotifyServerTimeout, AddressOf HandleTimeout
 		' IsProcessing is raised before _IsSearching is cleared. When Search leaves its first wait
 		' loop it falls into the second one and waits until _SearchResults is fully built and
 		' sorted. Swapping these two lines would let Search return before parsing ends.
@@ -825,13 +827,17 @@ Public Class frmEmployeeLookup
 			With txtSSN
 				textLength = .MaxLength
 				dummyText = New String("0"c, textLength)
-				pixelWidth = CInt(Math.Ceiling(.CreateGraphics().MeasureString(dummyText, .Font).Width))
+				Using g As System.Drawing.Graphics = .CreateGraphics()
+					pixelWidth = CInt(Math.Ceiling(g.MeasureString(dummyText, .Font).Width))
+				End Using
 				txtSSN.Width = pixelWidth
 			End With
 			With txtExtRef
 				textLength = .MaxLength
 				dummyText = New String("0"c, textLength)
-				pixelWidth = CInt(Math.Ceiling(.CreateGraphics().MeasureString(dummyText, .Font).Width))
+				Using g As System.Drawing.Graphics = .CreateGraphics()
+					pixelWidth = CInt(Math.Ceiling(g.MeasureString(dummyText, .Font).Width))
+				End Using
 				txtExtRef.Width = pixelWidth
 			End With
 
@@ -1426,7 +1432,7 @@ String
 					.Append(TELTANORSystem.TELTANORNetBase.CoreRoutines.GetFixedLengthString(TerminationReasonCode, 2, CChar(Space(1)), True))
 					.Append(TELTANORSystem.TELTANORNetBase.CoreRoutines.GetFixedLengthString(BankABANumber, 10, CChar(Space(1)), True))
 					.Append(TELTANORSystem.TELTANORNetBase.CoreRoutines.GetFixedLengthString(EmpID, 4, CChar(Space(1)), True))
-					.Append(TELTANORSystem.TELTANORNetBase.CoreRoutines.GetFixedLengthString(RFU, 11, CChar(Space(1)), True))
+					.Append(TELTANORSystem.TELTANORNetBase.CoreRoutines.GetFixedLengthString(RFU, 5, CChar(Space(1)), True))
 				End With
 				Return sb.ToString
 			End With
@@ -1532,7 +1538,7 @@ String
 				.Append(",")
 				.Append(Space(1))
 				.Append(Trim(FName))
-				If Trim(MName) IsNot Nothing Then
+				If Not String.IsNullOrEmpty(Trim(MName)) Then
 					.Append(Space(1))
 					.Append(Trim(MName.Substring(0, 1)))
 				End If
