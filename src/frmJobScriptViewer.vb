@@ -69,7 +69,6 @@ Public Class frmJobScriptViewer
                 Try
                     Me.Visible = False
                     Me.ShowDialog(MainForm)
-                    Me.Visible = True
                 Catch innerEx As Exception
                 End Try
             End Try
@@ -82,7 +81,6 @@ Public Class frmJobScriptViewer
                 Try
                     Me.Visible = False
                     Me.ShowDialog()
-                    Me.Visible = True
                 Catch innerEx As Exception
                 End Try
             End Try
