@@ -8,7 +8,7 @@ Partial Class frmMain
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
