@@ -264,9 +264,9 @@ Public Class frmMain
                     End If
             End Select
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Delete")
         End Try
-        ' Also reached after an exception from the control, because the Catch swallows it.
+        ' Also reached after an exception from the control, because the Catch handles it.
         Me.Enabled = True
         ' Deleting changes the grid, so Delete and Inspect are recomputed.
         EnableDisableFields(SelectedNode)
@@ -427,7 +427,12 @@ Public Class frmMain
 
         formCaption = LN.Text & "<>" & LN.ModuleTaskFlag
         If LN.ModuleTaskFlag.Trim <> "" Then
-            Dim district As String = DistrictRecord.DisplayDistrict(CurrentDistrict, CurrentYear)
+            Dim district As String
+            Try
+                district = DistrictRecord.DisplayDistrict(CurrentDistrict, CurrentYear)
+            Catch ex As Exception
+                district = CurrentDistrict & " - NO NAME"
+            End Try
             CoreRoutines.SetupFormCaption(Me, LN.Text, district, "TELTANOR/OASIS")
 
             Select Case Trim(LN.MasterFileID)
@@ -761,6 +766,14 @@ Public Class frmMain
                     tsmAdd.Enabled = False
                     tsbDelete.Enabled = False
                     tsmDelete.Enabled = False
+                    Dim hasEntry As Boolean
+                    If currentNode.MasterFileID.Trim = "PG01" Then
+                        hasEntry = ctlSingleFund.GridHasEntry
+                    Else
+                        hasEntry = ctlCrossFund.GridHasEntry
+                    End If
+                    Me.tsmInspect.Enabled = hasEntry
+                    Me.tsbInspect.Enabled = hasEntry
                 ElseIf currentNode.MasterFileID.Trim = "PG01" Then
                     If USERSEC_PG02xx.SingleCanTrans Then
                         tsbAdd.Enabled = True
