@@ -23,7 +23,7 @@ Public Class frmManualNumber
         End If
 
         'Fill the global variable to hold the value
-        _SetManualNumber = Me.txtPONumber.Text.PadLeft(6, "0"c)
+        _SetManualNumber = Me.txtPONumber.Text.Trim.PadLeft(6, "0"c)
 
         'set the global flag
         _ManualNumEntered = True
