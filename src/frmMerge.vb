@@ -246,8 +246,8 @@ Public Class frmMerge
                     Me.txtTransCode.Text = .TransType
                     Me.dtpDate.Value = .UpdateDate
                     ' The header description comes from the first account. With an empty Accounts
-                    ' array this throws, and the Catch below leaves the screen unfilled without
-                    ' any message.
+                    ' array this throws, and the Catch below leaves the screen unfilled and shows
+                    ' the error.
                     Me.txtDescription.Text = .Accounts(0).TransferDescription
                     Me.cboSummType.SelectedValue = .SummaryFlag
                 End If
@@ -331,7 +331,7 @@ Public Class frmMerge
                 End If
             End With
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Payroll Transfers")
         End Try
     End Sub
 
@@ -341,7 +341,7 @@ Public Class frmMerge
         Dim retval As Boolean
 
         'make sure debits and credits are the same
-        If txtTotalCredits.Text.Trim <> txtTotalDebits.Text.Trim Then
+        If txtTotalCredits.Text.Trim <> txtTotalDebits.Text.Trim OrElse txtTotalDebits.Text.Trim = "" Then
             ' This check compares the currency text that LoadData wrote, not the raw sums. Amounts
             ' that differ by less than a cent therefore count as balanced, and the check sees only
             ' the totals from the last LoadData.
