@@ -169,7 +169,7 @@ Partial Public Class frmPayTrans
                     AttachmentsManager.LaunchAttachmentTool(TELTANORSystem.WCFServices.Wrappers.MarshallerObjects.AttachmentDocType.AllFunds_PayrollTransfer, District, SessionYear, TransferNum)
                 End If
             Catch ex As Exception
-                'do nothing
+                MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Payroll Transfer")
             End Try
         End If
 
@@ -195,7 +195,7 @@ Partial Public Class frmPayTrans
                     DeleteTransferEvent.UpdateMode = GlobalServerCalls.DeleteTransferData.UpdateType.Updating
                     If GlobalServerCalls.DeleteTransfer(DeleteTransferEvent) Then
                         ' _Parent must be a uctlSingleFund. Any exception, including a failed
-                        ' cast, is swallowed by the outer Catch.
+                        ' cast, is reported by the outer Catch.
                         CType(_Parent, uctlSingleFund).RemoveSelectedRow()
                         ' The flag is cleared so FormClosing does not offer to save a transfer
                         ' that has just been deleted.
@@ -210,7 +210,7 @@ Partial Public Class frmPayTrans
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Payroll Transfer")
         End Try
     End Sub
     Private Sub tsbQuickView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbQuickView.Click, mnuQuickView.Click
@@ -245,6 +245,7 @@ Partial Public Class frmPayTrans
         ' VB delegates compare by target and method, so a new delegate still removes the handler
         ' added above.
         RemoveHandler frmLocal.NoteAdded, New frmNotes.NoteAddedEventHandler(AddressOf HandleNoteAdded)
+        frmLocal.Dispose()
 
     End Sub
     ''' <summary>
@@ -252,6 +253,7 @@ Partial Public Class frmPayTrans
     ''' land on a partly loaded record.
     ''' </summary>
     Private Sub tsbFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbFirst.Click, mnuFirst.Click
+        If Not ConfirmLeaveRecord() Then Exit Sub
         Me.Enabled = False
         CType(_Parent, uctlSingleFund).MoveToFirstInGrid()
 
@@ -267,6 +269,7 @@ Partial Public Class frmPayTrans
         Me.Enabled = True
     End Sub
     Private Sub tsbPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPrevious.Click, mnuPrevious.Click
+        If Not ConfirmLeaveRecord() Then Exit Sub
         Me.Enabled = False
         CType(_Parent, uctlSingleFund).MoveToPreviousInGrid()
 
@@ -282,6 +285,7 @@ Partial Public Class frmPayTrans
         Me.Enabled = True
     End Sub
     Private Sub tsbNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbNext.Click, mnuNext.Click
+        If Not ConfirmLeaveRecord() Then Exit Sub
         Me.Enabled = False
         CType(_Parent, uctlSingleFund).MoveToNextInGrid()
 
@@ -297,6 +301,7 @@ Partial Public Class frmPayTrans
         Me.Enabled = True
     End Sub
     Private Sub tsbLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbLast.Click, mnuLast.Click
+        If Not ConfirmLeaveRecord() Then Exit Sub
         Me.Enabled = False
         CType(_Parent, uctlSingleFund).MoveToLastInGrid()
 
@@ -312,6 +317,16 @@ Partial Public Class frmPayTrans
 
         Me.Enabled = True
     End Sub
+    Private Function ConfirmLeaveRecord() As Boolean
+        If _IsDirty Then
+            Dim Answer As System.Windows.Forms.DialogResult = MessageBox.Show("You have unsaved changes on this item. Do you want to save them before moving to another item?", "Save Dialog", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+            ' A successful save closes the form, so the move goes ahead only on No.
+            If Answer = Windows.Forms.DialogResult.Yes Then SaveData()
+            If Answer <> Windows.Forms.DialogResult.No Then Return False
+            _IsDirty = False
+        End If
+        Return True
+    End Function
     Private Sub tsbReverse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbReverse.Click, mnuReverse.Click
         Dim tmpDebit As Decimal = 0
         Dim tmpCredit As Decimal = 0
