@@ -101,7 +101,8 @@ Partial Public Class frmPayTrans
                     Dim _debit As String = e.FormattedValue.ToString
                     ' The credit is read from the committed cell value, because only the debit
                     ' cell is being edited.
-                    Dim _credit As String = grdMain.Rows(e.RowIndex).Cells(grdMain.Columns(4).Index).Value
+                    Dim _credit As String = Convert.ToString(grdMain.Rows(e.RowIndex).Cells(grdMain.Columns(4).Index).Value)
+                    If _credit.Trim = "" Then _credit = "0"
                     ' A zero on either side is allowed. Debit 50 with credit 0 passes, but debit
                     ' 50 with credit 25 is rejected. A value CDbl cannot convert ends in the empty
                     ' Catch, so neither check applies to it.
@@ -127,7 +128,8 @@ Partial Public Class frmPayTrans
                 Try
                     Dim _credit As String = e.FormattedValue.ToString
                     ' Mirrors the debit check, with the roles of the two cells swapped.
-                    Dim _debit As String = grdMain.Rows(e.RowIndex).Cells(grdMain.Columns(3).Index).Value
+                    Dim _debit As String = Convert.ToString(grdMain.Rows(e.RowIndex).Cells(grdMain.Columns(3).Index).Value)
+                    If _debit.Trim = "" Then _debit = "0"
                     If CDbl(_credit) <> 0.0 And CDbl(_debit) <> 0.0 Then
                         grdMain.Rows(e.RowIndex).ErrorText = "You cannot enter both a debit and a credit."
                         MessageBox.Show("You cannot enter both a debit and a credit.", "Payroll Transfer", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -289,14 +291,26 @@ Partial Public Class frmPayTrans
                     temp &= "          Debit         Credit"
                     inpMain.AddLine(temp, 0)
                     count = 0
+                    _totalDebits = 0
+                    _totalCredits = 0
                     For Each myRow As DataRow In _CurrentRec.OffSetData_DataSet.Tables("Table1").Rows
                         temp = ""
                         count += 1
                         temp &= count.ToString.PadLeft(2, "0")
                         temp &= "  " & myRow("gAccount").ToString
                         mc.ClipText = myRow("gDebit").ToString
+                        Try
+                            _totalDebits += CDec(myRow("gDebit").ToString)
+                        Catch ex As Exception
+
+                        End Try
                         temp &= "  " & mc.Text.ToString.PadLeft(14, " ")
                         mc.ClipText = myRow("gCredit").ToString
+                        Try
+                            _totalCredits += CDec(myRow("gCredit").ToString)
+                        Catch ex As Exception
+
+                        End Try
                         temp &= " " & mc.Text.ToString.PadLeft(14, " ")
                         inpMain.AddLine(temp, 0)
                         temp = "    Dist: " & myRow("gDist").ToString.PadLeft(2, "0")
@@ -336,10 +350,10 @@ Partial Public Class frmPayTrans
             Dim totalCredits As Decimal = 0
 
             ' CurrentRows leaves out deleted rows, so a removed line no longer counts. A null
-            ' amount makes CDec throw, and all the boxes then keep their previous values.
+            ' amount counts as zero.
             For Each _row As DataRow In _CurrentRec.AccountDataAsDataset.Tables("Table1").Select("TRUE", "", DataViewRowState.CurrentRows)
-                totalDebits += CDec(_row("gDebit"))
-                totalCredits += CDec(_row("gCredit"))
+                If Not _row.IsNull("gDebit") Then totalDebits += CDec(_row("gDebit"))
+                If Not _row.IsNull("gCredit") Then totalCredits += CDec(_row("gCredit"))
             Next
 
             internalMoneyControl.Text = totalDebits.ToString
