@@ -474,6 +474,7 @@ Public Class frmTP0100
                     lstFromDist.Items.Add(val)
                 End If
             Next
+            EnableDisableFields()
         End If
     End Sub
 
@@ -735,7 +736,8 @@ Public Class frmTP0100
         lstToDist.Items.Count = 0 Then
             MsgBox("At least one district has to be selected.", MsgBoxStyle.OkOnly, "Payroll Transfers")
             Try
-                txtTransCode.Focus()
+                TabControl1.SelectedTab = TabPage2
+                lstFromDist.Focus()
             Catch ex As Exception
 
             End Try
