@@ -170,7 +170,7 @@ Public Class frmViewWarrants
             grdMain.ReadOnly = True
         End Try
 
-        If _holdRecords.Warrant_DataSet.Tables("Table1").Rows.Count = 0 Then
+        If _holdRecords.Warrant_DataSet Is Nothing OrElse _holdRecords.Warrant_DataSet.Tables("Table1") Is Nothing OrElse _holdRecords.Warrant_DataSet.Tables("Table1").Rows.Count = 0 Then
             SetFormDisplayStatus(Me, "No records found.")
         End If
         EnableDisableFields()
