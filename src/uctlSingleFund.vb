@@ -558,6 +558,7 @@ Partial Public Class uctlSingleFund
                         Catch ex As Exception
 
                         End Try
+                        oForm.Dispose()
                     End If
                 End With
             End If
@@ -578,6 +579,7 @@ Partial Public Class uctlSingleFund
             Catch ex As Exception
 
             End Try
+            oChild.Dispose()
         Else
             Dim oChild As New frmAddTrans(TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_MODE, CallingLinkNode, FundModes.CrossFund, SelectedWarrantNumber)
             Try
@@ -585,6 +587,7 @@ Partial Public Class uctlSingleFund
             Catch ex As Exception
 
             End Try
+            oChild.Dispose()
         End If
     End Sub
 
@@ -630,6 +633,7 @@ Partial Public Class uctlSingleFund
         ' The handler is detached after the dialog closes so the child form's event no longer
         ' refers to this control.
         RemoveHandler oChild.NoteAdded, AddressOf HandleNoteAdded
+        oChild.Dispose()
     End Sub
     ''' <summary>
     ''' One handler serves all three radio buttons, so switching buttons fires it for both the
@@ -1002,14 +1006,24 @@ Partial Public Class uctlSingleFund
                         strLine = strLine & "          Debit         Credit"
                         inpMain.AddLine(strLine, 0)
                         i = 0
+                        debitTotal = 0
+                        creditTotal = 0
                         For Each dr As DataRow In .OffSetData_DataSet.Tables("Table1").Rows
                             strLine = ""
                             i += 1
                             strLine = strLine & i.ToString.PadLeft(2, "0")
                             strLine = strLine & "  " & dr.Item("gAccount").ToString
                             curMoney.ClipText = dr.Item("gDebit").ToString
+                            Try
+                                debitTotal += CType(dr.Item("gDebit").ToString(), Decimal)
+                            Catch ex As Exception
+                            End Try
                             strLine = strLine & "  " & curMoney.Text.ToString.PadLeft(14, " ")
                             curMoney.ClipText = dr.Item("gCredit").ToString
+                            Try
+                                creditTotal += CType(dr.Item("gCredit").ToString(), Decimal)
+                            Catch ex As Exception
+                            End Try
                             strLine = strLine & " " & curMoney.Text.ToString.PadLeft(14, " ")
                             inpMain.AddLine(strLine, 0)
                             strLine = "    Dist: " & CStr(dr.Item("gDist").ToString.PadLeft(2, "0"))
@@ -1028,6 +1042,7 @@ Partial Public Class uctlSingleFund
                 inpMain.ShowInstaPrint(False)
             End With
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Payroll Transfer")
         End Try
     End Sub
     ''' <summary>
@@ -1049,6 +1064,7 @@ Partial Public Class uctlSingleFund
         Catch ex As Exception
 
         End Try
+        oChild.Dispose()
 
     End Sub
     ''' <summary>
@@ -1079,6 +1095,7 @@ Partial Public Class uctlSingleFund
 
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Payroll Transfer")
         End Try
     End Sub
 #End Region
