@@ -280,6 +280,7 @@ Partial Public Class VirtualReportForm
 #Region " IEquatable Interface "
 
     Public Overloads Function Equals(other As VirtualReportForm) As Boolean Implements IEquatable(Of VirtualReportForm).Equals
+        If other Is Nothing Then Return False
         Return Me.CurrReportRequest = other.CurrReportRequest
     End Function
 
