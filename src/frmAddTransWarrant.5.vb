@@ -19,7 +19,7 @@ Partial Public Class frmAddTransWarrant
         End Property
 
         Public Overrides Function ToString() As String
-            If ColumnCount < 0 Then Return Nothing
+            If Columns Is Nothing Then Return Nothing
 
             Dim sBuff As New System.Text.StringBuilder
             ' Every column is followed by one space, including the last.
