@@ -400,7 +400,8 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
                 Try
                     'check that user is not trying to enter into both credit and debit fields at the same time
                     Dim fbx As String = e.FormattedValue.ToString
-                    Dim fdx As String = CStr(grdMain.Rows(e.RowIndex).Cells.Item(grdMain.Columns(CCredit).Index).Value)
+                    Dim fdx As String = Convert.ToString(grdMain.Rows(e.RowIndex).Cells.Item(grdMain.Columns(CCredit).Index).Value)
+                    If fdx.Trim = "" Then fdx = "0"
                     ' Both values are compared as numbers, so a row may carry a nonzero amount on
                     ' only one side, debit or credit.
                     If fbx <> 0 And fdx <> 0 Then
@@ -427,7 +428,8 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
                 Try
                     'check that user is not trying to enter into both credit and debit fields at the same time
                     Dim fbx As String = e.FormattedValue.ToString
-                    Dim fdx As String = CStr(grdMain.Rows(e.RowIndex).Cells.Item(grdMain.Columns(CDebit).Index).Value)
+                    Dim fdx As String = Convert.ToString(grdMain.Rows(e.RowIndex).Cells.Item(grdMain.Columns(CDebit).Index).Value)
+                    If fdx.Trim = "" Then fdx = "0"
                     If fbx <> 0 And fdx <> 0 Then
                         grdMain.Rows(e.RowIndex).ErrorText = "You cannot enter both a debit and a credit."
                         MessageBox.Show("You cannot enter both a debit and a credit.", "Add Payroll Transfer", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -528,8 +530,8 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
             AccountDataTable = _CurrentRec.AccountDataAsDataset.Tables("Table1")
             ' Rows in the Deleted state are left out of the totals.
             For Each row As DataRow In AccountDataTable.Select("TRUE", "", DataViewRowState.CurrentRows)
-                debit += CType(row("gDebit"), Decimal)
-                credit += CType(row("gCredit"), Decimal)
+                If Not row.IsNull("gDebit") Then debit += CType(row("gDebit"), Decimal)
+                If Not row.IsNull("gCredit") Then credit += CType(row("gCredit"), Decimal)
             Next
 
             internalMoneyControl.Text = debit.ToString
