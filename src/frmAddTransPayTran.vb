@@ -810,6 +810,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
                     ' The dialog is modal. _ManualNumEntered and _SetManualNumber are read only
                     ' after it closes.
                     FRM.ShowDialog(Me)
+                    FRM.Dispose()
 
                     ' Check to see if we got one.
                     If _ManualNumEntered Then
@@ -865,6 +866,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
                 'show popup box and ask for manual number, if ok then assign
                 Dim FRM As New frmManualNumber
                 FRM.ShowDialog(Me)
+                FRM.Dispose()
                 'check we got one
                 If _ManualNumEntered Then
                     TransferNumber = _SetManualNumber.PadLeft(6, "0"c)

@@ -647,6 +647,7 @@ Partial Public Class frmAddTransWarrant
             Catch ex As Exception
 
             End Try
+            frm.Dispose()
         Else
             MsgBox(_CurrentRec.DBErrorMessage, MsgBoxStyle.OkOnly, "Add Payroll Transfer")
             Return False

@@ -192,6 +192,7 @@ Public Class frmMain
                 Catch ex As Exception
 
                 End Try
+                PG02xxAdd_SF.Dispose()
 
             Case "PG02"
                 Dim PG02xxAdd_CF As frmAddTrans = New frmAddTrans(DATA_FORM_MODE.DATA_FORM_ADD_NEW_MODE, holdSelectedNode, FundModes.CrossFund)
@@ -200,6 +201,7 @@ Public Class frmMain
                 Catch ex As Exception
 
                 End Try
+                PG02xxAdd_CF.Dispose()
 
             Case "PG03"
                 If ctlSingeMerge.Visible Then
@@ -496,6 +498,7 @@ Public Class frmMain
                     Try
                         Dim f As New frmApprovalMaint(DATA_FORM_MODE.DATA_FORM_SEARCH_MODE, LN)
                         f.ShowDialog()
+                        f.Dispose()
                     Catch ex As Exception
 
                     End Try

@@ -380,6 +380,7 @@ Public Class frmMerge
                     ' the dialog closes, the outcome is read from _ManualNumEntered and
                     ' _SetManualNumber.
                     pFrmManualNumber.ShowDialog(Me)
+                    pFrmManualNumber.Dispose()
 
                     ' The manual number is padded to six digits, so "42" becomes "000042". A
                     ' longer entry is kept as is, not cut.
