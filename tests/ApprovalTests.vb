@@ -68,6 +68,10 @@ Public Class ApprovalTests
                                                  Assert.Equal(1, f.grdMain.RowCount)
                                                  Assert.Equal(flag <> "R", f.tsbApprove.Enabled)
                                                  Assert.Equal(flag <> "R", f.mnuApprove.Enabled)
+                                                 f.txtTransNum.Text = "879"
+                                                 f.tsbSearch.PerformClick()
+                                                 Assert.Equal(0, f.grdMain.RowCount)
+                                                 Assert.False(f.tsbApprove.Enabled)
                                              End Sub)
                                 Finally
                                     EntryPoint.GlobalSecurityFlag = saved

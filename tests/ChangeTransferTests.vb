@@ -21,6 +21,8 @@ Public Class ChangeTransferTests
                                            frm.tsbAddAccount.PerformClick()
                                            EditCell(frm.grdMain, 2, 2, "0100002100")
                                            EditCell(frm.grdMain, 2, 4, "50")
+                                           Assert.Equal({"You have unsaved changes on this item. Do you want to save them before moving to another item?"},
+                                                        AnswerMessages(Sub() frm.tsbNext.PerformClick(), DialogResult.Cancel))
                                            Return AnswerMessages(Sub() frm.tsbSave.PerformClick())
                                        End Function)
 
