@@ -192,6 +192,7 @@ Public Class frmMain
                 Catch ex As Exception
 
                 End Try
+                PG02xxAdd_SF.Dispose()
 
             Case "PG02"
                 Dim PG02xxAdd_CF As frmAddTrans = New frmAddTrans(DATA_FORM_MODE.DATA_FORM_ADD_NEW_MODE, holdSelectedNode, FundModes.CrossFund)
@@ -200,6 +201,7 @@ Public Class frmMain
                 Catch ex As Exception
 
                 End Try
+                PG02xxAdd_CF.Dispose()
 
             Case "PG03"
                 If ctlSingeMerge.Visible Then
@@ -264,9 +266,9 @@ Public Class frmMain
                     End If
             End Select
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Delete")
         End Try
-        ' Also reached after an exception from the control, because the Catch swallows it.
+        ' Also reached after an exception from the control, because the Catch handles it.
         Me.Enabled = True
         ' Deleting changes the grid, so Delete and Inspect are recomputed.
         EnableDisableFields(SelectedNode)
@@ -427,7 +429,12 @@ Public Class frmMain
 
         formCaption = LN.Text & "<>" & LN.ModuleTaskFlag
         If LN.ModuleTaskFlag.Trim <> "" Then
-            Dim district As String = DistrictRecord.DisplayDistrict(CurrentDistrict, CurrentYear)
+            Dim district As String
+            Try
+                district = DistrictRecord.DisplayDistrict(CurrentDistrict, CurrentYear)
+            Catch ex As Exception
+                district = CurrentDistrict & " - NO NAME"
+            End Try
             CoreRoutines.SetupFormCaption(Me, LN.Text, district, "TELTANOR/OASIS")
 
             Select Case Trim(LN.MasterFileID)
@@ -491,6 +498,7 @@ Public Class frmMain
                     Try
                         Dim f As New frmApprovalMaint(DATA_FORM_MODE.DATA_FORM_SEARCH_MODE, LN)
                         f.ShowDialog()
+                        f.Dispose()
                     Catch ex As Exception
 
                     End Try
@@ -761,6 +769,14 @@ Public Class frmMain
                     tsmAdd.Enabled = False
                     tsbDelete.Enabled = False
                     tsmDelete.Enabled = False
+                    Dim hasEntry As Boolean
+                    If currentNode.MasterFileID.Trim = "PG01" Then
+                        hasEntry = ctlSingleFund.GridHasEntry
+                    Else
+                        hasEntry = ctlCrossFund.GridHasEntry
+                    End If
+                    Me.tsmInspect.Enabled = hasEntry
+                    Me.tsbInspect.Enabled = hasEntry
                 ElseIf currentNode.MasterFileID.Trim = "PG01" Then
                     If USERSEC_PG02xx.SingleCanTrans Then
                         tsbAdd.Enabled = True
