@@ -1,7 +1,7 @@
 Imports TELTANORSystem.TELTANORNetBase
 
 ''' <summary>
-''' Shows the history lines of the warrant loaded into a PayTransfer (R14).
+''' Shows the history lines of the warrant loaded into a PayTransfer.
 ''' </summary>
 Public Class frmWarrHistory
 

@@ -3,7 +3,7 @@ Imports LORRALIN
 Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
 
 ''' <summary>
-''' Adding a transfer (J19-J24): Add on PG01/PG02 opens frmAddTrans; a warrant found through the
+''' Adding a transfer: Add on PG01/PG02 opens frmAddTrans; a warrant found through the
 ''' employee lookup is split in frmAddTransWarrant and saved from frmAddTransPayTran. Each test works
 ''' on employees and warrants of its own (SSNs 7770000nn, warrants 00097nnn).
 ''' </summary>
@@ -37,7 +37,7 @@ Public Class AddTransferTests
         Next
     End Sub
 
-    ''' <summary>R13 and R14 for the warrant, as frmAddTrans sends them.</summary>
+    ''' <summary>Validates and loads the warrant (03/01 and 03/02), as frmAddTrans sends them.</summary>
     Private Shared Function LoadWarrant(district As String, no As String, code As String) As PayTransfer
         Dim pt As New PayTransfer
         Assert.True(pt.ValidateAdd(New PayTransfer.ValidateAddBuffer With {.District = district, .FiscalYear = "2027", .WarrantNo = no, .ProcessBen = "N",

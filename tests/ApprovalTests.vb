@@ -3,7 +3,7 @@ Imports System.Runtime.ExceptionServices
 Imports System.Windows.Forms
 Imports LORRALIN
 
-''' <summary>J28: approval maintenance (PG07, frmApprovalMaint) on its own transfers.</summary>
+''' <summary>Approval maintenance (PG07, frmApprovalMaint) on its own transfers.</summary>
 Public Class ApprovalTests
 
     <Fact>

@@ -3,7 +3,7 @@ Imports LORRALIN
 Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
 
 ''' <summary>
-''' J13: a transfer found on a fund page is inspected in frmPayTrans, changed and saved through the
+''' A transfer found on a fund page is inspected in frmPayTrans, changed and saved through the
 ''' update streams. Each test makes its own transfer in the store and drives the form on the UI thread.
 ''' </summary>
 Public Class ChangeTransferTests

@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports LORRALIN
 
 ''' <summary>
-''' Merge pages PG03/PG04 (J25): uctlMerge validates through MergeTransfer (R29 "N"), frmMerge saves
-''' (R29 "Y"). Each test merges transfers of its own in district 02 (numbers 7xx).
+''' Merge pages PG03/PG04: uctlMerge validates through MergeTransfer ("N"), frmMerge saves
+''' ("Y"). Each test merges transfers of its own in district 02 (numbers 7xx).
 ''' </summary>
 Public Class MergeTests
 

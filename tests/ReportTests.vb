@@ -5,8 +5,8 @@ Imports LORRALIN
 Imports TELTANORSystem.TELTANORNetBase
 
 ''' <summary>
-''' J26 (PG06 report TP0100 through ReportLauncher) and J27 (report request on another program's
-''' command line through ExternalReportRequestManager), with the job server's selection and the
+''' The PG06 report TP0100 through ReportLauncher, and a report request on another program's
+''' command line through ExternalReportRequestManager, with the job server's selection and the
 ''' form's rules they rest on.
 ''' </summary>
 Public Class ReportTests

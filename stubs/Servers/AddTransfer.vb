@@ -1,6 +1,6 @@
 ' Stand-in (not the real product): the accounting (GL) server's commands for adding a payroll
-' transfer from a warrant (server-commands.md R08 10/02 and R15 03/03 with its L, V and U modes and
-' the S/C/D multi-send). R13 03/01 and R14 03/02, which open the add, are answered in Servers.vb.
+' transfer from a warrant (10/02, and 03/03 with its L, V and U modes and the S/C/D multi-send).
+' 03/01 and 03/02, which open the add, are answered in Servers.vb.
 Namespace StandIn
 
     Public Module AddTransfer
@@ -15,7 +15,7 @@ Namespace StandIn
             Public Amount As Decimal
         End Class
 
-        ''' <summary>What R15 has staged for one user's add work area (opened by R13 "W").</summary>
+        ''' <summary>What 03/03 has staged for one user's add work area (opened by 03/01 "W").</summary>
         Private Class AddStage
             Public LastMode As String = ""
             Public Loaded As New List(Of WorkLine)
@@ -24,9 +24,9 @@ Namespace StandIn
 
         Private ReadOnly Stages As New Dictionary(Of String, AddStage)(StringComparer.OrdinalIgnoreCase)
 
-#Region "R08 10/02: warrants of an employee"
+#Region "10/02: warrants of an employee"
 
-        ''' <summary>R08 10/02: the warrants of (district, fiscal year, SSN) paid in the date range, by date paid.</summary>
+        ''' <summary>10/02: the warrants of (district, fiscal year, SSN) paid in the date range, by date paid.</summary>
         Friend Sub EmployeeWarrants(req As ServerRequest, out As List(Of ServerReply))
             Dim p As String = Payload(req, 66)
             Dim district As String = Mid(p, 1, 3), year As String = Mid(p, 4, 4), ssn As String = Num(Mid(p, 8, 9), 9)
@@ -43,9 +43,9 @@ Namespace StandIn
 
 #End Region
 
-#Region "R15 03/03: load, validate and update the add from a warrant"
+#Region "03/03: load, validate and update the add from a warrant"
 
-        ''' <summary>R15 03/03: mode L stages the payline splits, V returns the transfer (T) and offset (O)
+        ''' <summary>03/03: mode L stages the payline splits, V returns the transfer (T) and offset (O)
         ''' lines, U (with S/C/D batches) creates the transfer. Every success is a "02" then "03".</summary>
         Friend Sub WarrantTransfer(req As ServerRequest, out As List(Of ServerReply))
             Dim p As String = Payload(req, 84)

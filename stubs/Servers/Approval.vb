@@ -1,5 +1,5 @@
-' Stand-in (not the real product): the accounting (GL) server's approval maintenance, R30 58/01
-' (server-commands.md R30). A search (blank at 72) lists the unapproved transfers of the district
+' Stand-in (not the real product): the accounting (GL) server's approval maintenance, 58/01.
+' A search (blank at 72) lists the unapproved transfers of the district
 ' whose types the user may approve (ATUPDT); an approval ("Y" at 72, entries from 93) stamps each
 ' entry's GL_HEADER with the approval date, user and time, posts its lines to the balances where
 ' the district keeps them, and returns every entry with its result.
@@ -9,7 +9,7 @@ Namespace StandIn
 
         Private Const ApprovalSize As Integer = 121
 
-        ''' <summary>R30 58/01: search or approve; 121-character records grouped by type, then "03".</summary>
+        ''' <summary>58/01: search or approve; 121-character records grouped by type, then "03".</summary>
         Friend Sub ApprovalMaintenance(req As ServerRequest, out As List(Of ServerReply))
             Dim p As String = Payload(req, 1577)
             Dim district As String = Dist2(Mid(p, 1, 3)), fy As String = Mid(p, 4, 4)

@@ -1,5 +1,5 @@
-' Stand-in (not the real product): the accounting (GL) server's merge command R29 04/03
-' (server-commands.md R29 and section 9 E). "N" at 34 validates the transfers to merge and returns
+' Stand-in (not the real product): the accounting (GL) server's merge command 04/03.
+' "N" at 34 validates the transfers to merge and returns
 ' their account lines (detail, or summed by account) with their offsets; "Y" posts the merged
 ' transfer under the manual number or the odometer's next one and marks each merged transfer with
 ' it (GL_HEADER.MergedInto): a marked transfer is left out of the search and cannot be merged again.
@@ -15,7 +15,7 @@ Namespace StandIn
             Public Amount As Decimal
         End Class
 
-        ''' <summary>R29 04/03: payload of 270 characters (district 4-6, CCYY 7-10, date 11-18, code 19-20,
+        ''' <summary>04/03: payload of 270 characters (district 4-6, CCYY 7-10, date 11-18, code 19-20,
         ''' range 21-32, D/S 33, N/Y 34, manual number 35-40, 30 numbers 41-220, description 221-250).</summary>
         Friend Sub MergeTransfers(req As ServerRequest, out As List(Of ServerReply))
             Dim p As String = Payload(req, 270)
@@ -69,7 +69,7 @@ Namespace StandIn
             Reply(req, out, "03", "")
         End Sub
 
-        ''' <summary>Deleting a merged transfer gives its merged transfers back (R09).</summary>
+        ''' <summary>Deleting a merged transfer gives its merged transfers back (04/02).</summary>
         Friend Sub ReleaseMerged(merged As DataRow)
             For Each h As DataRow In TableRows("GL_HEADER").Where(Function(r) Col(r, "RefDist") = Col(merged, "RefDist") AndAlso Col(r, "RefYear") = Col(merged, "RefYear") AndAlso
                                                                       SameText(Col(r, "TransCode"), Col(merged, "TransCode")) AndAlso Col(r, "MergedInto") = Col(merged, "No"))

@@ -1,6 +1,6 @@
 ' Stand-in (not the real product): the notes commands of the stand-in accounting (GL) server that
 ' frmNotes sends on task GLD/GLPXCM/GENERAL, answered from the store's NOTE table. Both are keyed
-' like R05 06/01: district(2) year(2) type(4) reference(20).
+' like 06/01: district(2) year(2) type(4) reference(20).
 '   06/02 lists the notes: "02" messages of 218-character records (date CCYYMMDD 8, user 10,
 '         text 200) in note order, then "03".
 '   06/03 adds a note (key + text 200): one "03", or "04" with the error text.

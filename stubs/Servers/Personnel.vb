@@ -1,5 +1,5 @@
 ' Stand-in (not the real product): the personnel (HR) server on the "EMPSOCKET" connection. It
-' answers the employee search R31 (HR 02/01, server-commands.md section 4) from the store's
+' answers the employee search (HR 02/01) from the store's
 ' EMPLOYEE table: EMPLOYEE_SEARCH_SPEC in, 297-character EMP_DATA records out.
 Namespace StandIn
 
@@ -16,7 +16,7 @@ Namespace StandIn
             End If
         End Sub
 
-        ''' <summary>R31 02/01: the district's employees matching the SSN pattern ("?" = any digit),
+        ''' <summary>02/01: the district's employees matching the SSN pattern ("?" = any digit),
         ''' the external reference, or the start of the (or the former) last name; terminated ones
         ''' only with term flag "I" (both) or "O" (terminated only).</summary>
         Private Sub EmployeeSearch(req As ServerRequest, out As List(Of ServerReply))
@@ -49,7 +49,7 @@ Namespace StandIn
             End Select
         End Function
 
-        ''' <summary>EMP_DATA, 297 characters (server-commands.md R31).</summary>
+        ''' <summary>EMP_DATA, 297 characters.</summary>
         Private Function EmployeeRecord(e As DataRow) As String
             Return Num(Col(e, "District"), 2) & " " & Num(Col(e, "Ssn"), 9) & Txt(Col(e, "ExtRef"), 6) &
                 Txt(Col(e, "LastName"), 30) & Txt(Col(e, "FirstName"), 30) & Txt(Col(e, "MiddleName"), 30) & Txt(Col(e, "PreferredName"), 30) &

@@ -1,5 +1,4 @@
-' Stand-in (not the real product): the field formats and GLDSYS record layouts (server-commands.md
-' section 8) that the stand-in accounting (GL) server writes, and the store look-ups its commands share.
+' Stand-in (not the real product): the field formats and GLDSYS record layouts that the stand-in accounting (GL) server writes, and the store look-ups its commands share.
 Imports TELTANORSystem.Databases.GLDSYS
 
 Namespace StandIn

@@ -1,5 +1,5 @@
-' Stand-in (not the real product): the job/report (RF) server's report request R32 (RF 03/01, flag
-' "Y", server-commands.md section 5). It records the job in the store's JOB table, runs the TP0100
+' Stand-in (not the real product): the job/report (RF) server's report request (RF 03/01, flag
+' "Y"). It records the job in the store's JOB table, runs the TP0100
 ' payroll transfers report against the store's transfers, writes the report as a text file in the
 ' data folder ("reports/TP0100_<job>.txt") and answers with the job's script and its number.
 Imports System.IO
@@ -12,7 +12,7 @@ Namespace StandIn
         ''' <summary>The client cuts script text into 128-character pieces (the stand-in is not "MPE").</summary>
         Private Const ScriptWidth As Integer = 128
 
-        ''' <summary>R32: script lines in one 03/01 "02" message, then the job number alone in a 03/00 "03"
+        ''' <summary>Script lines in one 03/01 "02" message, then the job number alone in a 03/00 "03"
         ''' message; an unknown job gets its script and a blank 03/00 "04" (the client's "Error launching Job!").</summary>
         Friend Sub SubmitJob(req As ServerRequest, out As List(Of ServerReply))
             Dim p As String = Payload(req, 254)

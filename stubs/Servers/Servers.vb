@@ -1,14 +1,13 @@
 ' Stand-in (not the real product): the accounting (GL), personnel (HR) and job/report (RF) servers.
-' Handle answers one socket command from the stand-in store, following server-commands.md
-' (sections 1.3-1.5 for the reply statuses and record sizes, section 3 for each command).
+' Handle answers one socket command from the stand-in store.
 Namespace StandIn
 
     Public Module Servers
 
-        ' Stream steps the real server never answers (server-commands.md 1.5 and 9).
+        ' Stream steps the real server never answers.
         Private ReadOnly NoReplySteps As String() = {"42/02/01", "42/02/02", "29/01/01", "29/01/02", "59/02/01", "59/02/02"}
 
-        ''' <summary>One add-from-warrant work area per user (the connection), opened by R13 "W".</summary>
+        ''' <summary>One add-from-warrant work area per user (the connection), opened by 03/01 "W".</summary>
         Friend Class WarrantWork
             Public District, Year, WarrantNo, TransCode, ProcessBen, GenBenCredits, ForceRemap As String
         End Class
@@ -83,9 +82,9 @@ Namespace StandIn
 
 #End Region
 
-#Region "Start: R01, R02, R03"
+#Region "Start"
 
-        ''' <summary>R01 36/01: fiscal-year number, application date, year begin and end (one "00" message).</summary>
+        ''' <summary>36/01: fiscal-year number, application date, year begin and end (one "00" message).</summary>
         Private Sub AppDates(req As ServerRequest, out As List(Of ServerReply))
             Dim fy As DataRow = TableRows("FISCAL_YEAR").FirstOrDefault(Function(r) Col(r, "Fy") = Yy(req.Data))
             If fy Is Nothing Then
@@ -105,7 +104,7 @@ Namespace StandIn
             Return today
         End Function
 
-        ''' <summary>R02 02/01: the module's menu nodes, 100 characters each; read-only users get AccessFlag "R".</summary>
+        ''' <summary>02/01: the module's menu nodes, 100 characters each; read-only users get AccessFlag "R".</summary>
         Private Sub MenuNodes(req As ServerRequest, out As List(Of ServerReply))
             Dim flag As String = ModuleAccessFlag(req.UserName, "QFINANCE", req.ModuleName)
             Dim recs As New List(Of String)
@@ -120,7 +119,7 @@ Namespace StandIn
             RecordsThenDone(req, out, recs, 100)
         End Sub
 
-        ''' <summary>R03 09/04: PROGRAM_OPTION (68) for district(2) + program(6, right-aligned).</summary>
+        ''' <summary>09/04: PROGRAM_OPTION (68) for district(2) + program(6, right-aligned).</summary>
         Private Sub ProgramOption(req As ServerRequest, out As List(Of ServerReply))
             Dim p As String = Payload(req, 8)
             Dim row As DataRow = ProgramOptionRow(Mid(p, 1, 2), Mid(p, 3).Trim())
@@ -134,9 +133,9 @@ Namespace StandIn
 
 #End Region
 
-#Region "Fund pages: R04, R05, R09, R10, R11, R12"
+#Region "Fund pages"
 
-        ''' <summary>R04 27/06: the transfer search; each record is a D_GL_HEADER plus the 8-character warrant number.
+        ''' <summary>27/06: the transfer search; each record is a D_GL_HEADER plus the 8-character warrant number.
         ''' The audit and approval IDs (at most 4 characters on the form) match the start of the stored IDs.</summary>
         Private Sub HeaderSearch(req As ServerRequest, out As List(Of ServerReply))
             Dim f As String() = If(req.Data, "").Split("|"c).Select(Function(s) s.Trim()).ToArray()
@@ -171,7 +170,7 @@ Namespace StandIn
             Return searchDetail AndAlso TransferLines("GL_DETAIL", h).Any(Function(l) Col(l, "Desc").IndexOf(text, StringComparison.OrdinalIgnoreCase) >= 0)
         End Function
 
-        ''' <summary>R05 06/01: "Y"/"N" for each of the three type/reference pairs that has notes.</summary>
+        ''' <summary>06/01: "Y"/"N" for each of the three type/reference pairs that has notes.</summary>
         Private Sub NotesExist(req As ServerRequest, out As List(Of ServerReply))
             Dim p As String = Payload(req, 264)
             Dim district As String = Dist2(Mid(p, 1, 2)), year As String = Yy(Mid(p, 3, 2))
@@ -186,7 +185,7 @@ Namespace StandIn
             Reply(req, out, "03", "")
         End Sub
 
-        ''' <summary>R09 04/02: checks that the transfer may be deleted; with "Y" at 16 deletes it, its lines and notes.</summary>
+        ''' <summary>04/02: checks that the transfer may be deleted; with "Y" at 16 deletes it, its lines and notes.</summary>
         Private Sub DeleteTransfer(req As ServerRequest, out As List(Of ServerReply))
             Dim p As String = Payload(req, 36)
             Dim district As String = Mid(p, 1, 3), year As String = Mid(p, 4, 4), code As String = Mid(p, 8, 2).Trim(), no As String = Num(Mid(p, 10, 6), 6)
@@ -220,7 +219,7 @@ Namespace StandIn
             Return FindHeader(Mid(p, 1, 2), Mid(p, 3, 2), Mid(p, 5, 2).Trim(), Mid(p, 7, 6))
         End Function
 
-        ''' <summary>R10 27/01: one D_GL_HEADER.</summary>
+        ''' <summary>27/01: one D_GL_HEADER.</summary>
         Private Sub ReadHeader(req As ServerRequest, out As List(Of ServerReply))
             Dim h As DataRow = HeaderFromKey(req)
             If h Is Nothing Then
@@ -230,7 +229,7 @@ Namespace StandIn
             RecordsThenDone(req, out, New List(Of String) From {HeaderRecord(h)}, HeaderSize)
         End Sub
 
-        ''' <summary>R11 28/01 and R12 59/01: the transfer's detail or offset lines (D_GL_DETAIL / D_GL_CONTROL).</summary>
+        ''' <summary>28/01 and 59/01: the transfer's detail or offset lines (D_GL_DETAIL / D_GL_CONTROL).</summary>
         Private Sub ReadLines(req As ServerRequest, out As List(Of ServerReply), table As String)
             Dim h As DataRow = HeaderFromKey(req)
             If h Is Nothing Then
@@ -243,9 +242,9 @@ Namespace StandIn
 
 #End Region
 
-#Region "Source of a new transfer: R13, R14"
+#Region "Source of a new transfer"
 
-        ''' <summary>R13 03/01: the warrant ("W") or transfer ("T") to start from must exist; replies its description at 2-31.</summary>
+        ''' <summary>03/01: the warrant ("W") or transfer ("T") to start from must exist; replies its description at 2-31.</summary>
         Private Sub ValidateAdd(req As ServerRequest, out As List(Of ServerReply))
             Dim p As String = Payload(req, 51)
             Dim district As String = Mid(p, 1, 3), fy As String = Mid(p, 4, 4)
@@ -277,7 +276,7 @@ Namespace StandIn
             Reply(req, out, "03", "")
         End Sub
 
-        ''' <summary>R14 03/02: the warrant as one segment stream WRHD, (PLHD, PLFT, PLAC...) per payline, WRFT, HIST...</summary>
+        ''' <summary>03/02: the warrant as one segment stream WRHD, (PLHD, PLFT, PLAC...) per payline, WRFT, HIST...</summary>
         Private Sub WarrantAddRecords(req As ServerRequest, out As List(Of ServerReply))
             Dim p As String = Payload(req, 35)
             Dim district As String = Mid(p, 1, 3), fy As String = Mid(p, 4, 4), warrantNo As String = Num(Mid(p, 8, 8), 8)

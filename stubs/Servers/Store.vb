@@ -6,7 +6,7 @@
 ' Every column is a String. Value formats: districts "01", years two digits "27", dates CCYYMMDD
 ' (blank = none), times HHMMSS, amounts plain decimal text ("-125.50"), transfer numbers "000123",
 ' warrant numbers "00012345", account classes in stored (ClipText) form.
-' Column names are this stand-in's own choice where server-commands.md section 11 gives none:
+' Column names are this stand-in's own choice where the real servers' names are not known:
 ' USER_SETTING.Section/Key, MENU_NODE.Module/Seq (menu module and order), NOTE.Seq/Text/UserName/
 ' NoteDate, BALANCE_LOG, JOB, ATTACHMENT and REPORT_PRESET columns. WARRANT.Net is also the warrant
 ' amount. GL_DETAIL/GL_CONTROL.Seq is the line order (TransSeq); their Code is the header's Code.

@@ -1,7 +1,6 @@
 ' Stand-in (not the real product): the update side of the stand-in accounting (GL) server for
-' payroll transfers, following server-commands.md (sections 1.3-1.5 for statuses and delivery, 3 for
-' each command, 9 for the streams): pseudo-code resolution R06 18/03, the CSSF option R07 10/03, the
-' next transfer number R17 10/01, new offsets R16 59/04, and the update streams R18-R28 (42/01 header,
+' payroll transfers: pseudo-code resolution 18/03, the CSSF option 10/03, the
+' next transfer number 10/01, new offsets 59/04, and the update streams (42/01 header,
 ' 42/02/01-03 details, 42/03 commit, 29/01/01-03 balance posting, 59/02/01-03 offsets). The stream
 ' steps the real server does not answer get no reply here either; an error found in them is
 ' answered by the step that closes the stream. Also the account list of the stand-in account lookup.
@@ -78,9 +77,9 @@ Namespace StandIn
             End Try
         End Sub
 
-#Region "R06, R07, R17: pseudo-codes, CSSF option, next number"
+#Region "Pseudo-codes, CSSF option, next number"
 
-        ''' <summary>R06 18/03: district(2) YY(2) pseudo-code(12) to an account class; one "00" message.</summary>
+        ''' <summary>18/03: district(2) YY(2) pseudo-code(12) to an account class; one "00" message.</summary>
         Private Sub ResolvePseudoCode(req As ServerRequest, out As List(Of ServerReply))
             Dim key As String = Payload(req, 16)
             Dim code As String = Mid(key, 5, 12).Trim()
@@ -94,7 +93,7 @@ Namespace StandIn
             Reply(req, out, "00", info, info.Length, 1)
         End Sub
 
-        ''' <summary>R07 10/03: the CSSF option row (object ranges that skip account validation).</summary>
+        ''' <summary>10/03: the CSSF option row (object ranges that skip account validation).</summary>
         Private Sub CssfOption(req As ServerRequest, out As List(Of ServerReply))
             Dim row As DataRow = TableRows("CSSF_OPTION").FirstOrDefault()
             If row Is Nothing Then
@@ -107,7 +106,7 @@ Namespace StandIn
             Reply(req, out, "03", "", size, 1)
         End Sub
 
-        ''' <summary>R17 10/01: takes the next number of the odometer (district, year, code), passing numbers already used.</summary>
+        ''' <summary>10/01: takes the next number of the odometer (district, year, code), passing numbers already used.</summary>
         Private Sub NextNumber(req As ServerRequest, out As List(Of ServerReply))
             Dim p As String = Payload(req, 30)
             Dim district As String = Dist2(Mid(p, 1, 3)), year As String = Yy(Mid(p, 4, 4)), code As String = Mid(p, 8, 2).Trim()
@@ -133,9 +132,9 @@ Namespace StandIn
 
 #End Region
 
-#Region "R16: new offsets"
+#Region "New offsets"
 
-        ''' <summary>R16 59/04: one offset line per (district, fund) whose lines do not net to zero, on the
+        ''' <summary>59/04: one offset line per (district, fund) whose lines do not net to zero, on the
         ''' fund's offset account from FUND_OFFSET, with the opposite amount on the opposite side.</summary>
         Private Sub NewOffsets(req As ServerRequest, out As List(Of ServerReply))
             Dim data As String = If(req.Data, "")
@@ -174,9 +173,9 @@ Namespace StandIn
 
 #End Region
 
-#Region "R18-R28: the update streams"
+#Region "The update streams"
 
-        ''' <summary>R18 42/01: stages the header (a new transfer when none has its key). The reply's status
+        ''' <summary>42/01: stages the header (a new transfer when none has its key). The reply's status
         ''' is not read by the client, so a fault found here is also answered at 42/02/03.</summary>
         Private Sub StageHeader(req As ServerRequest, out As List(Of ServerReply), p As Pending)
             Dim h As D_GL_HEADER = New D_GL_HEADER("Initialize").FromString(If(req.Data, ""), DataType)
@@ -224,7 +223,7 @@ Namespace StandIn
             Return ""
         End Function
 
-        ''' <summary>R21 42/02/03: closes the detail stream; the lines must name the transfer, have valid
+        ''' <summary>42/02/03: closes the detail stream; the lines must name the transfer, have valid
         ''' accounts and, where the user's PG02 record says so (pos 10), balance.</summary>
         Private Sub CloseDetails(req As ServerRequest, out As List(Of ServerReply), p As Pending)
             Dim fault As String = If(Not p.HasHeader, "Error: No transfer header was sent.", p.HeaderError)
@@ -267,7 +266,7 @@ Namespace StandIn
             Return (v >= Val(Col(o, "GlBeg")) AndAlso v <= Val(Col(o, "GlEnd"))) OrElse (v >= Val(Col(o, "BenBeg")) AndAlso v <= Val(Col(o, "BenEnd")))
         End Function
 
-        ''' <summary>R22 42/03: writes the header (added, or its date and description changed) and replaces
+        ''' <summary>42/03: writes the header (added, or its date and description changed) and replaces
         ''' the transfer's detail lines; its old offset lines go too (the 59/02 stream sends the new ones).</summary>
         Private Sub Commit(req As ServerRequest, out As List(Of ServerReply), p As Pending)
             If Not p.DetailsClosed Then
@@ -305,8 +304,8 @@ Namespace StandIn
             Next
         End Sub
 
-        ''' <summary>R25 29/01/03: adds each posting to the account balance of (district, year, account)
-        ''' and logs it; the stream key (R23) is RefDist and RefYear.</summary>
+        ''' <summary>29/01/03: adds each posting to the account balance of (district, year, account)
+        ''' and logs it; the stream key is RefDist and RefYear.</summary>
         Private Sub PostBalances(req As ServerRequest, out As List(Of ServerReply), p As Pending)
             Dim key As String = p.BalanceKey.PadRight(4)
             Dim year As String = Yy(Mid(key, 3, 2))
@@ -326,7 +325,7 @@ Namespace StandIn
             Reply(req, out, "03", "")
         End Sub
 
-        ''' <summary>R28 59/02/03: replaces the transfer's offset (control) lines with the staged ones.</summary>
+        ''' <summary>59/02/03: replaces the transfer's offset (control) lines with the staged ones.</summary>
         Private Sub ReplaceControls(req As ServerRequest, out As List(Of ServerReply), p As Pending)
             Dim fault As String = p.ControlError.Trim()
             Dim row As DataRow = Nothing

@@ -1,5 +1,5 @@
 ' Stand-in (not the real product) for TELTANORSystem.Databases.GLDSYS: the GL record structures and
-' their fixed-width text layouts (the proposed layouts of server-commands.md section 8, shared with
+' their fixed-width text layouts (shared with
 ' the stand-in servers). Text is left-aligned and space padded, numeric keys zero-filled, dates
 ' yyyyMMdd ("00000000" = ZERO_DATE), times HHmmss, amounts sign + 11 digits + "." + 2 decimals.
 Imports System.Globalization
