@@ -81,7 +81,7 @@ Public Class frmAddTrans
         SetFormDisplayStatus(Me, "")
     End Sub
 
-    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAddTrans_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         SetupIcons()
         LoadDropdowns()
         LoadSettings()
@@ -139,7 +139,7 @@ Public Class frmAddTrans
 
         ' The handler is removed after the modal dialog returns, so the lookup form cannot write
         ' into the warrant box later.
-        AddHandler lookup.WarrantSelected, AddressOf HandleWarranSelected
+        AddHandler lookup.WarrantSelected, AddressOf HandleWarrantSelected
         Try
             lookup.ShowDialog(Me)
         Catch ex As Exception
@@ -148,21 +148,21 @@ Public Class frmAddTrans
         ' Rechecks whether the warrant grid button should be enabled after the lookup closes.
         EnableDisableFields()
 
-        RemoveHandler lookup.WarrantSelected, AddressOf HandleWarranSelected
+        RemoveHandler lookup.WarrantSelected, AddressOf HandleWarrantSelected
         lookup.Dispose()
     End Sub
 
     Private Sub btnWarrantGrid_Click(sender As Object, e As EventArgs) Handles btnWarrantGrid.Click
         Dim grid As New frmWarrantGrid
 
-        AddHandler grid.WarrantSelected, AddressOf HandleWarranSelected
+        AddHandler grid.WarrantSelected, AddressOf HandleWarrantSelected
         Try
             grid.ShowDialog(Me)
         Catch ex As Exception
 
         End Try
 
-        RemoveHandler grid.WarrantSelected, AddressOf HandleWarranSelected
+        RemoveHandler grid.WarrantSelected, AddressOf HandleWarrantSelected
         grid.Dispose()
 
     End Sub
@@ -179,7 +179,7 @@ Public Class frmAddTrans
         TELTANORFormPrinter.PrintForm(Me, True, True)
     End Sub
 
-    Private Sub HandleWarranSelected(Sender As Object, warrant As String)
+    Private Sub HandleWarrantSelected(Sender As Object, warrant As String)
         txtWarrNo.Text = warrant
     End Sub
 

@@ -49,7 +49,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
         End Get
         Set(ByVal value As TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE)
             _Mode = value
-            ' _SSManager is created only in Form1_Load. When the constructor sets Mode, this call
+            ' _SSManager is created only in frmAddTransPayTran_Load. When the constructor sets Mode, this call
             ' throws and the empty Catch absorbs it.
             Try
                 _SSManager.SetUpStatusStrips(True, True, True, False, True, True, True, True, True, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORStatusStripMode.qSizeOnly, Mode)
@@ -109,7 +109,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
         SetFormDisplayStatus(Me, "")
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAddTransPayTran_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'set up icons
         SetupIcons()

@@ -87,7 +87,7 @@ Partial Public Class frmAddTransWarrant
         Call SetFormDisplayStatus(Me, "")
     End Sub
 
-    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAddTransWarrant_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Call SetupIcons()
         Call LoadSettings()

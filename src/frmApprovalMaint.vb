@@ -222,7 +222,7 @@ Public Class frmApprovalMaint
     ''' while ClearForm and LoadDropdowns fill the controls, and EnableDisableFields runs last so
     ''' the approve buttons reflect the loaded state.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmApprovalMaint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetupIcons()
         LoadSettings()
         FormatMainGrid()

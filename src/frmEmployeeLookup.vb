@@ -52,7 +52,7 @@ Public Class frmEmployeeLookup
 		Call SetFormDisplayStatus(Me, "")
 	End Sub
 
-	Private Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load
+	Private Sub frmEmployeeLookup_Load(sender As Object, e As EventArgs) Handles Me.Load
 		SetupIcons()
 		LoadSettings()
 		setupFormCaption()
@@ -277,7 +277,7 @@ Public Class frmEmployeeLookup
 			Dim frm As New frmViewWarrants(selectedWarrant)
 			' The handler is attached only while the dialog is open. It is removed after
 			' ShowDialog returns, including when the dialog throws.
-			AddHandler frm.WarrantSelected, AddressOf HandleWarranSelected
+			AddHandler frm.WarrantSelected, AddressOf HandleWarrantSelected
 
 			Try
 				frm.ShowDialog(Me)
@@ -285,7 +285,7 @@ Public Class frmEmployeeLookup
 
 			End Try
 
-			RemoveHandler frm.WarrantSelected, AddressOf HandleWarranSelected
+			RemoveHandler frm.WarrantSelected, AddressOf HandleWarrantSelected
 			frm.Dispose()
 
 		End If
@@ -295,7 +295,7 @@ Public Class frmEmployeeLookup
 	''' Passes the chosen warrant on to this form's subscribers, then closes the lookup. FormClosing
 	''' then saves the form and grid settings.
 	''' </summary>
-	Private Sub HandleWarranSelected(ByVal Sender As Object, ByVal warrant As String)
+	Private Sub HandleWarrantSelected(ByVal Sender As Object, ByVal warrant As String)
 		RaiseEvent WarrantSelected(Me, warrant)
 		' Ends the dialog as Close does; Close is ignored while frmViewWarrants is still open.
 		Me.DialogResult = DialogResult.Cancel

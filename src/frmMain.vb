@@ -31,7 +31,7 @@ Public Class frmMain
     ''' </summary>
     Friend WithEvents ctlSingleFund As uctlSingleFund = New uctlSingleFund(FundModes.SingleFund)
     Friend WithEvents ctlCrossFund As uctlSingleFund = New uctlSingleFund(FundModes.CrossFund)
-    Friend WithEvents ctlSingeMerge As uctlMerge = New uctlMerge(FundModes.SingleFund)
+    Friend WithEvents ctlSingleMerge As uctlMerge = New uctlMerge(FundModes.SingleFund)
     Friend WithEvents ctlCrossMerge As uctlMerge = New uctlMerge(FundModes.CrossFund)
     Private enterKey As Boolean
     Private ClearSettingsOnExit As Boolean = False
@@ -204,8 +204,8 @@ Public Class frmMain
                 PG02xxAdd_CF.Dispose()
 
             Case "PG03"
-                If ctlSingeMerge.Visible Then
-                    ctlSingeMerge.ValidateData()
+                If ctlSingleMerge.Visible Then
+                    ctlSingleMerge.ValidateData()
                 End If
 
             Case "PG04"
@@ -231,8 +231,8 @@ Public Class frmMain
                     ctlCrossFund.ClearScreen()
                 End If
             Case "PG03"
-                If ctlSingeMerge.Visible Then
-                    ctlSingeMerge.ClearScreen()
+                If ctlSingleMerge.Visible Then
+                    ctlSingleMerge.ClearScreen()
                 End If
             Case "PG04"
                 If ctlCrossMerge.Visible Then
@@ -574,20 +574,20 @@ Public Class frmMain
         End With
     End Sub
     Private Sub ShowSingleMergeControl(LN As LinkNode)
-        If ctlSingeMerge Is Nothing Then
-            ctlSingeMerge = New uctlMerge(FundModes.SingleFund)
+        If ctlSingleMerge Is Nothing Then
+            ctlSingleMerge = New uctlMerge(FundModes.SingleFund)
         End If
 
         With SplitContainer2
-            ctlSingeMerge.CallingLinkNode = LN
+            ctlSingleMerge.CallingLinkNode = LN
             .Panel2Collapsed = True
-            ctlSingeMerge.Visible = True
+            ctlSingleMerge.Visible = True
             Try
-                ctlSingeMerge.Height = .Panel1.Height
-                ctlSingeMerge.Width = .Panel1.Width
-                .Panel1.Controls.Add(ctlSingeMerge)
+                ctlSingleMerge.Height = .Panel1.Height
+                ctlSingleMerge.Width = .Panel1.Width
+                .Panel1.Controls.Add(ctlSingleMerge)
                 .Panel1.Controls.Item(.Panel1.Controls.Count - 1).Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
-                ctlSingeMerge.BringToFront()
+                ctlSingleMerge.BringToFront()
 
 
             Catch ex As Exception
@@ -700,7 +700,7 @@ Public Class frmMain
                                         End If
                                     ElseIf .FundMode = FundModes.SingleFund Then
                                         If ControlNameToKeep = "SingleMerge" Then
-                                            If ctl.Equals(ctlSingeMerge) Then
+                                            If ctl.Equals(ctlSingleMerge) Then
                                                 cntlKeep = True
                                                 Continue For
                                             End If
@@ -713,11 +713,11 @@ Public Class frmMain
                                             .Panel1.Controls.Remove(ctlCrossMerge)
                                         End With
                                     End If
-                                    If .FundMode = FundModes.SingleFund AndAlso ctlSingeMerge IsNot Nothing Then
+                                    If .FundMode = FundModes.SingleFund AndAlso ctlSingleMerge IsNot Nothing Then
                                         With Me.SplitContainer2
                                             .Panel2Collapsed = False
-                                            ctlSingeMerge.Visible = False
-                                            .Panel1.Controls.Remove(ctlSingeMerge)
+                                            ctlSingleMerge.Visible = False
+                                            .Panel1.Controls.Remove(ctlSingleMerge)
                                         End With
                                     End If
                                 End With

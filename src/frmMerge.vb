@@ -66,7 +66,7 @@ Public Class frmMerge
         SetFormDisplayStatus(Me, "")
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMerge_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetupIcons()
         LoadDropdowns()
         LoadSettings()

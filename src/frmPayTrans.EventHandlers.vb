@@ -13,7 +13,7 @@ Partial Public Class frmPayTrans
         Set(ByVal value As DATA_FORM_MODE)
             _Mode = value
 
-            ' This setter first runs from the constructor, before Form1_Load creates _SSManager.
+            ' This setter first runs from the constructor, before frmPayTrans_Load creates _SSManager.
             ' The status strip call then fails, and that failure is swallowed here.
             Try
                 _SSManager.SetUpStatusStrips(True, True, True, False, True, True, True, True, True, TELTANORStatusStripMode.TELTANOR_STD, Mode)
@@ -81,7 +81,7 @@ Partial Public Class frmPayTrans
     Private Sub frmPayTrans_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         SetFormDisplayStatus(Me, "")
     End Sub
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmPayTrans_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         SetupIcons()
         LoadDropdowns()
         LoadSettings()

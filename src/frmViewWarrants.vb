@@ -29,7 +29,7 @@ Public Class frmViewWarrants
         SetFormDisplayStatus(Me, "")
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmViewWarrants_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetupIcons()
         LoadSettings()
         setupFormCaption()

@@ -29,7 +29,7 @@ Public Class frmWarrantGrid
     ''' Order matters. FormatMainGrid must run before LoadData, so the bound columns already exist
     ''' and automatic column generation is already off when the data source is attached.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmWarrantGrid_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetupIcons()
         LoadSettings()
         setupFormCaption()

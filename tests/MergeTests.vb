@@ -42,7 +42,7 @@ Public Class MergeTests
     Private Shared Function OpenMerge(mode As FundModes, summary As String, ParamArray numbers As String()) As frmMerge
         Return TestProgram.Run(Function()
                                    OpenNode(If(mode = FundModes.SingleFund, "PG03", "PG04"))
-                                   Dim page As uctlMerge = If(mode = FundModes.SingleFund, EntryPoint.MainForm.ctlSingeMerge, EntryPoint.MainForm.ctlCrossMerge)
+                                   Dim page As uctlMerge = If(mode = FundModes.SingleFund, EntryPoint.MainForm.ctlSingleMerge, EntryPoint.MainForm.ctlCrossMerge)
                                    EntryPoint.MainForm.tsbClearSelection.PerformClick()
                                    page.cboDistrict.SelectedValue = "02"
                                    page.cboSummType.SelectedValue = summary
