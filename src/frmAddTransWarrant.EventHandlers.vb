@@ -144,7 +144,7 @@ Partial Public Class frmAddTransWarrant
                 .EndEdit()
                 ' Column 2 is the account column; EndEdit first commits any text still in the
                 ' editor so the value read is current.
-                Dim Acclass = Trim(.GetCellValue(2, row))
+                Dim Acclass = Trim(.GetCellValue(CAccount, row))
                 If String.IsNullOrEmpty(Acclass) Then
                     MsgBox("No account was selected.", , "Add Payroll Transfer")
                     Exit Sub
@@ -188,7 +188,7 @@ Partial Public Class frmAddTransWarrant
                 Dim row = .GetCurrentRow
                 If row < 0 Then Exit Sub
                 .EndEdit()
-                Dim Acclass = Trim(.GetCellValue(2, row))
+                Dim Acclass = Trim(.GetCellValue(CAccount, row))
                 If String.IsNullOrEmpty(Acclass) Then Exit Sub
 
                 ' The copy buffer holds one account, replacing anything copied before.
@@ -227,7 +227,7 @@ Partial Public Class frmAddTransWarrant
 
     Private Sub grdMain_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles grdMain.CellEnter
         Try
-            If e.ColumnIndex = 2 Then
+            If e.ColumnIndex = CAccount Then
                 ' This value is compared in CellValidating to tell a real change from re-entering
                 ' the same account.
                 _holdAccount = grdMain.GetCellValue(e.ColumnIndex, e.RowIndex).ToString
@@ -239,10 +239,9 @@ Partial Public Class frmAddTransWarrant
 
     Private Sub grdMain_KeyDown(sender As Object, e As KeyEventArgs) Handles grdMain.KeyDown
 
-        ' Key value 13 is Enter; in the lookup button column it opens the account lookup, as a
-        ' click does.
-        If e.KeyValue = 13 Then
-            If grdMain.ColIndex = grdMain.Columns.Item(1).Index Then
+        ' In the lookup button column, Enter opens the account lookup, as a click does.
+        If e.KeyValue = Keys.Enter Then
+            If grdMain.ColIndex = grdMain.Columns.Item(CAccountLookup).Index Then
                 Try
                     Call LaunchAccountLookup()
                 Catch ex As Exception
@@ -255,7 +254,7 @@ Partial Public Class frmAddTransWarrant
 
     Private Sub grdMain_MouseClick(sender As Object, e As MouseEventArgs) Handles grdMain.MouseClick
 
-        If grdMain.ColIndex = grdMain.Columns.Item(1).Index Then
+        If grdMain.ColIndex = grdMain.Columns.Item(CAccountLookup).Index Then
             Try
                 Call LaunchAccountLookup()
             Catch ex As Exception
@@ -281,7 +280,7 @@ Partial Public Class frmAddTransWarrant
         '
         ' process account column
         '
-        If e.ColumnIndex = 2 Then
+        If e.ColumnIndex = CAccount Then
             Try
                 If TELTANORClass.Server = "district-srv.example" Then
                     Exit Try
@@ -327,7 +326,7 @@ Partial Public Class frmAddTransWarrant
                                 acctClass.ClipText = resolvedAcctClass
                                 ' The formatted Text goes back into the cell, not the raw resolved
                                 ' string, so the cell shows the same form as a typed account.
-                                grdMain.SetCellValue(2, e.RowIndex, acctClass.Text)
+                                grdMain.SetCellValue(CAccount, e.RowIndex, acctClass.Text)
 
                                 ' add in the resolved accounts to the prefix table, so we won't have to 
                                 ' keep re-calling for their resolved values
@@ -372,7 +371,7 @@ Partial Public Class frmAddTransWarrant
         '
         ' process amount column
         '
-        If e.ColumnIndex = 3 AndAlso e.FormattedValue.ToString.Length > 0 Then
+        If e.ColumnIndex = CAdjGross AndAlso e.FormattedValue.ToString.Length > 0 Then
             Try
                 Dim strAmount As String = e.FormattedValue.ToString()
                 ' Both limits are inclusive, so 99,999 and -99,999 are accepted.
@@ -386,10 +385,10 @@ Partial Public Class frmAddTransWarrant
                     e.Cancel = True
                 Else
                     'change from percent to dollars.....so clear percent column
-                    Call grdMain.SetCellValue(3, e.RowIndex, strAmount)
+                    Call grdMain.SetCellValue(CAdjGross, e.RowIndex, strAmount)
                     ' Writing a blank percent marks the row as a dollar amount, not one derived
                     ' from a percent.
-                    Call grdMain.SetCellValue(4, e.RowIndex, "")
+                    Call grdMain.SetCellValue(CPercent, e.RowIndex, "")
                 End If
             Catch ex As Exception
 
@@ -399,7 +398,7 @@ Partial Public Class frmAddTransWarrant
         '
         ' process percent column
         '
-        If e.ColumnIndex = 4 AndAlso e.FormattedValue.ToString.Length > 0 Then
+        If e.ColumnIndex = CPercent AndAlso e.FormattedValue.ToString.Length > 0 Then
             Try
                 Dim strPercent As String = e.FormattedValue.ToString()
                 If CDbl(strPercent) < 0 Then
@@ -430,7 +429,7 @@ Partial Public Class frmAddTransWarrant
 
                     ' A percent entry always overwrites the amount, while an amount entry clears
                     ' the percent, so a row carries only one basis.
-                    Call grdMain.SetCellValue(3, e.RowIndex, lineAmount.ToString())
+                    Call grdMain.SetCellValue(CAdjGross, e.RowIndex, lineAmount.ToString())
                     Call Check100PercentBalance()
                 End If
             Catch ex As Exception

@@ -385,15 +385,14 @@ Partial Public Class frmPayTrans
 
     End Sub
     ''' <summary>
-    ''' Key 13 is Enter. Pressing Enter in column 1 opens the account lookup, just as a click there
-    ''' does.
+    ''' Pressing Enter in the lookup column opens the account lookup, just as a click there does.
     ''' </summary>
     Private Sub grdMain_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles grdMain.KeyDown
         ' While _ShowOffset is True, the account lookup is not opened.
         If Not _ShowOffset Then
-            If e.KeyValue = 13 Then
+            If e.KeyValue = Keys.Enter Then
                 Select Case (grdMain.ColIndex)
-                    Case grdMain.Columns(1).Index
+                    Case grdMain.Columns(CAccountLookup).Index
                         Try
                             LaunchAccountLookup()
                         Catch ex As Exception
@@ -407,7 +406,7 @@ Partial Public Class frmPayTrans
     Private Sub grdMain_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles grdMain.MouseClick
         If Not _ShowOffset Then
             Select Case (grdMain.ColIndex)
-                Case grdMain.Columns(1).Index
+                Case grdMain.Columns(CAccountLookup).Index
                     Try
                         LaunchAccountLookup()
                     Catch ex As Exception
@@ -439,7 +438,7 @@ Partial Public Class frmPayTrans
         Try
             ' The value of column 2 is kept in _holdAccount as the cell is entered, before any
             ' edit changes it.
-            If e.ColumnIndex = 2 Then
+            If e.ColumnIndex = CAccount Then
                 _holdAccount = grdMain.GetCellValue(e.ColumnIndex, e.RowIndex).ToString()
             End If
         Catch ex As Exception

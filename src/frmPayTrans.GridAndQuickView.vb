@@ -13,7 +13,7 @@ Partial Public Class frmPayTrans
         ' value passes.
         grdMain.Rows(e.RowIndex).ErrorText = ""
         If grdMain.Rows(e.RowIndex).IsNewRow Then Exit Sub
-        If e.ColumnIndex = 2 Then
+        If e.ColumnIndex = CAccount Then
             If e.FormattedValue.ToString.Length > 0 Then
                 ' The account is only checked again when the text differs from _holdAccount.
                 If _holdAccount <> e.FormattedValue.ToString Then
@@ -35,7 +35,7 @@ Partial Public Class frmPayTrans
                                 'set to true after pseudo code is resolved
                                 acctControl.ToggleAccountMode()
                                 acctControl.ClipText = resolvedAcct
-                                Me.grdMain.SetCellValue(2, e.RowIndex, acctControl.Text)
+                                Me.grdMain.SetCellValue(CAccount, e.RowIndex, acctControl.Text)
                                 AddAccountToGlobalAccountList(resolvedAcct, DistrictRecord(MainForm.CurrentDistrict, MainForm.CurrentYear))
 
                             End If
@@ -95,13 +95,13 @@ Partial Public Class frmPayTrans
                 End If
             End If
         End If
-        If e.ColumnIndex = 3 Then
+        If e.ColumnIndex = CDebit Then
             If e.FormattedValue.ToString.Length > 0 Then
                 Try
                     Dim _debit As String = e.FormattedValue.ToString
                     ' The credit is read from the committed cell value, because only the debit
                     ' cell is being edited.
-                    Dim _credit As String = Convert.ToString(grdMain.Rows(e.RowIndex).Cells(grdMain.Columns(4).Index).Value)
+                    Dim _credit As String = Convert.ToString(grdMain.Rows(e.RowIndex).Cells(grdMain.Columns(CCredit).Index).Value)
                     If _credit.Trim = "" Then _credit = "0"
                     ' A zero on either side is allowed. Debit 50 with credit 0 passes, but debit
                     ' 50 with credit 25 is rejected. A value CDbl cannot convert ends in the empty
@@ -123,12 +123,12 @@ Partial Public Class frmPayTrans
                 End Try
             End If
         End If
-        If e.ColumnIndex = 4 Then
+        If e.ColumnIndex = CCredit Then
             If e.FormattedValue.ToString.Length > 0 Then
                 Try
                     Dim _credit As String = e.FormattedValue.ToString
                     ' Mirrors the debit check, with the roles of the two cells swapped.
-                    Dim _debit As String = Convert.ToString(grdMain.Rows(e.RowIndex).Cells(grdMain.Columns(3).Index).Value)
+                    Dim _debit As String = Convert.ToString(grdMain.Rows(e.RowIndex).Cells(grdMain.Columns(CDebit).Index).Value)
                     If _debit.Trim = "" Then _debit = "0"
                     If CDbl(_credit) <> 0.0 And CDbl(_debit) <> 0.0 Then
                         grdMain.Rows(e.RowIndex).ErrorText = "You cannot enter both a debit and a credit."
@@ -153,11 +153,11 @@ Partial Public Class frmPayTrans
     Private Sub grdMain_Dirty(ByVal Reason As String) Handles grdMain.Dirty
         Try
             Select Case grdMain.GetCurrentColumn
-                Case 2
+                Case CAccount
                     _IsDirty = True
-                Case 3
+                Case CDebit
                     _IsDirty = True
-                Case 4
+                Case CCredit
                     _IsDirty = True
             End Select
         Catch ex As Exception
@@ -429,7 +429,7 @@ Partial Public Class frmPayTrans
 
             ' Prefills the lookup with the current row's account when there is one.
             Try
-                _ac.Text = grdMain.GetCellValue(2, grdMain.GetCurrentRow).ToString
+                _ac.Text = grdMain.GetCellValue(CAccount, grdMain.GetCurrentRow).ToString
             Catch ex As Exception
                 _ac.Text = ""
             End Try
@@ -483,7 +483,7 @@ Partial Public Class frmPayTrans
         internalAcctControl.ClipText = GLLookupWrapper.AccountReturned
         ' The account goes into whichever row is current when it arrives, which may not be the row
         ' the lookup was started from.
-        grdMain.SetCellValue(2, grdMain.GetCurrentRow, internalAcctControl.FormattedText)
+        grdMain.SetCellValue(CAccount, grdMain.GetCurrentRow, internalAcctControl.FormattedText)
         'add account to list of accounts
         AddAccountToGlobalAccountList(GLLookupWrapper.AccountReturned, DistrictRecord(MainForm.CurrentDistrict, MainForm.CurrentYear))
     End Sub
