@@ -308,7 +308,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
                     ' class is written into the cell.
                     If AcctEditControl.PseudoMode Then
                         Dim pseudo As String
-                        pseudo = AcctEditControl.Text.ToString.Trim
+                        pseudo = AcctEditControl.Text.Trim
                         If pseudo <> Nothing Then
                             If pseudo.Trim <> "" Then
                                 AcctClass = GlobalServerCalls.GetResolvedAcctClassFromPseudoCode(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear, pseudo)

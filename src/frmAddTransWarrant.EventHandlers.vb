@@ -216,7 +216,7 @@ Partial Public Class frmAddTransWarrant
 
         Dim myFrm As New frmWarrHistory(_CurrentRec)
         Try
-            myFrm.ShowDialog(CType(Me, IWin32Window))
+            myFrm.ShowDialog(Me)
         Catch ex As Exception
 
         Finally
@@ -297,7 +297,7 @@ Partial Public Class frmAddTransWarrant
                     Dim acctClass As TELTANORAccountClassEditingControl = CType(CType(sender, TELTANORGridNET).EditingControl, TELTANORAccountClassEditingControl)
                     If acctClass.PseudoMode Then
                         ' is it a pseudo code
-                        Dim pseudo As String = acctClass.Text.ToString.Trim
+                        Dim pseudo As String = acctClass.Text.Trim
                         ' In Visual Basic a string compared with Nothing equals an empty string,
                         ' so this is a blank check.
                         If pseudo = Nothing OrElse pseudo.Trim = "" Then

@@ -22,7 +22,7 @@ Partial Public Class frmPayTrans
                     Dim acctControl As TELTANORSystem.GUI.Controls.TELTANORAccountClassEditingControl = CType(DirectCast(sender, TELTANORSystem.GUI.Controls.TELTANORGridNET).EditingControl, TELTANORSystem.GUI.Controls.TELTANORAccountClassEditingControl)
                     'first check if you need to resolve pseudo code
                     If acctControl.PseudoMode Then
-                        Dim pseudo As String = acctControl.Text.ToString.Trim
+                        Dim pseudo As String = acctControl.Text.Trim
                         ' A blank pseudo-code is accepted without any server call.
                         If pseudo <> Nothing AndAlso pseudo.Trim <> "" Then
                             Dim resolvedAcct As String = GlobalServerCalls.GetResolvedAcctClassFromPseudoCode(MainForm.CurrentDistrict, MainForm.CurrentYear, pseudo)
@@ -257,14 +257,14 @@ Partial Public Class frmPayTrans
                 Catch ex As Exception
 
                 End Try
-                temp &= "  " & mc.Text.ToString.PadLeft(14, " ")
+                temp &= "  " & mc.Text.PadLeft(14, " ")
                 mc.ClipText = myRow("gCredit").ToString
                 Try
                     _totalCredits += CDec(myRow("gCredit").ToString)
                 Catch ex As Exception
 
                 End Try
-                temp &= " " & mc.Text.ToString.PadLeft(14, " ")
+                temp &= " " & mc.Text.PadLeft(14, " ")
                 inpMain.AddLine(temp, 0)
                 temp = "    Dist: " & myRow("gDist").ToString.PadLeft(2, "0")
                 temp &= " Desc: " & myRow("gDesc").ToString
@@ -273,9 +273,9 @@ Partial Public Class frmPayTrans
 
             temp = "                        Transfer Total  $ "
             mc.ClipText = _totalDebits.ToString
-            temp &= "  " & mc.Text.ToString.PadLeft(14, " ")
+            temp &= "  " & mc.Text.PadLeft(14, " ")
             mc.ClipText = _totalCredits.ToString
-            temp &= " " & mc.Text.ToString.PadLeft(14, " ")
+            temp &= " " & mc.Text.PadLeft(14, " ")
             inpMain.AddLine(temp, 0)
 
             Try
@@ -304,14 +304,14 @@ Partial Public Class frmPayTrans
                         Catch ex As Exception
 
                         End Try
-                        temp &= "  " & mc.Text.ToString.PadLeft(14, " ")
+                        temp &= "  " & mc.Text.PadLeft(14, " ")
                         mc.ClipText = myRow("gCredit").ToString
                         Try
                             _totalCredits += CDec(myRow("gCredit").ToString)
                         Catch ex As Exception
 
                         End Try
-                        temp &= " " & mc.Text.ToString.PadLeft(14, " ")
+                        temp &= " " & mc.Text.PadLeft(14, " ")
                         inpMain.AddLine(temp, 0)
                         temp = "    Dist: " & myRow("gDist").ToString.PadLeft(2, "0")
                         temp &= " Desc: " & myRow("gDesc").ToString
@@ -319,9 +319,9 @@ Partial Public Class frmPayTrans
                     Next
                     temp = "                        Transfer Total  $ "
                     mc.ClipText = _totalDebits.ToString
-                    temp &= "  " & mc.Text.ToString.PadLeft(14, " ")
+                    temp &= "  " & mc.Text.PadLeft(14, " ")
                     mc.ClipText = _totalCredits.ToString
-                    temp &= " " & mc.Text.ToString.PadLeft(14, " ")
+                    temp &= " " & mc.Text.PadLeft(14, " ")
                     inpMain.AddLine(temp, 0)
                 End If
             Catch ex As Exception

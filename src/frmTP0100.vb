@@ -465,13 +465,9 @@ Public Class frmTP0100
                 ' district in the current year's table goes to the available list, so together the
                 ' two lists always hold the full table.
                 If Preset.BulkTagsValue("Dist" & CStr(CInt(dr("No"))), "") = "1" Then
-                    Dim val As String = ""
-                    val = CStr(dr("Display"))
-                    lstToDist.Items.Add(val)
+                    lstToDist.Items.Add(CStr(dr("Display")))
                 Else
-                    Dim val As String = ""
-                    val = CStr(dr("Display"))
-                    lstFromDist.Items.Add(val)
+                    lstFromDist.Items.Add(CStr(dr("Display")))
                 End If
             Next
             EnableDisableFields()
@@ -600,9 +596,7 @@ Public Class frmTP0100
                 If CStr(dr("No")) = MainForm.CurrentDistrict Then
                     currDist = CStr(dr("Display"))
                 Else
-                    Dim val As String = ""
-                    val = CStr(dr("Display"))
-                    lstFromDist.Items.Add(val)
+                    lstFromDist.Items.Add(CStr(dr("Display")))
                 End If
             Next
             lstToDist.Items.Clear()
@@ -930,9 +924,7 @@ Public Class frmTP0100
             Dim dtDist As DataTable
             dtDist = DistrictRecord.DistrictDropdown(MainForm.CurrentYear, False, True)
             For Each dr As DataRow In dtDist.Rows
-                Dim val As String = ""
-                val = CStr(dr("Display"))
-                lstToDist.Items.Add(val)
+                lstToDist.Items.Add(CStr(dr("Display")))
             Next
         Catch ex As Exception
 
@@ -962,9 +954,7 @@ Public Class frmTP0100
             Dim dtDist As DataTable
             dtDist = DistrictRecord.DistrictDropdown(MainForm.CurrentYear, False, True)
             For Each dr As DataRow In dtDist.Rows
-                Dim val As String = ""
-                val = CStr(dr("Display"))
-                lstFromDist.Items.Add(val)
+                lstFromDist.Items.Add(CStr(dr("Display")))
             Next
             lstToDist.Items.Clear()
         Catch ex As Exception
@@ -983,9 +973,7 @@ Public Class frmTP0100
             If CStr(dr("No")) = MainForm.CurrentDistrict Then
                 currDist = CStr(dr("Display"))
             Else
-                Dim val As String = ""
-                val = CStr(dr("Display"))
-                lstFromDist.Items.Add(val)
+                lstFromDist.Items.Add(CStr(dr("Display")))
             End If
         Next
         lstToDist.Items.Clear()

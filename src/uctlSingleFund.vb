@@ -709,8 +709,8 @@ Partial Public Class uctlSingleFund
             Try
                 If _LoadingGrid = False Then
                     Dim locArgs As New GlobalServerCalls.CheckForNotesData
-                    locArgs.District = CStr(cboDistrict.SelectedValue.ToString)
-                    locArgs.Year = CStr(EntryPoint.MainForm.CurrentYear)
+                    locArgs.District = cboDistrict.SelectedValue.ToString
+                    locArgs.Year = EntryPoint.MainForm.CurrentYear
                     locArgs.Type1 = CStr(grdMain.Item(0, RowIndex).Value)
                     ' The transfer number is left-padded to six digits for the notes lookup, e.g.
                     ' "123" becomes "000123".
@@ -976,13 +976,13 @@ Partial Public Class uctlSingleFund
                         debitTotal += CType(dr.Item("gDebit").ToString(), Decimal)
                     Catch ex As Exception
                     End Try
-                    strLine = strLine & "  " & curMoney.Text.ToString.PadLeft(14, " ")
+                    strLine = strLine & "  " & curMoney.Text.PadLeft(14, " ")
                     curMoney.ClipText = dr.Item("gCredit").ToString
                     Try
                         creditTotal += CType(dr.Item("gCredit").ToString(), Decimal)
                     Catch ex As Exception
                     End Try
-                    strLine = strLine & " " & curMoney.Text.ToString.PadLeft(14, " ")
+                    strLine = strLine & " " & curMoney.Text.PadLeft(14, " ")
                     inpMain.AddLine(strLine, 0)
                     ' The district is left-padded to two characters, e.g. "5" becomes "05".
                     strLine = "    Dist: " & CStr(dr.Item("gDist").ToString.PadLeft(2, "0"))
@@ -991,9 +991,9 @@ Partial Public Class uctlSingleFund
                 Next
                 strLine = "                        Transfer Total  $ "
                 curMoney.ClipText = debitTotal.ToString
-                strLine = strLine & "  " & curMoney.Text.ToString.PadLeft(14, " ")
+                strLine = strLine & "  " & curMoney.Text.PadLeft(14, " ")
                 curMoney.ClipText = creditTotal.ToString
-                strLine = strLine & " " & curMoney.Text.ToString.PadLeft(14, " ")
+                strLine = strLine & " " & curMoney.Text.PadLeft(14, " ")
                 inpMain.AddLine(strLine, 0)
                 Try
                     If .OffSetData_DataSet.Tables("Table1").Rows.Count > 0 Then
@@ -1018,13 +1018,13 @@ Partial Public Class uctlSingleFund
                                 debitTotal += CType(dr.Item("gDebit").ToString(), Decimal)
                             Catch ex As Exception
                             End Try
-                            strLine = strLine & "  " & curMoney.Text.ToString.PadLeft(14, " ")
+                            strLine = strLine & "  " & curMoney.Text.PadLeft(14, " ")
                             curMoney.ClipText = dr.Item("gCredit").ToString
                             Try
                                 creditTotal += CType(dr.Item("gCredit").ToString(), Decimal)
                             Catch ex As Exception
                             End Try
-                            strLine = strLine & " " & curMoney.Text.ToString.PadLeft(14, " ")
+                            strLine = strLine & " " & curMoney.Text.PadLeft(14, " ")
                             inpMain.AddLine(strLine, 0)
                             strLine = "    Dist: " & CStr(dr.Item("gDist").ToString.PadLeft(2, "0"))
                             strLine = strLine & " Desc: " & dr.Item("gDesc").ToString
@@ -1032,9 +1032,9 @@ Partial Public Class uctlSingleFund
                         Next
                         strLine = "                        Transfer Total  $ "
                         curMoney.ClipText = debitTotal.ToString
-                        strLine = strLine & "  " & curMoney.Text.ToString.PadLeft(14, " ")
+                        strLine = strLine & "  " & curMoney.Text.PadLeft(14, " ")
                         curMoney.ClipText = creditTotal.ToString
-                        strLine = strLine & " " & curMoney.Text.ToString.PadLeft(14, " ")
+                        strLine = strLine & " " & curMoney.Text.PadLeft(14, " ")
                         inpMain.AddLine(strLine, 0)
                     End If
                 Catch ex As Exception
@@ -1075,8 +1075,8 @@ Partial Public Class uctlSingleFund
     Public Sub DeletePayTrans()
         Try
             Dim dtArgs As New GlobalServerCalls.DeleteTransferData
-            dtArgs.District = CType(cboDistrict.SelectedValue.ToString(), String)
-            dtArgs.Year = CType(EntryPoint.MainForm.CurrentYear, String)
+            dtArgs.District = cboDistrict.SelectedValue.ToString()
+            dtArgs.Year = EntryPoint.MainForm.CurrentYear
             dtArgs.Type = SelectedTransferCode
             dtArgs.RefNo = SelectedTransferNumber
             dtArgs.UpdateMode = GlobalServerCalls.DeleteTransferData.UpdateType.Validating
@@ -1218,8 +1218,8 @@ Partial Public Class uctlSingleFund
     ''' </summary>
     Friend Function PerformSearch() As String
         Dim args As New GlobalServerCalls.GLHeaderRecordData
-        args.District = CType(cboDistrict.SelectedValue.ToString(), String)
-        args.Year = CType(EntryPoint.MainForm.CurrentYear, String)
+        args.District = cboDistrict.SelectedValue.ToString()
+        args.Year = EntryPoint.MainForm.CurrentYear
         If FundMode = FundModes.SingleFund Then
             args.TypeOfSearch = GlobalServerCalls.GLHeaderRecordData.SearchType.SingleFund
         Else
