@@ -325,12 +325,12 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
                             End If
                         End If
                     Else
-                        Dim fbx As String
-                        fbx = e.FormattedValue.ToString
-                        If fbx <> Nothing Then
-                            If fbx.ToString <> "" Then
+                        Dim enteredAcct As String
+                        enteredAcct = e.FormattedValue.ToString
+                        If enteredAcct <> Nothing Then
+                            If enteredAcct.ToString <> "" Then
                                 'load up validator control and give it to validator
-                                internalAcctControl.Text = fbx
+                                internalAcctControl.Text = enteredAcct
 
                                 'check if object is a single fund object and if the user is also a single fund user!
                                 Dim SingleFundValAccepted As Boolean = False
@@ -349,16 +349,16 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
                                 Dim SingleFundObjOK As Boolean = False
                                 If SingleFundValAccepted Then
                                     Dim acctObject As String = GetObjectPartOfAccountClass(internalAcctControl.ClipText, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear))
-                                    Dim fseq As GlobalServerCalls.CSSFOptionRecord = GlobalServerCalls.GetCSSFOptionRecord(GLSocketProxy)
+                                    Dim cssfOption As GlobalServerCalls.CSSFOptionRecord = GlobalServerCalls.GetCSSFOptionRecord(GLSocketProxy)
                                     Try
                                         ' An object part inside either the GlBeg–GlEnd range or
                                         ' the BenBeg–BenEnd range is accepted without server
                                         ' validation. If either value is not numeric, CInt throws,
                                         ' the flag stays False, and full validation runs.
-                                        If CInt(acctObject) >= CInt(fseq.Value.GlBeg) AndAlso CInt(acctObject) <= CInt(fseq.Value.GlEnd) Then
+                                        If CInt(acctObject) >= CInt(cssfOption.Value.GlBeg) AndAlso CInt(acctObject) <= CInt(cssfOption.Value.GlEnd) Then
                                             SingleFundObjOK = True
                                         End If
-                                        If CInt(acctObject) >= CInt(fseq.Value.BenBeg) AndAlso CInt(acctObject) <= CInt(fseq.Value.BenEnd) Then
+                                        If CInt(acctObject) >= CInt(cssfOption.Value.BenBeg) AndAlso CInt(acctObject) <= CInt(cssfOption.Value.BenEnd) Then
                                             SingleFundObjOK = True
                                         End If
                                     Catch ex As Exception
@@ -382,10 +382,10 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
 
                                     Else
                                         SetFormDisplayStatus(Me, "")
-                                        AddAccountToGlobalAccountList(fbx, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear))
+                                        AddAccountToGlobalAccountList(enteredAcct, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear))
                                     End If
                                 Else
-                                    AddAccountToGlobalAccountList(fbx, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear))
+                                    AddAccountToGlobalAccountList(enteredAcct, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear))
                                 End If
                             End If
                         End If
@@ -399,12 +399,12 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
             If e.FormattedValue.ToString.Length > 0 Then
                 Try
                     'check that user is not trying to enter into both credit and debit fields at the same time
-                    Dim fbx As String = e.FormattedValue.ToString
-                    Dim fdx As String = Convert.ToString(grdMain.Rows(e.RowIndex).Cells.Item(grdMain.Columns(CCredit).Index).Value)
-                    If fdx.Trim = "" Then fdx = "0"
+                    Dim enteredAmount As String = e.FormattedValue.ToString
+                    Dim otherAmount As String = Convert.ToString(grdMain.Rows(e.RowIndex).Cells.Item(grdMain.Columns(CCredit).Index).Value)
+                    If otherAmount.Trim = "" Then otherAmount = "0"
                     ' Both values are compared as numbers, so a row may carry a nonzero amount on
                     ' only one side, debit or credit.
-                    If fbx <> 0 And fdx <> 0 Then
+                    If enteredAmount <> 0 And otherAmount <> 0 Then
                         grdMain.Rows(e.RowIndex).ErrorText = "You cannot enter both a debit and a credit."
                         MessageBox.Show("You cannot enter both a debit and a credit.", "Add Payroll Transfer", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         e.Cancel = True
@@ -412,7 +412,7 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
                     Else
                         ' Amounts above 999,999,999 are refused. The same limit is applied to the
                         ' credit column below.
-                        If fbx > 999999999 Then
+                        If enteredAmount > 999999999 Then
                             grdMain.Rows(e.RowIndex).ErrorText = "The amount cannot be greater than 999,999,999.00."
                             MessageBox.Show("The amount cannot be greater than 999,999,999.00.", "Add Payroll Transfer", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             e.Cancel = True
@@ -427,16 +427,16 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
             If e.FormattedValue.ToString.Length > 0 Then
                 Try
                     'check that user is not trying to enter into both credit and debit fields at the same time
-                    Dim fbx As String = e.FormattedValue.ToString
-                    Dim fdx As String = Convert.ToString(grdMain.Rows(e.RowIndex).Cells.Item(grdMain.Columns(CDebit).Index).Value)
-                    If fdx.Trim = "" Then fdx = "0"
-                    If fbx <> 0 And fdx <> 0 Then
+                    Dim enteredAmount As String = e.FormattedValue.ToString
+                    Dim otherAmount As String = Convert.ToString(grdMain.Rows(e.RowIndex).Cells.Item(grdMain.Columns(CDebit).Index).Value)
+                    If otherAmount.Trim = "" Then otherAmount = "0"
+                    If enteredAmount <> 0 And otherAmount <> 0 Then
                         grdMain.Rows(e.RowIndex).ErrorText = "You cannot enter both a debit and a credit."
                         MessageBox.Show("You cannot enter both a debit and a credit.", "Add Payroll Transfer", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         e.Cancel = True
                         Exit Try
                     Else
-                        If fbx > 999999999 Then
+                        If enteredAmount > 999999999 Then
                             grdMain.Rows(e.RowIndex).ErrorText = "The amount cannot be greater than 999,999,999.00."
                             MessageBox.Show("The amount cannot be greater than 999,999,999.00.", "Add Payroll Transfer", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             e.Cancel = True
@@ -969,12 +969,12 @@ Public Class frmAddTransPayTran 'TEMPLATE v510
             Dim SingleFundObjOK As Boolean = False
             If SingleFundValAccepted Then
                 Dim acctObject As String = GetObjectPartOfAccountClass(internalAcctControl.ClipText, DistrictRecord(EntryPoint.MainForm.CurrentDistrict, EntryPoint.MainForm.CurrentYear))
-                Dim fseq As GlobalServerCalls.CSSFOptionRecord = GlobalServerCalls.GetCSSFOptionRecord(GLSocketProxy)
+                Dim cssfOption As GlobalServerCalls.CSSFOptionRecord = GlobalServerCalls.GetCSSFOptionRecord(GLSocketProxy)
                 Try
-                    If CInt(acctObject) >= CInt(fseq.Value.GlBeg) AndAlso CInt(acctObject) <= CInt(fseq.Value.GlEnd) Then
+                    If CInt(acctObject) >= CInt(cssfOption.Value.GlBeg) AndAlso CInt(acctObject) <= CInt(cssfOption.Value.GlEnd) Then
                         SingleFundObjOK = True
                     End If
-                    If CInt(acctObject) >= CInt(fseq.Value.BenBeg) AndAlso CInt(acctObject) <= CInt(fseq.Value.BenEnd) Then
+                    If CInt(acctObject) >= CInt(cssfOption.Value.BenBeg) AndAlso CInt(acctObject) <= CInt(cssfOption.Value.BenEnd) Then
                         SingleFundObjOK = True
                     End If
                 Catch ex As Exception
