@@ -133,10 +133,9 @@ Public Class ReportLauncher
                                         .IsOK = False
                                         .ErrMsg = strInfo
                                     End With
-                                    ' The End statement below stops the whole application at once,
-                                    ' so RequestReport does not return this failure.
+                                    ' Ending the wait makes RequestReport return this failure.
                                     EntryPoint.IsProcessing = False
-                                    End
+                                    Exit Sub
                             End Select
                     End Select
 
