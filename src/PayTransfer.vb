@@ -2111,7 +2111,7 @@ Public Class PayTransfer
         _DBErrorMessage = ""
         _DBErrorSuccess = False
         ' The timeout text is set before sending. If HandleTimeout ends the wait, this message is
-        ' what the caller sees. A reply from the server clears it.
+        ' what the caller sees. A reply from the server replaces it.
         _DBErrorMessage = "Time out occurred while sending header"
 
         Dim holdString As String = ""
@@ -2155,10 +2155,15 @@ Public Class PayTransfer
 
     Private Sub ProcessUpdateGLHeader(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
         If (MH.strCmd = "42" And MH.strOption = "01") Then
-            ' Any reply with command 42 and option 01 counts as success. Its status is not
-            ' examined.
-            _DBErrorSuccess = True
-            _DBErrorMessage = ""
+            ' Only status 03 counts as success, as for the other update steps.
+            Select Case MH.strStatus
+                Case "03"
+                    _DBErrorSuccess = True
+                    _DBErrorMessage = ""
+                Case Else
+                    _DBErrorSuccess = False
+                    _DBErrorMessage = strInfo
+            End Select
             IsProcessing = False
         End If
     End Sub

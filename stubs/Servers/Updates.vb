@@ -175,8 +175,8 @@ Namespace StandIn
 
 #Region "The update streams"
 
-        ''' <summary>42/01: stages the header (a new transfer when none has its key). The reply's status
-        ''' is not read by the client, so a fault found here is also answered at 42/02/03.</summary>
+        ''' <summary>42/01: stages the header (a new transfer when none has its key); a refused header is
+        ''' not kept, so streams sent after it find no header.</summary>
         Private Sub StageHeader(req As ServerRequest, out As List(Of ServerReply), p As Pending)
             Dim h As D_GL_HEADER = New D_GL_HEADER("Initialize").FromString(If(req.Data, ""), DataType)
             p.Header = h
@@ -197,7 +197,12 @@ Namespace StandIn
             ElseIf Not p.IsNew AndAlso Not IsZeroDate(Col(existing, "AppDate")) Then
                 p.HeaderError = "Error: Transfer " & Num(h.No, 6) & " is approved and cannot be changed."
             End If
-            If p.HeaderError = "" Then Reply(req, out, "03", "") Else Reply(req, out, "04", p.HeaderError)
+            If p.HeaderError = "" Then
+                Reply(req, out, "03", "")
+            Else
+                Work.Remove(If(req.UserName, ""))
+                Reply(req, out, "04", p.HeaderError)
+            End If
         End Sub
 
         ''' <summary>"" when a header is staged for a detail or offset stream; the stream's key (district,
