@@ -1615,7 +1615,7 @@ Public Class PayTransfer
         Catch
         End Try
 
-        Call BuildDataSetsForAccounts()
+        If _DBErrorSuccess Then Call BuildDataSetsForAccounts()
         Return _DBErrorSuccess
     End Function
 

@@ -150,6 +150,7 @@ Public Class AddTransferTests
                                               "You can only enter either warrant number or a transfer number to copy.",
                                               "Error: Warrant 00097999 not found."}, said)
                                 Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(x) TypeOf x Is frmAddTransWarrant)
+                                Assert.False(New PayTransfer().GetWarrantAddRecords(New PayTransfer.GetWarrantAddBuffer With {.District = "01", .FiscalYear = "2027", .WarrantNo = "97999"}))
                             Finally
                                 f.Close()
                             End Try
