@@ -51,7 +51,10 @@ Partial Public Class frmAddTransWarrant
             Columns = Nothing
         End Sub
         Public Function Clone() As Object Implements ICloneable.Clone
-            Return MemberwiseClone()
+            Dim copy As AccountMenuRow = CType(MemberwiseClone(), AccountMenuRow)
+            ' The columns are copied too, so a cell set on the copy leaves this row as it was.
+            If Columns IsNot Nothing Then copy.Columns = Array.ConvertAll(Columns, Function(col) CType(col.Clone, AccountMenuColumn))
+            Return copy
         End Function
     End Class
     Class AccountMenuTable
@@ -83,8 +86,8 @@ Partial Public Class frmAddTransWarrant
                     AddRow(CType(TemplateRow.Clone, AccountMenuRow))
                 End If
             Else
-                ' MemberwiseClone is shallow, so the new row shares the Columns array with the row
-                ' it was cloned from, and setting a cell in one row shows in the other.
+                ' The new row gets its own copies of the columns, so setting a cell in it leaves
+                ' the row it was cloned from unchanged.
                 AddRow(CType(Rows(RowCount - 1).Clone, AccountMenuRow))
             End If
         End Sub

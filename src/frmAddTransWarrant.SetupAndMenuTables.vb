@@ -381,7 +381,10 @@ Partial Public Class frmAddTransWarrant
         End Sub
 
         Public Function Clone() As Object Implements ICloneable.Clone
-            Return MemberwiseClone()
+            Dim copy As PayLineMenuRow = CType(MemberwiseClone(), PayLineMenuRow)
+            ' The columns are copied too, so a cell set on the copy leaves this row as it was.
+            If Columns IsNot Nothing Then copy.Columns = Array.ConvertAll(Columns, Function(col) CType(col.Clone, PayLineMenuColumn))
+            Return copy
         End Function
 
     End Class
@@ -414,10 +417,8 @@ Partial Public Class frmAddTransWarrant
         End Sub
 
         ''' <summary>
-        ''' The new row is a MemberwiseClone, so it shares the same Columns array and column objects
-        ''' as the row it came from (the last row, or the template when the table is empty). A value
-        ''' set on one row's cell through SetCellValue shows in the other row too. Give the row its
-        ''' own columns before filling it if the rows must differ.
+        ''' The new row is a copy, with its own columns, of the last row, or of the template when the
+        ''' table is empty. A value set on its cells through SetCellValue leaves the other row as it was.
         ''' </summary>
         Public Sub AddClonedRow()
             If RowCount <= 0 Then
