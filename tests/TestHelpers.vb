@@ -119,10 +119,11 @@ Public Module TestHelpers
 End Module
 
 ''' <summary>
-''' Answers the next visible window that matches (from a timer started before the call that shows it
-''' modally): keeps its text and runs act on it. Of several matching windows it takes the first opened,
-''' or with latest the last. The text is textOf's, else a message box's message or the window's labels
-''' and text boxes. After 10 seconds it closes the last opened window, then each one under it, up to the main window.
+''' Answers the next visible window that matches, once its Load and Shown have ended (from a timer
+''' started before the call that shows it modally): keeps its text and runs act on it. Of several
+''' matching windows it takes the first opened, or with latest the last. The text is textOf's, else
+''' a message box's message or the window's labels and text boxes. After 10 seconds it closes the
+''' last opened window, then each one under it, up to the main window.
 ''' </summary>
 Public Class Answer
     Public Text As String
@@ -133,6 +134,8 @@ Public Class Answer
         If textOf Is Nothing Then textOf = AddressOf AllText
         AddHandler _timer.Tick, Sub()
                                     _ticks += 1
+                                    ' A tick run from a window's Load or Shown (their server calls pump messages) waits for them to end.
+                                    If New StackTrace().GetFrames().Any(Function(frame) {"OnLoad", "OnShown"}.Contains(frame.GetMethod().Name)) Then Exit Sub
                                     Dim matching = Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso match(x))
                                     Dim f As Form = If(latest, matching.LastOrDefault(), matching.FirstOrDefault())
                                     If f IsNot Nothing Then
