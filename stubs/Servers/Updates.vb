@@ -21,7 +21,6 @@ Namespace StandIn
         Private Class Pending
             Public Header As D_GL_HEADER
             Public HasHeader, IsNew, DetailsClosed, Committed As Boolean
-            Public HeaderError As String = ""
             Public Details As New List(Of D_GL_DETAIL)
             Public DetailError As String = ""
             Public BalanceKey As String = ""
@@ -186,22 +185,23 @@ Namespace StandIn
             ' A new transfer comes without the audit stamp that every stored one carries.
             Dim adds As Boolean = p.IsNew OrElse (h.AuditId.Trim() = "" AndAlso Col(existing, "AuditId").Trim() <> "")
             Dim right As Integer = If(adds, 4, 6)
+            Dim headerError As String = ""
             If h.RefDist = "" OrElse h.RefYear = "" OrElse h.TransCode = "" OrElse Not IsNumeric(h.No) Then
-                p.HeaderError = "Error: The transfer header has no key."
+                headerError = "Error: The transfer header has no key."
             ElseIf DistrictRow(h.RefDist, h.RefYear) Is Nothing Then
-                p.HeaderError = "Error: District " & h.RefDist & " has no fiscal year " & h.RefYear & "."
+                headerError = "Error: District " & h.RefDist & " has no fiscal year " & h.RefYear & "."
             ElseIf Mid(UserSecurity(req.UserName, "PG02" & h.TransCode).PadRight(right), right, 1) <> "Y" Then
-                p.HeaderError = "Error: You are not authorized to " & If(adds, "add", "change") & " " & h.TransCode & " transfers."
+                headerError = "Error: You are not authorized to " & If(adds, "add", "change") & " " & h.TransCode & " transfers."
             ElseIf adds AndAlso Not p.IsNew Then
-                p.HeaderError = "Error: Transfer number " & Num(h.No, 6) & " already exists."
+                headerError = "Error: Transfer number " & Num(h.No, 6) & " already exists."
             ElseIf Not p.IsNew AndAlso Not IsZeroDate(Col(existing, "AppDate")) Then
-                p.HeaderError = "Error: Transfer " & Num(h.No, 6) & " is approved and cannot be changed."
+                headerError = "Error: Transfer " & Num(h.No, 6) & " is approved and cannot be changed."
             End If
-            If p.HeaderError = "" Then
+            If headerError = "" Then
                 Reply(req, out, "03", "")
             Else
                 Work.Remove(If(req.UserName, ""))
-                Reply(req, out, "04", p.HeaderError)
+                Reply(req, out, "04", headerError)
             End If
         End Sub
 
@@ -231,7 +231,7 @@ Namespace StandIn
         ''' <summary>42/02/03: closes the detail stream; the lines must name the transfer, have valid
         ''' accounts and, where the user's PG02 record says so (pos 10), balance.</summary>
         Private Sub CloseDetails(req As ServerRequest, out As List(Of ServerReply), p As Pending)
-            Dim fault As String = If(Not p.HasHeader, "Error: No transfer header was sent.", p.HeaderError)
+            Dim fault As String = HeaderMissing(p).Trim()
             If fault = "" Then fault = p.DetailError.Trim()
             If fault = "" AndAlso p.Details.Count = 0 Then fault = "Error: A transfer needs at least one account line."
             Dim n As Integer = 0
